@@ -259,7 +259,7 @@ Partial Public Class FrmAbgleich
         End If
         ' The first column is a sort key: days since program start × 86400 plus Timer (seconds
         ' since midnight). Example: 2 days and Timer 3600.5 give 176400.5.
-        Dim reihe() As String = {(DateDiff(DateInterval.Day, NorsaRelProgrammstartdatum, Date.Now, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, Microsoft.VisualBasic.FirstWeekOfYear.Jan1) * 86400 + Timer).ToString, Trim(Now.ToString), Eintrag}
+        Dim reihe() As String = {(DateDiff(DateInterval.Day, NorsaRelProgrammstartdatum, Date.Now, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, Microsoft.VisualBasic.FirstWeekOfYear.Jan1) * 86400 + DateAndTime.Timer).ToString, Trim(Now.ToString), Eintrag}
 
         ' The grid is sorted newest first, so the last row is the oldest. Removing it keeps the
         ' log at about 100 rows.

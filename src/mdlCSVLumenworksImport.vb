@@ -185,7 +185,7 @@ Module mdlCSVLumenworksImport
 
             ' This variant adds backslash as escape, "#" as comment marker and trimming of all
             ' values.
-            If csvi.ImportVariante = CSVIMP_VARIANTE.ByQuoteEinpflegen Then
+            If csvi.ImportVariante = CSVImportVariante.VARIANTE2 Then
                 CSVDateiLumenWorks = New CachedCsvReader(New StreamReader(csvi.Quelldateiname, csvi.Encodierung),
                                                       csvi.HasHeader, csvi.TRENNER, csvi.Quote, Chr(92), "#",
                                                       ValueTrimmingOptions.All)

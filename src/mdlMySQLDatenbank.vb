@@ -62,6 +62,7 @@ Module mdlMySQLDatenbank
     ''' </summary>
     Public MYSQL_EXECUTE As Boolean = False
     Public MYSQL_FILL As Boolean = False
+    Public MySQL_CheckTableState_InBearbeitung As Boolean = False
 
     '''<summary>
     ''' Stellt die Daten für die SSH Verbindung bereit

@@ -252,7 +252,7 @@ beginnconnection:
                 Try
                     ' If the stripped version cannot be converted, 1000 is used, and the scaling
                     ' below turns it into 4000.
-                    SWVersionInteger = mdlAllgemein.StripAlpha(SWversionString)
+                    SWVersionInteger = StripAlpha(SWversionString)
                 Catch ex As Exception
                     SWVersionInteger = 1000
                 End Try

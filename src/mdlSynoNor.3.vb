@@ -491,7 +491,7 @@ Partial Module mdlSynoNor
         End If
 
     End Sub
-    Private Function StripAlpha(inputString As String) As Integer
+    Public Function StripAlpha(inputString As String) As Integer
 
         Try
             ' Keeps only digits, so "5.2.27" becomes 5227. An empty result or a value beyond

@@ -1,0 +1,20 @@
+#!/usr/bin/env bash
+# Startet die Server, die Programm und Tests auf diesem Rechner brauchen (alle nur auf
+# 127.0.0.1): Firebird 3, MariaDB mit der Shop-Datenbank. Schon laufende werden nicht neu
+# gestartet.
+set -uo pipefail
+root=$(cd "$(dirname "$0")/.." && pwd)
+wait_port() { for _ in $(seq 1 60); do (echo > /dev/tcp/127.0.0.1/$1) 2>/dev/null && return 0; sleep 0.5; done; echo "Port $1 antwortet nicht" >&2; return 1; }
+up() { (echo > /dev/tcp/127.0.0.1/$1) 2>/dev/null; }
+
+up 3050 || { /usr/sbin/fbguard -daemon -forever; wait_port 3050; }
+if ! up 3306; then
+  mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
+  (mysqld_safe --user=mysql --bind-address=127.0.0.1 > /tmp/mysqld_safe.log 2>&1 &)
+  wait_port 3306
+fi
+# Shop-Datenbank "shop" (Benutzer shop/shop) aus stubs/shop/shop.sql, nur beim ersten Mal.
+if ! mysql -uroot -e "use shop" 2>/dev/null; then
+  mysql -uroot -e "CREATE DATABASE shop CHARACTER SET utf8mb4; CREATE USER IF NOT EXISTS 'shop'@'localhost' IDENTIFIED BY 'shop'; CREATE USER IF NOT EXISTS 'shop'@'127.0.0.1' IDENTIFIED BY 'shop'; GRANT ALL ON shop.* TO 'shop'@'localhost'; GRANT ALL ON shop.* TO 'shop'@'127.0.0.1';"
+  mysql -uroot shop < "$root/stubs/shop/shop.sql"
+fi
