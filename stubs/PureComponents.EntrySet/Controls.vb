@@ -351,9 +351,14 @@ Namespace PureComponents.EntrySet.Controls
         End Sub
     End Class
 
+    ''' <summary>Progress bar; accepts a transparent background (shown as the parent's).</summary>
     Public Class SystemProgressBar
         Inherits ProgressBar
         Implements ISupportInitialize
+
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
 
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

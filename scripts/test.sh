@@ -1,0 +1,11 @@
+#!/usr/bin/env bash
+# Installiert, was fehlt, startet die Server, baut alles und führt die Tests unter Mono und
+# Xvfb aus. Die Ergebnisse stehen danach in tests/SynoNor.Tests/TestResults/ergebnis.trx.
+set -uo pipefail
+root=$(cd "$(dirname "$0")/.." && pwd)
+bash "$root/scripts/setup.sh"
+bash "$root/scripts/servers.sh"
+export LANG=de_DE.UTF-8 MONO_IOMAP=all
+rm -rf "$root/tests/SynoNor.Tests/TestResults"
+xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$root/tests/SynoNor.Tests/SynoNor.Tests.vbproj" \
+  --logger "trx;LogFileName=ergebnis.trx" --results-directory "$root/tests/SynoNor.Tests/TestResults"

@@ -1,0 +1,59 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Richtet für die Tests einen eigenen Datenordner mit frischen Firebird-Datenbanken ein
+''' (scripts/install.sh mit SYNONOR_DATA) und verbindet das Programm damit wie FrmLogin.
+''' </summary>
+Public Module Testumgebung
+
+    Public ReadOnly Projektordner As String = ProjektordnerSuchen()
+    Private Datenordner As String = ""
+
+    Private Function ProjektordnerSuchen() As String
+        Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(d.FullName, "scripts", "install.sh"))
+            d = d.Parent
+        End While
+        Return d.FullName
+    End Function
+
+    Public Function Ausfuehren(Befehl As String, Argumente As String, Optional Umgebung As Dictionary(Of String, String) = Nothing) As String
+        Dim psi As New ProcessStartInfo(Befehl, Argumente) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        If Umgebung IsNot Nothing Then
+            For Each kv In Umgebung
+                psi.EnvironmentVariables(kv.Key) = kv.Value
+            Next
+        End If
+        Using p As Process = Process.Start(psi)
+            Dim Ausgabe As String = p.StandardOutput.ReadToEnd & p.StandardError.ReadToEnd
+            p.WaitForExit()
+            If p.ExitCode <> 0 Then Throw New Exception(Befehl & " " & Argumente & ": " & Ausgabe)
+            Return Ausgabe
+        End Using
+    End Function
+
+    ''' <summary>Datenordner und Hauptdatenbank einmal je Testlauf.</summary>
+    Public Function Einrichten() As String
+        If Datenordner <> "" Then Return Datenordner
+        Datenordner = Path.Combine(Path.GetTempPath, "synonor-test-" & Process.GetCurrentProcess.Id)
+        If Directory.Exists(Datenordner) Then Directory.Delete(Datenordner, True)
+        Ausfuehren("bash", Path.Combine(Projektordner, "scripts", "install.sh"), New Dictionary(Of String, String) From {{"SYNONOR_DATA", Datenordner}})
+        CommonAppDataFolder = Datenordner
+        Protokoll = New Protokolldatei(Path.Combine(Datenordner, "Protokoll", "Test.txt"))
+        FB_Database_Connectionstring()
+        Assert.True(FBHauptdatenbankOeffnen(), Meldung)
+        Return Datenordner
+    End Function
+
+    ''' <summary>Legt einen Lieferanten mit eigener Datenbank (Kopie der Vorlage) an und öffnet sie.</summary>
+    Public Function LieferantAnlegen(Name As String, Kuerzel As String) As Integer
+        Einrichten()
+        Dim ID As Integer = CInt(FBGetMaxNummer("Lieferanten", "ID") + 1)
+        Dim Datei As String = Path.Combine(Datenordner, "DATENBANK", Name & ".FDB")
+        File.Copy(Path.Combine(Datenordner, "DATENBANK", "BLANKOLIEFERANT.FDB"), Datei, True)
+        FBExecuteSQLNonQuery("Insert into Lieferanten (ID,LiefName,DBPfad,LiefKuerzel,DBALIAS) values (" & ID & ",'" & Name & "','" & Datei & "','" & Kuerzel & "','SL" & Name & "')", Nothing)
+        Assert.True(FBLieferantTabelleOeffnen(ID), Meldung)
+        Return ID
+    End Function
+
+End Module
