@@ -56,4 +56,40 @@ Public Module Testumgebung
         Return ID
     End Function
 
+    Private Shopdatenbank As String = ""
+
+    ''' <summary>
+    ''' Eine frische Shop-Datenbank je Testlauf (aus stubs/shop/shop.sql) auf dem MariaDB-Server;
+    ''' die MySQL-Einstellungen des Programms zeigen darauf.
+    ''' </summary>
+    Public Function ShopEinrichten() As String
+        Einrichten()
+        If Shopdatenbank <> "" Then Return Shopdatenbank
+        Shopdatenbank = "synonor_test_" & Process.GetCurrentProcess.Id
+        ShopSQL("DROP DATABASE IF EXISTS " & Shopdatenbank & "; CREATE DATABASE " & Shopdatenbank & " CHARACTER SET utf8mb4; GRANT ALL ON " & Shopdatenbank & ".* TO 'shop'@'localhost'; GRANT ALL ON " & Shopdatenbank & ".* TO 'shop'@'127.0.0.1';", "")
+        Ausfuehren("bash", "-c ""mysql -uroot " & Shopdatenbank & " < '" & Path.Combine(Projektordner, "stubs", "shop", "shop.sql") & "'""")
+        FBSetProgrammParameter("MySQLServerIP", FBProgramParameterType.STRING, "127.0.0.1", "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("MySQLPort", FBProgramParameterType.STRING, "3306", "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("MySQLDataBase", FBProgramParameterType.STRING, Shopdatenbank, "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("MySQLUserID", FBProgramParameterType.STRING, "shop", "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("MySQLPassword", FBProgramParameterType.STRING, "shop", "APPPARAMETER", Nothing)
+        FBHashProgrammParameter.Clear()
+        Return Shopdatenbank
+    End Function
+
+    ''' <summary>SQL auf der Shop-Datenbank der Tests (mysql-Kommandozeile); Ausgabe ohne Kopfzeile.</summary>
+    Public Function ShopSQL(SQL As String, Optional Datenbank As String = Nothing) As String
+        If Datenbank Is Nothing Then Datenbank = ShopEinrichten()
+        Dim psi As New ProcessStartInfo("mysql", "-uroot -N -B " & Datenbank) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Using p As Process = Process.Start(psi)
+            p.StandardInput.Write(SQL)
+            p.StandardInput.Close()
+            Dim Ausgabe As String = p.StandardOutput.ReadToEnd
+            Dim Fehler As String = p.StandardError.ReadToEnd
+            p.WaitForExit()
+            If p.ExitCode <> 0 Then Throw New Exception("mysql: " & Fehler)
+            Return Ausgabe.Trim
+        End Using
+    End Function
+
 End Module
