@@ -849,12 +849,6 @@ Namespace PureComponents.EntrySet.Lists
                 Return New LightGridCell(mRow, index)
             End Get
         End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return mRow.Grid.ColumnList.Count
-            End Get
-        End Property
     End Class
 
     Public Class LightGridCell
