@@ -92,4 +92,25 @@ Public Module Testumgebung
         End Using
     End Function
 
+    ''' <summary>
+    ''' Führt Aktion aus und beantwortet jedes Meldungsfenster (MessageBox), das dabei erscheint, mit
+    ''' Antwort; gibt die Texte der Meldungen zurück.
+    ''' </summary>
+    Public Function MeldungenBeantworten(Aktion As Action, Optional Antwort As DialogResult = DialogResult.Yes) As List(Of String)
+        Dim Texte As New List(Of String)
+        Using Uhr As New Timer With {.Interval = 50}
+            AddHandler Uhr.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                         If f.GetType.Name <> "MessageBoxForm" OrElse Not f.Visible OrElse f.DialogResult <> DialogResult.None Then Continue For
+                                         ' Mono hält den Meldungstext in einem privaten Feld.
+                                         Texte.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                         f.DialogResult = Antwort
+                                     Next
+                                 End Sub
+            Uhr.Start()
+            Aktion()
+        End Using
+        Return Texte
+    End Function
+
 End Module
