@@ -18,7 +18,7 @@ Public Class FrmEinstReorgMySQLSpeedtest
     Private Sub FrmEinstReorgMySQLSpeedtest_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Protokoll.WriteEntry("Modul: Einstellungen->MySQL Speedtest wurde aufgerufen", 999)
         Ergebnis.Columns.Add("Abfrage", GetType(String))
-        Ergebnis.Columns.Add("Dauer in ms", GetType(Long))
+        Ergebnis.Columns.Add("Dauer in ms", GetType(Double))
         Ergebnis.Columns.Add("Ergebnis", GetType(String))
         DGVSpeedtest.DataSource = Ergebnis
         LblSpeedtestInfo.Text = "Datenbank: " & FBGetProgrammParameter("MySQLDataBase", FBProgramParameterType.STRING, "APPPARAMETER", Nothing).ToString &
@@ -36,7 +36,7 @@ Public Class FrmEinstReorgMySQLSpeedtest
     ''' <summary>Verbindung prüfen bzw. herstellen, dann jede Abfrage einmal; zuletzt die Summe.</summary>
     Public Sub Speedtest()
         Dim Uhr As New Stopwatch
-        Dim Gesamt As Long
+        Dim Gesamt As Double
 
         Ergebnis.Rows.Clear()
         Cursor.Current = Cursors.WaitCursor
@@ -46,16 +46,17 @@ Public Class FrmEinstReorgMySQLSpeedtest
             MessageBox.Show("Kann keine Verbindung zur MySQL Datenbank herstellen...")
             Exit Sub
         End If
-        Ergebnis.Rows.Add("Verbindung prüfen", Uhr.ElapsedMilliseconds, "ok")
-        Gesamt = Uhr.ElapsedMilliseconds
+        Gesamt = Math.Round(Uhr.Elapsed.TotalMilliseconds, 2)
+        Ergebnis.Rows.Add("Verbindung prüfen", Gesamt, "ok")
         For i As Integer = 0 To Abfragen.GetUpperBound(0)
             Uhr.Restart()
             Dim ok As Boolean = MySQLFillDataset("SPEEDTEST", 952, "", Abfragen(i, 1), "")
             Uhr.Stop()
-            Gesamt += Uhr.ElapsedMilliseconds
-            Ergebnis.Rows.Add(Abfragen(i, 0), Uhr.ElapsedMilliseconds,
+            Dim Dauer As Double = Math.Round(Uhr.Elapsed.TotalMilliseconds, 2)
+            Gesamt += Dauer
+            Ergebnis.Rows.Add(Abfragen(i, 0), Dauer,
                               If(ok, MySQLDataset.Tables("SPEEDTEST").Rows.Count.ToString & " Zeile(n)", "Fehler - siehe Protokoll"))
-            Protokoll.WriteEntry("MySQL Speedtest: " & Abfragen(i, 0) & " - " & Uhr.ElapsedMilliseconds.ToString & " ms", 999)
+            Protokoll.WriteEntry("MySQL Speedtest: " & Abfragen(i, 0) & " - " & Dauer.ToString & " ms", 999)
             Application.DoEvents()
         Next
         Ergebnis.Rows.Add("Gesamt", Gesamt, "")
