@@ -18,3 +18,11 @@ if ! mysql -uroot -e "use shop" 2>/dev/null; then
   mysql -uroot -e "CREATE DATABASE shop CHARACTER SET utf8mb4; CREATE USER IF NOT EXISTS 'shop'@'localhost' IDENTIFIED BY 'shop'; CREATE USER IF NOT EXISTS 'shop'@'127.0.0.1' IDENTIFIED BY 'shop'; GRANT ALL ON shop.* TO 'shop'@'localhost'; GRANT ALL ON shop.* TO 'shop'@'127.0.0.1';"
   mysql -uroot shop < "$root/stubs/shop/shop.sql"
 fi
+
+# SMTP-Senke (Mail-Seite, Testmail, Fehlermails): aiosmtpd auf 127.0.0.1:2525, legt jede Mail
+# als Datei im Maildir /tmp/synonor-mail/new ab.
+mkdir -p /tmp/synonor-mail/new /tmp/synonor-mail/cur /tmp/synonor-mail/tmp
+if ! up 2525; then
+  (/usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox /tmp/synonor-mail > /tmp/synonor-smtp.log 2>&1 &)
+  wait_port 2525
+fi

@@ -385,6 +385,26 @@ Module mdlAllgemein
     End Function
 
     ''' <summary>
+    ''' Ausnahmefehler, den nichts abfängt: kommt ins Protokoll und, wenn "Mail bei Ausnahmefehler
+    ''' schicken" gesetzt ist, mit den Mail-Einstellungen (SMTPProtokollParameter) an den Empfänger.
+    ''' Rückgabe: Ergebnis des Mailversands, "" wenn keine Mail geschickt wurde.
+    ''' </summary>
+    Public Function Ausnahmefehler_Melden(ex As Exception) As String
+        Dim Text As String = "Ausnahmefehler: " & ex.ToString
+        If Not IsNothing(Protokoll) Then Protokoll.WriteErrorEntry(Text)
+        ' Die aktuellen Einstellungen der Mail-Seite, solange die Hauptdatenbank offen ist.
+        If Not IsNothing(FB_Tabellen) AndAlso FB_Tabellen.State = ConnectionState.Open Then Email_ProtokollParameter_Zusammenstellen()
+        With SMTPProtokollParameter
+            If Not .EmailNotice_Hard_Error OrElse .SMTPServer = "" OrElse .Mailto = "" Then Return ""
+            Dim Ergebnis As String = SendSMTPeMail(.Mailto, .Mailfrom, "SynoNor Ausnahmefehler auf " & Environment.MachineName,
+                                                   Text & vbNewLine & vbNewLine & GetProgrammversion(True), .SMTPServer, .Prio, Nothing,
+                                                   .AuthUser, .AuthPassword, .SMTPPort, "", .EnableSSL)
+            If Not IsNothing(Protokoll) Then Protokoll.WriteEntry(Ergebnis, 999)
+            Return Ergebnis
+        End With
+    End Function
+
+    ''' <summary>
     ''' Lädt jede Zeile "ZIELDATEINAME;DOWNLOADLINK" in den Ordner. Anzahl: Zahl der geladenen
     ''' Dateien; 0 wenn keine geladen wurde; negativ (minus Zahl der geladenen), wenn nur ein Teil
     ''' geladen werden konnte.

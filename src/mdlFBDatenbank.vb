@@ -292,11 +292,12 @@ Module mdlFBDatenbank
             If Not IsNothing(FB_CON_LieferantTabelle) Then FB_CON_LieferantTabelle.Close()
             FbConnection.ClearAllPools()
             csb.Database = Quelldatei
-            Dim Backup As New FbBackup(csb.ToString)
+            ' Verbose: Execute liest die Ausgabe des Dienstes und kehrt erst zurück, wenn er fertig ist.
+            Dim Backup As New FbBackup(csb.ToString) With {.Verbose = True}
             Backup.BackupFiles.Add(New FbBackupFile(Sicherung))
             Backup.Execute()
             csb.Database = Zieldatei
-            Dim Restore As New FbRestore(csb.ToString) With {.Options = FbRestoreFlags.Replace}
+            Dim Restore As New FbRestore(csb.ToString) With {.Options = FbRestoreFlags.Replace, .Verbose = True}
             Restore.BackupFiles.Add(New FbBackupFile(Sicherung))
             Restore.Execute()
             Return "-----"
