@@ -8,16 +8,17 @@ Public Class EinstellungenTests
         Einrichten()
     End Sub
 
-    ''' <summary>
-    ''' Führt Aktion aus und beantwortet jedes modale Fenster, das sie öffnet (MessageBox, InputBox),
-    ''' der Reihe nach mit den Antworten (ein Text wird eingegeben und mit OK bestätigt; ohne Antwort
-    ''' OK). Wartezeit: so lange werden danach noch Meldungen (z.B. von Timern) abgewartet.
-    ''' Rückgabe: die Texte der Fenster.
-    ''' </summary>
+    ''' <summary>Dialoge ohne Wartezeit.</summary>
     Private Function Dialoge(Aktion As Action, ParamArray Antworten() As Object) As List(Of String)
         Return DialogeMitWartezeit(Aktion, 0, Antworten)
     End Function
 
+    ''' <summary>
+    ''' Führt Aktion aus und beantwortet jedes modale Fenster, das sie öffnet (MessageBox, InputBox),
+    ''' der Reihe nach mit den Antworten (ein Text wird eingegeben und mit OK bestätigt; ohne Antwort
+    ''' OK); danach werden noch Wartezeit ms lang Meldungen (z.B. von Timern) abgewartet.
+    ''' Rückgabe: die Texte der Fenster.
+    ''' </summary>
     Private Function DialogeMitWartezeit(Aktion As Action, Wartezeit As Integer, ParamArray Antworten() As Object) As List(Of String)
         Dim Texte As New List(Of String)
         Dim Rest As New Queue(Of Object)(Antworten)
@@ -291,7 +292,7 @@ Public Class EinstellungenTests
 
     <Fact>
     Public Sub DB_Test_geht_beim_Firebird_Server_ueber_den_Alias()
-        Dim ID As Integer = LieferantAnlegen("ALIASTEST", "AT")
+        LieferantAnlegen("ALIASTEST", "AT")
         Parameter("DBZUGRIFFSART", FBProgramParameterType.STRING, "FBSERVER")
         Try
             Using Seite As New FrmEinstAllgLief
