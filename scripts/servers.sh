@@ -18,3 +18,26 @@ if ! mysql -uroot -e "use shop" 2>/dev/null; then
   mysql -uroot -e "CREATE DATABASE shop CHARACTER SET utf8mb4; CREATE USER IF NOT EXISTS 'shop'@'localhost' IDENTIFIED BY 'shop'; CREATE USER IF NOT EXISTS 'shop'@'127.0.0.1' IDENTIFIED BY 'shop'; GRANT ALL ON shop.* TO 'shop'@'localhost'; GRANT ALL ON shop.* TO 'shop'@'127.0.0.1';"
   mysql -uroot shop < "$root/stubs/shop/shop.sql"
 fi
+
+# Stand-in für den Webserver des Herstellers (www.softwarehaus.example: Versionsprüfung,
+# Änderungsliste, Fernwartung): nginx auf 127.0.0.1:80/443 mit den Dateien aus stubs/vendor/www.
+# Einstellungen des Rechners: selbst signiertes Zertifikat, dem das System und Mono vertrauen
+# (update-ca-certificates), und der Hostname in /etc/hosts auf 127.0.0.1.
+vendor=/var/lib/synonor-vendor
+vendorhost=www.softwarehaus.example
+if command -v nginx >/dev/null; then
+  mkdir -p "$vendor/tmp"
+  if [ ! -f "$vendor/zertifikat.pem" ]; then
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=$vendorhost" \
+      -addext "subjectAltName=DNS:$vendorhost" -keyout "$vendor/schluessel.pem" -out "$vendor/zertifikat.pem" 2>/dev/null
+  fi
+  if ! cmp -s "$vendor/zertifikat.pem" /usr/local/share/ca-certificates/synonor-vendor.crt; then
+    cp "$vendor/zertifikat.pem" /usr/local/share/ca-certificates/synonor-vendor.crt
+    update-ca-certificates >/dev/null 2>&1
+  fi
+  grep -qE "^127\.0\.0\.1[[:space:]].*\b$vendorhost\b" /etc/hosts || echo "127.0.0.1 $vendorhost" >> /etc/hosts
+  if ! up 443; then
+    sed -e "s#@WWW@#$root/stubs/vendor/www#" -e "s#@STATE@#$vendor#" "$root/stubs/vendor/nginx.conf" > "$vendor/nginx.conf"
+    nginx -c "$vendor/nginx.conf" && wait_port 443
+  fi
+fi

@@ -92,4 +92,29 @@ Public Module Testumgebung
         End Using
     End Function
 
+    ''' <summary>Ein freier TCP-Port auf 127.0.0.1.</summary>
+    Public Function FreierPort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Return Port
+    End Function
+
+    ''' <summary>Startet einen Wegwerf-Server (z.B. python3 -m http.server) und wartet, bis er auf dem Port antwortet.</summary>
+    Public Function ServerStarten(Befehl As String, Argumente As String, Port As Integer) As Process
+        Dim p As Process = Process.Start(New ProcessStartInfo(Befehl, Argumente) With {.UseShellExecute = False})
+        For i As Integer = 1 To 100
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
+                    Return p
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        p.Kill()
+        Throw New Exception(Befehl & " " & Argumente & " antwortet nicht auf Port " & Port)
+    End Function
+
 End Module
