@@ -20,7 +20,7 @@ if ! mysql -uroot -e "use shop" 2>/dev/null; then
 fi
 
 # Stand-in für den Webserver des Herstellers (www.softwarehaus.example: Versionsprüfung,
-# Änderungsliste, Fernwartung): nginx auf 127.0.0.1:80/443 mit den Dateien aus stubs/vendor/www.
+# Änderungsliste, Fernwartung): nginx auf 127.0.0.1:443 (https) mit den Dateien aus stubs/vendor/www.
 # Einstellungen des Rechners: selbst signiertes Zertifikat, dem das System und Mono vertrauen
 # (update-ca-certificates), und der Hostname in /etc/hosts auf 127.0.0.1.
 vendor=/var/lib/synonor-vendor
