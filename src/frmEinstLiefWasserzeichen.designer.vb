@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class FrmEinstLiefWasserzeichen
     Inherits System.Windows.Forms.Form
 
