@@ -99,7 +99,7 @@ Public Class EinstellungenTests
             Seite.TxtSMTPPort.Text = ""
             Seite.CmdMailTest.PerformClick()
             Assert.StartsWith("Kein SMTP Port angegeben.", Seite.lblSMTPVerbindungMeldung.Text)
-            Seite.TxtSMTPPort.Text = CStr(SMTPSenke.FreierPort())
+            Seite.TxtSMTPPort.Text = CStr(FreierPort())
             Seite.TxtSMTPAbsender.Text = "synonor@example.org"
             Seite.CmdMailTest.PerformClick()
             Assert.StartsWith("FEHLER", Seite.lblSMTPVerbindungMeldung.Text)
