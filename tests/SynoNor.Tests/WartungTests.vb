@@ -51,15 +51,18 @@ INSERT INTO s_article_configurator_option_relations (article_id, option_id) VALU
         Return f
     End Function
 
-    ''' <summary>Klickt wie ein Benutzer: erst die Registerkarte des Knopfes wählen; gibt die Meldungen zurück.</summary>
-    Private Function Klicken(Knopf As Control, Optional Antwort As DialogResult = DialogResult.Yes) As List(Of String)
+    ''' <summary>
+    ''' Klickt wie ein Benutzer (erst die Registerkarte des Knopfes wählen); Rückfragen bekommen die
+    ''' Antworten, sonst OK. Rückgabe: die Texte der Meldungen.
+    ''' </summary>
+    Private Function Klicken(Knopf As Control, ParamArray Antworten() As Object) As List(Of String)
         Dim c As Control = Knopf
         While c IsNot Nothing
             If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
             c = c.Parent
         End While
         Application.DoEvents()
-        Return MeldungenBeantworten(Sub() CType(Knopf, Button).PerformClick(), Antwort)
+        Return Dialoge(Sub() CType(Knopf, Button).PerformClick(), Antworten)
     End Function
 
     Private Function Spalte(SQL As String) As String
@@ -167,7 +170,7 @@ UPDATE s_categories_attributes SET categoryID=3; DELETE FROM s_articles_img WHER
             Dialog.lblKennwortVorgabe.Text = "****"
             Dialog.Show()
             Dialog.txtKennwort.Text = "geraten"
-            Assert.Contains("Das Kennwort ist falsch.", MeldungenBeantworten(Sub() Dialog.cmdOK.PerformClick()))
+            Assert.Contains("Das Kennwort ist falsch.", Dialoge(Sub() Dialog.cmdOK.PerformClick()))
             Assert.NotEqual(DialogResult.OK, Dialog.DialogResult)
             Dialog.txtKennwort.Text = "****"
             Dialog.cmdOK.PerformClick()
@@ -240,7 +243,7 @@ UPDATE s_categories_attributes SET categoryID=3; DELETE FROM s_articles_img WHER
         Using f = MySQLAnsicht()
             f.DGVMySQL.Rows(0).Selected = True
             f.DGVMySQL.Rows(2).Selected = True
-            Klicken(f.CmdDatensatz_Loeschen)
+            Klicken(f.CmdDatensatz_Loeschen, DialogResult.Yes)
             Assert.Equal("CS_SC6: 1 / 1 Datensätze", f.DGVMySQL.HeaderText)
             f.LBox_Mysqltabellen.SelectedItem = "s_articles"
             Assert.False(f.CmdDatensatz_Loeschen.Enabled)
