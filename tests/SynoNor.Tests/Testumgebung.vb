@@ -66,6 +66,10 @@ Public Module Testumgebung
         Einrichten()
         If Shopdatenbank <> "" Then Return Shopdatenbank
         Shopdatenbank = "synonor_test_" & Process.GetCurrentProcess.Id
+        ' Datenbanken früherer Testläufe, deren Prozess nicht mehr läuft, werden entfernt.
+        For Each Alte As String In ShopSQL("SHOW DATABASES LIKE 'synonor\_test\_%'", "").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            If Not Directory.Exists("/proc/" & Alte.Substring(13)) Then ShopSQL("DROP DATABASE " & Alte, "")
+        Next
         ShopSQL("DROP DATABASE IF EXISTS " & Shopdatenbank & "; CREATE DATABASE " & Shopdatenbank & " CHARACTER SET utf8mb4; GRANT ALL ON " & Shopdatenbank & ".* TO 'shop'@'localhost'; GRANT ALL ON " & Shopdatenbank & ".* TO 'shop'@'127.0.0.1';", "")
         Ausfuehren("bash", "-c ""mysql -uroot " & Shopdatenbank & " < '" & Path.Combine(Projektordner, "stubs", "shop", "shop.sql") & "'""")
         FBSetProgrammParameter("MySQLServerIP", FBProgramParameterType.STRING, "127.0.0.1", "APPPARAMETER", Nothing)
