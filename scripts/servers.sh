@@ -18,3 +18,29 @@ if ! mysql -uroot -e "use shop" 2>/dev/null; then
   mysql -uroot -e "CREATE DATABASE shop CHARACTER SET utf8mb4; CREATE USER IF NOT EXISTS 'shop'@'localhost' IDENTIFIED BY 'shop'; CREATE USER IF NOT EXISTS 'shop'@'127.0.0.1' IDENTIFIED BY 'shop'; GRANT ALL ON shop.* TO 'shop'@'localhost'; GRANT ALL ON shop.* TO 'shop'@'127.0.0.1';"
   mysql -uroot shop < "$root/stubs/shop/shop.sql"
 fi
+
+# Shopverbindung: FTP-Server (2121, Benutzer shop/shop) auf dem Dokumentenordner des Shops, der
+# Shop-Stand-in (8080, Datenbank shop, derselbe Ordner) und ein SSH-Server (2222, Benutzer
+# synonor/synonor, nur Weiterleitung zu 127.0.0.1:3306) für den MySQL-Tunnel.
+shopordner=/var/lib/synonor-shop
+mkdir -p "$shopordner"
+if ! up 2121; then
+  (setsid /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -w -d "$shopordner" -u shop -P shop > /tmp/synonor-ftp.log 2>&1 &)
+  wait_port 2121
+fi
+if ! up 8080; then
+  standin="$root/stubs/ShopStandIn/bin/Debug/net48/ShopStandIn.exe"
+  [ -f "$standin" ] || dotnet build "$root/stubs/ShopStandIn/ShopStandIn.vbproj" -v q -nologo > /dev/null
+  (setsid mono "$standin" 8080 shop "$shopordner" > /tmp/synonor-shop-standin.log 2>&1 &)
+  wait_port 8080
+fi
+if ! up 2222; then
+  id synonor > /dev/null 2>&1 || useradd -M -d /nonexistent -s /usr/sbin/nologin synonor
+  echo 'synonor:synonor' | chpasswd
+  mkdir -p /var/lib/synonor-ssh /run/sshd
+  [ -f /var/lib/synonor-ssh/ssh_host_ed25519_key ] || ssh-keygen -q -t ed25519 -N '' -f /var/lib/synonor-ssh/ssh_host_ed25519_key
+  /usr/sbin/sshd -f /dev/null -p 2222 -h /var/lib/synonor-ssh/ssh_host_ed25519_key -o ListenAddress=127.0.0.1 \
+    -o PidFile=/var/lib/synonor-ssh/sshd.pid -o PasswordAuthentication=yes -o AllowUsers=synonor \
+    -o AllowTcpForwarding=local -o PermitOpen=127.0.0.1:3306 -o X11Forwarding=no -o PermitTTY=no
+  wait_port 2222
+fi
