@@ -92,4 +92,80 @@ Public Module Testumgebung
         End Using
     End Function
 
+    Private ReadOnly ShopServer As New Dictionary(Of String, Integer)
+    Public Shopordner As String = ""
+
+    ''' <summary>
+    ''' Eigener FTP-Server (pyftpdlib, shop/shop) über einem leeren Shopordner und ein Shop-Stand-in mit
+    ''' dieser Version auf freien Ports gegen die Shop-Datenbank der Tests (je Version einmal, bis zum Ende
+    ''' des Testprozesses). Die FTP-, Shop- und API-Parameter des Programms zeigen auf die Standardversion.
+    ''' </summary>
+    Public Function ShopStandInStarten(Optional Version As String = "5.7.19") As Integer
+        Dim Datenbank As String = ShopEinrichten()
+        If ShopServer.ContainsKey(Version) Then Return ShopServer(Version)
+        If Shopordner = "" Then
+            Shopordner = Path.Combine(Datenordner, "Shop")
+            Directory.CreateDirectory(Shopordner)
+            ShopServer("FTP") = ServerStarten("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p {0} -w -d " & Shopordner & " -u shop -P shop")
+        End If
+        Dim Programm As String = Path.Combine(Projektordner, "stubs", "ShopStandIn", "bin", "Debug", "net48", "ShopStandIn.exe")
+        ShopServer(Version) = ServerStarten("mono", Programm & " {0} " & Datenbank & " " & Shopordner & " " & Version)
+        If Version = "5.7.19" Then
+            For Each p In New Dictionary(Of String, String) From {{"Shopadresse", "http://127.0.0.1:" & ShopServer(Version) & "/"}, {"FTPHOSTNAME", "127.0.0.1"},
+                                {"FTPPORT", ShopServer("FTP").ToString}, {"FTPUSERID", "shop"}, {"FTPSSL", "ohne"}, {"FTPROOTFOLDER", ""}}
+                FBSetProgrammParameter(p.Key, FBProgramParameterType.STRING, p.Value, "APPPARAMETER", Nothing)
+            Next
+            FBSetProgrammParameter("FTPPASSWORD", FBProgramParameterType.PASSWORD, "shop", "APPPARAMETER", Nothing)
+            FBSetProgrammParameter("FTPPASSIV", FBProgramParameterType.BOOLEAN, True, "APPPARAMETER", Nothing)
+            FBSetProgrammParameter("APIPassword", FBProgramParameterType.PASSWORD, ShopSQL("Select apiKey from s_core_auth where username='AllerexAPI'"), "APPPARAMETER", Nothing)
+            FBHashProgrammParameter.Clear()
+        End If
+        Return ShopServer(Version)
+    End Function
+
+    ' Startet einen Server auf einem freien Port ({0} in den Argumenten) und wartet, bis er annimmt.
+    Private Function ServerStarten(Befehl As String, Argumente As String) As Integer
+        Dim Suche As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Suche.Start()
+        Dim Port As Integer = CType(Suche.LocalEndpoint, Net.IPEndPoint).Port
+        Suche.Stop()
+        ' Die Shell beendet den Server, sobald der Testprozess nicht mehr läuft.
+        Dim Aufruf As String = Befehl & " " & String.Format(Argumente, Port) & " > /dev/null 2>&1 & s=$!; while kill -0 " & Process.GetCurrentProcess.Id &
+                               " 2>/dev/null && kill -0 $s 2>/dev/null; do sleep 1; done; kill $s"
+        Process.Start(New ProcessStartInfo("bash", "-c """ & Aufruf & """") With {.UseShellExecute = False})
+        For i As Integer = 1 To 100
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
+                    Return Port
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Throw New Exception(Befehl & " antwortet nicht auf Port " & Port)
+    End Function
+
+    ''' <summary>
+    ''' Führt eine Bedienung aus und schließt dabei jedes Meldungsfenster (MessageBox), das sie öffnet;
+    ''' gibt deren Titel zurück.
+    ''' </summary>
+    Public Function MeldungenWegklicken(Bedienung As Action) As List(Of String)
+        Dim Titel As New List(Of String)
+        Dim Uhr As New Timer With {.Interval = 200}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.GetType.Name.Contains("MessageBox")).ToList
+                                     Titel.Add(f.Text)
+                                     f.Close()
+                                 Next
+                             End Sub
+        Uhr.Start()
+        Try
+            Bedienung()
+        Finally
+            Uhr.Stop()
+            Uhr.Dispose()
+        End Try
+        Return Titel
+    End Function
+
 End Module
