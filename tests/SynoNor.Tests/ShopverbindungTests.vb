@@ -84,10 +84,7 @@ Public Class ShopverbindungTests
     <Fact>
     Public Sub MySQL_Verbindung_durch_den_SSH_Tunnel()
         Dim Datenbank As String = ShopEinrichten()
-        Dim Suche As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Suche.Start()
-        Dim Port As Integer = CType(Suche.LocalEndpoint, Net.IPEndPoint).Port
-        Suche.Stop()
+        Dim Port As Integer = FreierPort()
         For Each p In New Dictionary(Of String, String) From {{"SSHHOSTNAME", "127.0.0.1"}, {"SSHPort", "2222"}, {"SSHUSERID", "synonor"}, {"SSHPassword", "synonor"},
                                                                {"SSHListenIP", "127.0.0.1"}, {"SSHHostPort", "3306"}, {"MySQLPort", Port.ToString}}
             FBSetProgrammParameter(p.Key, FBProgramParameterType.STRING, p.Value, "APPPARAMETER", Nothing)

@@ -92,6 +92,31 @@ Public Module Testumgebung
         End Using
     End Function
 
+    ''' <summary>Ein freier TCP-Port auf 127.0.0.1.</summary>
+    Public Function FreierPort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim Port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Return Port
+    End Function
+
+    ''' <summary>Startet einen Wegwerf-Server (z.B. python3 -m http.server) und wartet, bis er auf dem Port antwortet.</summary>
+    Public Function ServerStarten(Befehl As String, Argumente As String, Port As Integer) As Process
+        Dim p As Process = Process.Start(New ProcessStartInfo(Befehl, Argumente) With {.UseShellExecute = False})
+        For i As Integer = 1 To 100
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
+                    Return p
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        p.Kill()
+        Throw New Exception(Befehl & " " & Argumente & " antwortet nicht auf Port " & Port)
+    End Function
+
     Private ReadOnly ShopServer As New Dictionary(Of String, Integer)
     Public Shopordner As String = ""
 
@@ -106,10 +131,10 @@ Public Module Testumgebung
         If Shopordner = "" Then
             Shopordner = Path.Combine(Datenordner, "Shop")
             Directory.CreateDirectory(Shopordner)
-            ShopServer("FTP") = ServerStarten("/usr/bin/python3", "-m pyftpdlib -i 127.0.0.1 -p {0} -w -d " & Shopordner & " -u shop -P shop")
+            ShopServer("FTP") = BisTestendeStarten("/usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p {0} -w -d " & Shopordner & " -u shop -P shop")
         End If
         Dim Programm As String = Path.Combine(Projektordner, "stubs", "ShopStandIn", "bin", "Debug", "net48", "ShopStandIn.exe")
-        ShopServer(Version) = ServerStarten("mono", Programm & " {0} " & Datenbank & " " & Shopordner & " " & Version)
+        ShopServer(Version) = BisTestendeStarten("mono " & Programm & " {0} " & Datenbank & " " & Shopordner & " " & Version)
         If Version = "5.7.19" Then
             For Each p In New Dictionary(Of String, String) From {{"Shopadresse", "http://127.0.0.1:" & ShopServer(Version) & "/"}, {"FTPHOSTNAME", "127.0.0.1"},
                                 {"FTPPORT", ShopServer("FTP").ToString}, {"FTPUSERID", "shop"}, {"FTPSSL", "ohne"}, {"FTPROOTFOLDER", ""}}
@@ -123,26 +148,12 @@ Public Module Testumgebung
         Return ShopServer(Version)
     End Function
 
-    ' Startet einen Server auf einem freien Port ({0} in den Argumenten) und wartet, bis er annimmt.
-    Private Function ServerStarten(Befehl As String, Argumente As String) As Integer
-        Dim Suche As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Suche.Start()
-        Dim Port As Integer = CType(Suche.LocalEndpoint, Net.IPEndPoint).Port
-        Suche.Stop()
-        ' Die Shell beendet den Server, sobald der Testprozess nicht mehr läuft.
-        Dim Aufruf As String = Befehl & " " & String.Format(Argumente, Port) & " > /dev/null 2>&1 & s=$!; while kill -0 " & Process.GetCurrentProcess.Id &
-                               " 2>/dev/null && kill -0 $s 2>/dev/null; do sleep 1; done; kill $s"
-        Process.Start(New ProcessStartInfo("bash", "-c """ & Aufruf & """") With {.UseShellExecute = False})
-        For i As Integer = 1 To 100
-            Try
-                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
-                    Return Port
-                End Using
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
-        Throw New Exception(Befehl & " antwortet nicht auf Port " & Port)
+    ' Startet einen Server auf einem freien Port ({0} im Befehl); die Shell beendet ihn, sobald der Testprozess nicht mehr läuft.
+    Private Function BisTestendeStarten(Befehl As String) As Integer
+        Dim Port As Integer = FreierPort()
+        ServerStarten("bash", "-c """ & String.Format(Befehl, Port) & " > /dev/null 2>&1 & s=$!; while kill -0 " & Process.GetCurrentProcess.Id &
+                      " 2>/dev/null && kill -0 $s 2>/dev/null; do sleep 1; done; kill $s""", Port)
+        Return Port
     End Function
 
     ''' <summary>
