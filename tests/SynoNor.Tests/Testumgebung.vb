@@ -164,55 +164,6 @@ Public Module Testumgebung
         Return Texte
     End Function
 
-End Module
-
-''' <summary>
-''' SMTP-Senke der Tests: aiosmtpd auf einem freien Port von 127.0.0.1, einmal je Testlauf; jede
-''' Mail landet als Datei in &lt;Ordner&gt;/new.
-''' </summary>
-Public Module SMTPSenke
-
-    Public Port As Integer = 0
-    Public Ordner As String = ""
-    Private Senke As Process
-
-    Public Function Starten() As Integer
-        If Senke IsNot Nothing Then Return Port
-        Port = FreierPort()
-        Ordner = Path.Combine(Einrichten(), "Mail")
-        Senke = ServerStarten("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & Port & " -c aiosmtpd.handlers.Mailbox " & Ordner, Port)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Senke.Kill()
-        Return Port
-    End Function
-
-    Public Class Mail
-        Public Absender As String = ""
-        Public Betreff As String = ""
-        Public Text As String = ""
-    End Class
-
-    ''' <summary>Die angekommenen Mails an diesen Empfänger, Betreff und Text dekodiert (UTF-8).</summary>
-    Public Function Mails(Empfaenger As String) As List(Of Mail)
-        Dim Liste As New List(Of Mail)
-        If Not Directory.Exists(Path.Combine(Ordner, "new")) Then Return Liste
-        For Each Datei As String In Directory.GetFiles(Path.Combine(Ordner, "new"))
-            Dim Roh As String = File.ReadAllText(Datei).Replace(vbCrLf, vbLf)
-            Dim Trenner As Integer = Roh.IndexOf(vbLf & vbLf)
-            Dim Kopf As String = Regex.Replace(Roh.Substring(0, Trenner), "\n[ \t]+", " ")
-            Dim Feld = Function(Name As String) Regex.Match(Kopf, "^" & Name & ": *(.*)$", RegexOptions.Multiline).Groups(1).Value.Trim
-            If Feld("X-RcptTo") <> Empfaenger Then Continue For
-            Dim Inhalt As String = Roh.Substring(Trenner + 2)
-            If Feld("Content-Transfer-Encoding").ToLower = "base64" Then Inhalt = Encoding.UTF8.GetString(Convert.FromBase64String(Inhalt))
-            ' Betreff nach RFC 2047: =?utf-8?B?...?= oder =?utf-8?Q?...?=
-            Dim Betreff As String = Regex.Replace(Feld("Subject"), "=\?utf-8\?([BQ])\?(.*?)\?= ?",
-                Function(m) Encoding.UTF8.GetString(If(m.Groups(1).Value.ToUpper = "B", Convert.FromBase64String(m.Groups(2).Value),
-                    Regex.Replace(m.Groups(2).Value.Replace("_", " "), "=([0-9A-F]{2})", Function(h) ChrW(Convert.ToInt32(h.Groups(1).Value, 16))).Select(Function(c) CByte(AscW(c))).ToArray)),
-                RegexOptions.IgnoreCase)
-            Liste.Add(New Mail With {.Absender = Feld("From"), .Betreff = Betreff, .Text = Inhalt})
-        Next
-        Return Liste
-    End Function
-
     Private ReadOnly ShopServer As New Dictionary(Of String, Integer)
     Public Shopordner As String = ""
 
@@ -273,6 +224,55 @@ Public Module SMTPSenke
             Uhr.Dispose()
         End Try
         Return Titel
+    End Function
+
+End Module
+
+''' <summary>
+''' SMTP-Senke der Tests: aiosmtpd auf einem freien Port von 127.0.0.1, einmal je Testlauf; jede
+''' Mail landet als Datei in &lt;Ordner&gt;/new.
+''' </summary>
+Public Module SMTPSenke
+
+    Public Port As Integer = 0
+    Public Ordner As String = ""
+    Private Senke As Process
+
+    Public Function Starten() As Integer
+        If Senke IsNot Nothing Then Return Port
+        Port = FreierPort()
+        Ordner = Path.Combine(Einrichten(), "Mail")
+        Senke = ServerStarten("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & Port & " -c aiosmtpd.handlers.Mailbox " & Ordner, Port)
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Senke.Kill()
+        Return Port
+    End Function
+
+    Public Class Mail
+        Public Absender As String = ""
+        Public Betreff As String = ""
+        Public Text As String = ""
+    End Class
+
+    ''' <summary>Die angekommenen Mails an diesen Empfänger, Betreff und Text dekodiert (UTF-8).</summary>
+    Public Function Mails(Empfaenger As String) As List(Of Mail)
+        Dim Liste As New List(Of Mail)
+        If Not Directory.Exists(Path.Combine(Ordner, "new")) Then Return Liste
+        For Each Datei As String In Directory.GetFiles(Path.Combine(Ordner, "new"))
+            Dim Roh As String = File.ReadAllText(Datei).Replace(vbCrLf, vbLf)
+            Dim Trenner As Integer = Roh.IndexOf(vbLf & vbLf)
+            Dim Kopf As String = Regex.Replace(Roh.Substring(0, Trenner), "\n[ \t]+", " ")
+            Dim Feld = Function(Name As String) Regex.Match(Kopf, "^" & Name & ": *(.*)$", RegexOptions.Multiline).Groups(1).Value.Trim
+            If Feld("X-RcptTo") <> Empfaenger Then Continue For
+            Dim Inhalt As String = Roh.Substring(Trenner + 2)
+            If Feld("Content-Transfer-Encoding").ToLower = "base64" Then Inhalt = Encoding.UTF8.GetString(Convert.FromBase64String(Inhalt))
+            ' Betreff nach RFC 2047: =?utf-8?B?...?= oder =?utf-8?Q?...?=
+            Dim Betreff As String = Regex.Replace(Feld("Subject"), "=\?utf-8\?([BQ])\?(.*?)\?= ?",
+                Function(m) Encoding.UTF8.GetString(If(m.Groups(1).Value.ToUpper = "B", Convert.FromBase64String(m.Groups(2).Value),
+                    Regex.Replace(m.Groups(2).Value.Replace("_", " "), "=([0-9A-F]{2})", Function(h) ChrW(Convert.ToInt32(h.Groups(1).Value, 16))).Select(Function(c) CByte(AscW(c))).ToArray)),
+                RegexOptions.IgnoreCase)
+            Liste.Add(New Mail With {.Absender = Feld("From"), .Betreff = Betreff, .Text = Inhalt})
+        Next
+        Return Liste
     End Function
 
 End Module
