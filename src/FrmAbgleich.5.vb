@@ -167,6 +167,7 @@ Partial Public Class FrmAbgleich
         Dim isLFTABLEBilderWieFeldliste As Boolean = CBool(FBGetProgrammParameter("LokalDateiBILDERWieFeldliste", FBProgramParameterType.BOOLEAN, "LIEFPARAMETER", FB_CON_LieferantTabelle))
         Dim NoMediagalerieUpdate As Boolean = CBool(FBGetProgrammParameter("NOABGLEICHBILDER", FBProgramParameterType.BOOLEAN, "LIEFPARAMETER", FB_CON_LieferantTabelle))
         Dim b_mediagallerieNoUpdate As Boolean = CBool(FBGetProgrammParameter("BILDERNOUPDATE", FBProgramParameterType.BOOLEAN, "LIEFPARAMETER", FB_CON_LieferantTabelle))
+        Wasserzeichen_Initialisieren()
 
         Dim ibildnummer As Integer = 0
         'Lieferantentabelle

@@ -91,6 +91,8 @@ Partial Module mdlSynoNor
             ' The copy always has the same name per extension, so a leftover from an earlier run
             ' is removed first.
             sWatermarkBildDateiname = LocalRootfolder & "\Wasserzeichenbild." & Bildendung
+            ' Image.Save (GDI+) bildet unter Mono keine \-Pfade ab.
+            sWatermarkBildDateiname = sWatermarkBildDateiname.Replace("\", Path.DirectorySeparatorChar)
             If File.Exists(sWatermarkBildDateiname) Then
                 Try
                     File.Delete(sWatermarkBildDateiname)

@@ -35,9 +35,9 @@ Partial Module mdlSynoNor
         LLFeldliste.Add("LINK_TARGET")
 
 
-        ' An empty name, a name outside LLFeldliste or the same name as last time leaves LL.Fields
-        ' as it is. The variables above have still been refreshed by then.
-        If Zielfeldname.Trim = "" OrElse Zielfeldname = LL_Define_Fields_LastField OrElse Not LLFeldliste.Contains(Zielfeldname) Then
+        ' An empty name, a name outside LLFeldliste or the same name as last time (with the fields
+        ' still set) leaves LL.Fields as it is. The variables above have still been refreshed by then.
+        If Zielfeldname.Trim = "" OrElse (Zielfeldname = LL_Define_Fields_LastField AndAlso LL.Fields.Count > 0) OrElse Not LLFeldliste.Contains(Zielfeldname) Then
             Exit Sub
         End If
 
