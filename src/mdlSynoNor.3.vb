@@ -194,9 +194,9 @@ Partial Module mdlSynoNor
                 Fehler = False
 
                 Try
-                    ' On this first attempt only an exception counts as failure. The returned
-                    ' result is checked only on the retry after reconnecting.
+                    ' An exception or an error result leads to the retry after reconnecting.
                     Result = ChilkatFTP_Uploadfile(MU.Dokumentdateiname, FTPVerzeichnis & "/" & Shopware5_RealMediaPath.ToString, True, True)
+                    If Result = Chilkat_Upload_Result.error Or Result = Chilkat_Upload_Result.sourcenotfound Then Throw New Exception("Upload: " & Result.ToString)
                     Protokoll.WriteEntry("Dokument wurde korrekt hochgeladen:" & FTPVerzeichnis & "/" & Shopware5_RealMediaPath.ToString, e_Level.Keine)
 
                 Catch ex As Exception

@@ -321,4 +321,119 @@ Public Class AbgleichTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Download_bricht_ohne_Zielordner_und_ohne_eine_geladene_Datei_ab()
+        Using f As FrmAbgleich = LieferantEinrichten()
+            f.chkSyncDownload.Checked = True
+            f.chkSyncArtikel.Checked = True
+            Lief("LokalOrdnerPreise", Path.Combine(Dateien, "fehlt"))
+            Abgleichen(f)
+            Assert.Equal(BGW_Status.ABBRUCH, BGWDownload_Status)
+            Assert.Contains("Der Zielordner: " & Path.Combine(Dateien, "fehlt") & "\ existiert nicht - bitte prüfen.", Statusliste(f))
+            Lief("LokalOrdnerPreise", Dateien)
+            Lief("WebDownloadPreisliste", "artikel.csv;" & Web & "fehlt.csv" & vbCrLf & "ohne Link")
+            Abgleichen(f)
+            Assert.Equal(BGW_Status.ABBRUCH, BGWDownload_Status)
+            Assert.Contains(Statusliste(f), Function(z) z.StartsWith("Es konnten keine Dateien geladen werden: " & Web & "fehlt.csv: "))
+            Assert.Empty(Directory.GetFiles(Dateien, "*.csv"))
+            Assert.Equal("0", ShopSQL("Select count(*) from s_articles"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Abbruch_haelt_den_Abgleich_an()
+        Using f As FrmAbgleich = LieferantEinrichten()
+            File.Copy(Path.Combine(Webordner, "artikel.csv"), Path.Combine(Dateien, "artikel.csv"))
+            File.Copy(Path.Combine(Webordner, "zubehoer.csv"), Path.Combine(Dateien, "zubehoer.csv"))
+            f.chkSyncArtikel.Checked = True
+            Dim Statistiken As Integer = Directory.GetFiles(Path.Combine(CommonAppDataFolder, "Statistik")).Length
+            Assert.Empty(Abgleichen(f, Abbrechen:=True))
+            Assert.Equal(BGW_Status.ABBRUCH, BGWSyncPreise_Status)
+            Assert.Contains("Abbruch geklickt (1)", Statusliste(f))
+            Assert.Contains("Abbruch beim Preislisteimport", Statusliste(f))
+            Assert.False(ChilkatFTP.IsConnected)
+            Assert.Equal("0", ShopSQL("Select count(*) from s_articles_details"))
+            Assert.Equal(Statistiken, Directory.GetFiles(Path.Combine(CommonAppDataFolder, "Statistik")).Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Startparameter_haken_an_und_die_Befehlszeile_kommt_in_die_Zwischenablage()
+        Programmstartparameter_Einlesen({"/L:" & "X", "/A"})
+        Try
+            Using f As FrmAbgleich = LieferantEinrichten()
+                Dim Programm As String = """" & Application.StartupPath & "\SynoNor.exe"""
+                Assert.False(f.chkSyncDownload.Checked)
+                Assert.True(f.chkSyncArtikel.Checked)
+                Assert.Equal("Programmstartparameter: " & vbCrLf & Programm & " /L:" & K & " /A", f.lblStartparameter.Text)
+                f.chkSyncDownload.Checked = True
+                f.cmdZwischenablage.PerformClick()
+                Assert.Equal("Programmstartparameter: " & vbCrLf & Programm & " /L:" & K & " /D /A", Clipboard.GetText())
+            End Using
+        Finally
+            Programmstartparameter_Einlesen({})
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Abgleich_startet_nur_mit_Auswahl_Pflichtfeldern_und_Unterschiedsfeld_und_dann_nicht_ohne_Lizenz()
+        Using f As FrmAbgleich = LieferantEinrichten()
+            Dim Klick = Function() Meldungen(Sub() f.cmdStartAbgleich.PerformClick())
+            Assert.StartsWith("Es ist nichts angehakt", Assert.Single(Klick()))
+            f.chkSyncArtikel.Checked = True
+            Formel("s_articles", "name", "")
+            Assert.Contains("Nicht alle erforderlichen Pflichfelder haben eine Zuweisung.", Assert.Single(Klick()))
+            Formel("s_articles", "name", "Name")
+            FBExecuteSQLNonQuery("Update Feldzuweisungen set UNTERSCHIED='False'", FB_CON_LieferantTabelle, "")
+            Assert.Contains("Es muss mind. 1 Feld den Haken haben: 'Unterschied'", Assert.Single(Klick()))
+            Formel("s_articles_details", "purchaseprice", "Val(Preis)", True)
+            Assert.StartsWith("Es konnte keine gültige Lizenz für SynoNor gefunden werden.", Assert.Single(Klick()))
+            Assert.True(SynoNorLizenz.Keine_Lizenzdatei_gefunden)
+            Assert.Equal("0", ShopSQL("Select count(*) from s_articles"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Abgleich_bricht_ohne_Uebernahmebedingung_ab_und_laesst_ohne_FTP_Bilder_und_Dokumente_aus_und_Shopware_5_0_0_gilt_als_zu_alt()
+        Using f As FrmAbgleich = LieferantEinrichten()
+            File.Copy(Path.Combine(Webordner, "artikel.csv"), Path.Combine(Dateien, "artikel.csv"))
+            File.Copy(Path.Combine(Webordner, "zubehoer.csv"), Path.Combine(Dateien, "zubehoer.csv"))
+            File.Copy(Path.Combine(Webordner, "a200-2.jpg"), Path.Combine(Dateien, "a200-2.jpg"))
+            f.chkSyncArtikel.Checked = True
+            Lief("ARTIKUEBERNEHMEN", "")
+            Abgleichen(f)
+            Assert.Equal(BGW_Status.ABBRUCH, BGWSyncPreise_Status)
+            Assert.Contains("Keine Bedingung hinterlegt, ob der Artikel übernommen werden soll oder nicht --> Abbruch.", Statusliste(f))
+            Assert.Equal("0", ShopSQL("Select count(*) from s_articles"))
+
+            ' Der FTP-Server ist nach dem Start nicht mehr erreichbar.
+            Lief("ARTIKUEBERNEHMEN", "Typ <> ""H""")
+            Dim FTPPort As String = FBGetProgrammParameter("FTPPORT", FBProgramParameterType.STRING, "APPPARAMETER", Nothing)
+            Try
+                Abgleichen(f, Vorher:=Sub()
+                                          FBSetProgrammParameter("FTPPORT", FBProgramParameterType.STRING, FreierPort().ToString, "APPPARAMETER", Nothing)
+                                          ChilkatFTP.Disconnect()
+                                      End Sub)
+                Assert.StartsWith("Fehler beim Herstellen der FTP Verbindung: Connect Rejected", ChilkatFtp_Verbindung_Aufbauen(True))
+            Finally
+                FBSetProgrammParameter("FTPPORT", FBProgramParameterType.STRING, FTPPort, "APPPARAMETER", Nothing)
+            End Try
+            Assert.Equal(BGW_Status.FERTIG, BGWSyncPreise_Status)
+            Assert.Equal("4", ShopSQL("Select count(*) from s_articles_details"))
+            Assert.Equal("0 0 0", ShopSQL("Select (Select count(*) from s_media), (Select count(*) from s_articles_img), (Select count(*) from s_articles_downloads)").Replace(vbTab, " "))
+            Assert.Empty(Directory.GetFiles(Path.Combine(Shopordner, "media"), "*", SearchOption.AllDirectories))
+        End Using
+
+        ' Shopware 5.0.0 ergibt 5000: der Start lehnt "<= 5000" ab.
+        FBSetProgrammParameter("Shopadresse", FBProgramParameterType.STRING, "http://127.0.0.1:" & ShopStandInStarten("5.0.0") & "/", "APPPARAMETER", Nothing)
+        FBHashProgrammParameter.Clear()
+        Try
+            Assert.Equal("5.0.0", Shopware5_APIGetVersion_HTTP())
+            Assert.Equal(5000, SWVersionInteger)
+        Finally
+            FBSetProgrammParameter("Shopadresse", FBProgramParameterType.STRING, "http://127.0.0.1:" & ShopStandInStarten() & "/", "APPPARAMETER", Nothing)
+            FBHashProgrammParameter.Clear()
+        End Try
+    End Sub
+
 End Class
