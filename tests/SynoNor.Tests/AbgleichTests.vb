@@ -14,10 +14,19 @@ Public Class AbgleichTests
     Private ReadOnly Web As String
     Private ReadOnly Webserver As Process
     Private K As String
+    ' Der Shopordner gehört allen Tests: was diese Tests für den Thumbnail-Controller ändern, stellt Dispose wieder her.
+    Private ReadOnly Controllerdateien As New Dictionary(Of String, Byte())
 
     Public Sub New()
-        ShopStandInStarten()
+        ' Die Shop- und FTP-Einstellungen, wie sie nach den Seiten der Shopverbindung stehen (andere Tests ändern sie).
+        FBSetProgrammParameter("Shopadresse", FBProgramParameterType.STRING, "http://127.0.0.1:" & ShopStandInStarten() & "/", "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("FTPPASSWORD", FBProgramParameterType.PASSWORD, "shop", "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("FTPROOTFOLDER", FBProgramParameterType.STRING, "", "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("USEDIGESTAUTH", FBProgramParameterType.BOOLEAN, False, "APPPARAMETER", Nothing)
+        FBSetProgrammParameter("APIPassword", FBProgramParameterType.PASSWORD, ShopSQL("Select apiKey from s_core_auth where username='AllerexAPI'"), "APPPARAMETER", Nothing)
+        FBHashProgrammParameter.Clear()
         If LL19.LL Is Nothing Then LL19.LL_Initialisieren()
+        Programmstartparameter_Einlesen({})
         Dim Ordner As String = Path.Combine(Einrichten(), "Abgleich-" & Guid.NewGuid.ToString("N").Substring(0, 8))
         Dateien = Path.Combine(Ordner, "Dateien")
         Webordner = Path.Combine(Ordner, "Web")
@@ -27,13 +36,16 @@ Public Class AbgleichTests
         Web = "http://127.0.0.1:" & Port & "/"
         Webserver = ServerStarten("/usr/bin/python3", "-m http.server " & Port & " --bind 127.0.0.1 --directory " & Webordner, Port)
         ' Wie nach dem MySQL-Test (Job 9) und dem Hochladen der PHP-Dateien (Job 13).
-        Assert.True(Mysql_CheckTableState())
+        Assert.True(Mysql_CheckTableState(), "MySQL " & Meldung)
         MySQLCreateTableField("s_articles_relationships", "sl_zordernumber", MySQLFeldtypen.VARCHAR, True, False, 50, True, True)
         MySQLCreateTableField("s_articles", "slf_hauptartnr", MySQLFeldtypen.VARCHAR, True, True, 50, False, True)
-        File.Copy(Path.Combine(Projektordner, "src", "PHPSkripte", "CSGenerateThumnailsFromMediaID.php"),
-                  Path.Combine(Shopordner, "engine/Shopware/Controllers/Frontend/CSGenerateThumnailsFromMediaID.php"), True)
+        For Each d In {"Controllers/Frontend/CSGenerateThumnailsFromMediaID.php", "Components/DependencyInjection/Controllers/frontend.xml",
+                       "Components/DependencyInjection/Controllers/frontend_org_slswflex.xml"}.Select(Function(x) Path.Combine(Shopordner, "engine/Shopware", x))
+            Controllerdateien(d) = If(File.Exists(d), File.ReadAllBytes(d), Nothing)
+        Next
+        File.Copy(Path.Combine(Projektordner, "src", "PHPSkripte", "CSGenerateThumnailsFromMediaID.php"), Controllerdateien.Keys(0), True)
         SWVersionInteger = 5719
-        Assert.True(SW_FrontEndCheck())
+        Assert.True(SW_FrontEndCheck(), "Frontend " & Meldung)
         ' Ein leerer Shop.
         ShopSQL(String.Join(";", {"s_articles", "s_articles_details", "s_articles_attributes", "s_articles_prices", "s_articles_img", "s_media",
             "s_articles_downloads", "s_articles_categories", "s_articles_categories_ro", "s_articles_relationships", "s_articles_supplier",
@@ -49,6 +61,9 @@ Public Class AbgleichTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Webserver.Kill()
+        For Each d In Controllerdateien
+            If d.Value Is Nothing Then File.Delete(d.Key) Else File.WriteAllBytes(d.Key, d.Value)
+        Next
     End Sub
 
     Private Sub Lief(Name As String, Wert As Object)
