@@ -522,7 +522,7 @@ Abbruch:
                 sql &= "INVISIBLE=0,"
                 sql &= "PFLICHT='False',"
                 sql &= "UNTERSCHIED='False' "
-                sql &= " where Feldname STARTING WITH 'swprice';"
+                sql &= " where Feldname STARTING WITH 'swprice' and Kundengruppe='" & Kundengruppe.ToString & "';"
                 FBExecuteSQLNonQuery(sql, FB_CON_LieferantTabelle, "")
 
                 sql = "Select Feldname,Feldzuweisung from Feldzuweisungen where ZielTABELLE='s_articles_prices' and Kundengruppe='" & Kundengruppe.ToString & "';"

@@ -260,13 +260,15 @@ Module mdlAllgemein
         End Try
     End Function
 
+    ''' <summary>Schrift als Text wie der FontConverter unter deutschem Windows: "Arial; 9,75pt; style=Bold".</summary>
     Public Function Font2String(Schrift As Font) As String
-        Return ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertToString(Schrift)
+        Return ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertToString(Nothing, Globalization.CultureInfo.GetCultureInfo("de-DE"), Schrift)
     End Function
 
+    ''' <summary>Gegenstück zu Font2String; ein unlesbarer Text gibt Arial 9,75pt.</summary>
     Public Function String2Font(Text As String) As Font
         Try
-            Return CType(ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertFromString(Text), Font)
+            Return CType(ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertFromString(Nothing, Globalization.CultureInfo.GetCultureInfo("de-DE"), Text), Font)
         Catch ex As Exception
             Return New Font("Arial", 9.75)
         End Try
