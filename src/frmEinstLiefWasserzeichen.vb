@@ -95,6 +95,8 @@ Public Class FrmEinstLiefWasserzeichen
         If ComboWatermark_Text_Transparency.Text = "" Then ComboWatermark_Text_Transparency.Text = "75%"
         Try
             txtWatermark_Text.Font = String2Font(txtWatermark_Text_Font.Text)
+            ' The stored colour, as the sync reads it in Wasserzeichen_Initialisieren
+            txtWatermark_Text.ForeColor = Color.FromArgb(CInt(txtWatermark_Text_Fontcolor.Text))
         Catch ex As Exception
         End Try
 
