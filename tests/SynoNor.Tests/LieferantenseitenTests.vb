@@ -142,7 +142,13 @@ Public Class LieferantenseitenTests
         Dim Baum As String = CStr(LL19.LL.EvaluateExpression(Formel, True))
         SWVersionInteger = 5600
         Dim ID As Integer = Kat_Anlegen_Aufloesen(Baum, CChar(Trenner))
-        Assert.Equal("Bälle|Spielzeug|Deutsch", ShopSQL("select concat(c.description,'|',p.description,'|',g.description) from s_categories c join s_categories p on p.id=c.parent join s_categories g on g.id=p.parent where c.id=" & ID, Shop))
+        Try
+            Assert.Equal("Bälle|Spielzeug|Deutsch", ShopSQL("select concat(c.description,'|',p.description,'|',g.description) from s_categories c join s_categories p on p.id=c.parent join s_categories g on g.id=p.parent where c.id=" & ID, Shop))
+        Finally
+            ' die Shop-Datenbank der Tests bleibt für die anderen Tests wie angelegt
+            ShopSQL("delete from s_categories where description in ('Bälle','Spielzeug');", Shop)
+            HashKatKomplettTree.Clear()
+        End Try
     End Sub
 
     <Fact>
