@@ -309,9 +309,7 @@ Partial Public Class FrmEinstLiefBilder
         FilePath = lblVorschau.Text
 
         'Wenn kein Bild da ist, dann wird ein anderes Bild angezeigt 
-        ' Only jpg, png and gif are taken by the sync and the upload, so any other type gets the
-        ' no-image logo too.
-        If Not File.Exists(FilePath) OrElse Not {".jpg", ".png", ".gif"}.Contains(Path.GetExtension(FilePath).ToLower) Then
+        If Not File.Exists(FilePath) Then
 
             PBoxVorschau.Image = My.Resources.KeinBildLogo
         Else

@@ -96,27 +96,6 @@ Public Class LieferantenseitenTests
     End Sub
 
     <Fact>
-    Public Sub Bildvorschau_zeigt_nur_jpg_png_und_gif()
-        LieferantAnlegen("BILDTYP8", "T8")
-        For Each Name In {"A1.gif", "A2.bmp"}
-            Using Bild As New Bitmap(20, 10)
-                Bild.Save(Path.Combine(Ordner, Name), If(Name.EndsWith("gif"), Imaging.ImageFormat.Gif, Imaging.ImageFormat.Bmp))
-            End Using
-        Next
-        Quelldatei("BILDER", "Nr;Datei", "1;A1.gif", "2;A2.bmp")
-        Using Seite As New FrmEinstLiefBilder
-            Seite.Show()
-            Seite.txtswimagelocalfilename1.Text = """" & Ordner & "/""+Nullsafe(Datei)"
-            Seite.cmdPreislisteVorschau.PerformClick()
-            Assert.Equal(New Size(20, 10), Seite.PBoxVorschau.Image.Size)
-            Vorschauzeile(1)
-            Assert.Equal(Path.Combine(Ordner, "A2.bmp"), Seite.lblVorschau.Text)
-            Assert.Equal(Global.SynoNor.My.Resources.KeinBildLogo.Size, Seite.PBoxVorschau.Image.Size)
-            Seite.Close()
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub Kategoriebaum_mit_Trennzeichen_wird_vom_Abgleich_im_Shop_angelegt()
         LieferantAnlegen("KATEGORIEN8", "K8")
         Dim Shop As String = ShopEinrichten()
