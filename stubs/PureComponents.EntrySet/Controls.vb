@@ -32,6 +32,18 @@ Namespace PureComponents.EntrySet.Controls
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Private Sub EndInit() Implements ISupportInitialize.EndInit
+            mAnker.Merken()
+        End Sub
+
+        ' See Ankerabstand.
+        Private ReadOnly mAnker As New Ankerabstand(Me)
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            mAnker.Skalieren(factor)
+        End Sub
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            If value AndAlso Not Visible Then mAnker.Anlegen()
+            MyBase.SetVisibleCore(value)
         End Sub
     End Class
 
@@ -63,6 +75,18 @@ Namespace PureComponents.EntrySet.Controls
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Private Sub EndInit() Implements ISupportInitialize.EndInit
+            mAnker.Merken()
+        End Sub
+
+        ' See Ankerabstand.
+        Private ReadOnly mAnker As New Ankerabstand(Me)
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            mAnker.Skalieren(factor)
+        End Sub
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            If value AndAlso Not Visible Then mAnker.Anlegen()
+            MyBase.SetVisibleCore(value)
         End Sub
     End Class
 
@@ -135,6 +159,18 @@ Namespace PureComponents.EntrySet.Controls
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Private Sub EndInit() Implements ISupportInitialize.EndInit
+            mAnker.Merken()
+        End Sub
+
+        ' See Ankerabstand.
+        Private ReadOnly mAnker As New Ankerabstand(Me)
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            mAnker.Skalieren(factor)
+        End Sub
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            If value AndAlso Not Visible Then mAnker.Anlegen()
+            MyBase.SetVisibleCore(value)
         End Sub
     End Class
 

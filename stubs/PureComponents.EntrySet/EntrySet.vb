@@ -45,6 +45,65 @@ Namespace PureComponents.EntrySet
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Mono lays out only visible controls and later measures the anchor distances of a hidden
+    ''' one from its old place, so a control that is hidden while its form grows (the preview
+    ''' value and the relations button of the settings pages) would show at its old place. So a
+    ''' control keeps its designer distances to the right and bottom edge (from EndInit, scaled
+    ''' with the form) and is put there again each time it is shown, shifted as far as the visible
+    ''' controls anchored to the same edge have been shifted from their designer distances.
+    ''' </summary>
+    Friend Class Ankerabstand
+        Private Shared ReadOnly Alle As New System.Runtime.CompilerServices.ConditionalWeakTable(Of Control, Ankerabstand)
+        Private ReadOnly ctl As Control
+        Private rechts As Single = -1
+        Private unten As Single = -1
+
+        Friend Sub New(c As Control)
+            ctl = c
+            Alle.Add(c, Me)
+        End Sub
+
+        Friend Sub Merken()
+            If ctl.Parent Is Nothing Then Return
+            rechts = ctl.Parent.ClientSize.Width - ctl.Right
+            unten = ctl.Parent.ClientSize.Height - ctl.Bottom
+        End Sub
+
+        Friend Sub Skalieren(f As SizeF)
+            rechts *= f.Width
+            unten *= f.Height
+        End Sub
+
+        Friend Sub Anlegen()
+            If ctl.Parent Is Nothing OrElse unten < 0 OrElse rechts < 0 Then Return
+            Dim c As Size = ctl.Parent.ClientSize
+            Dim a As AnchorStyles = ctl.Anchor
+            Dim r As Single = rechts, u As Single = unten
+            Dim rGefunden, uGefunden As Boolean
+            For Each s As Control In ctl.Parent.Controls
+                Dim n As Ankerabstand = Nothing
+                If s Is ctl OrElse Not s.Visible OrElse Not Alle.TryGetValue(s, n) OrElse n.unten < 0 Then Continue For
+                If Not rGefunden AndAlso (s.Anchor And (AnchorStyles.Left Or AnchorStyles.Right)) = AnchorStyles.Right Then
+                    r += (c.Width - s.Right) - n.rechts
+                    rGefunden = True
+                End If
+                If Not uGefunden AndAlso (s.Anchor And (AnchorStyles.Top Or AnchorStyles.Bottom)) = AnchorStyles.Bottom Then
+                    u += (c.Height - s.Bottom) - n.unten
+                    uGefunden = True
+                End If
+            Next
+            Dim b As Rectangle = ctl.Bounds
+            If (a And AnchorStyles.Right) <> 0 Then
+                If (a And AnchorStyles.Left) <> 0 Then b.Width = c.Width - CInt(r) - b.X Else b.X = c.Width - CInt(r) - b.Width
+            End If
+            If (a And AnchorStyles.Bottom) <> 0 Then
+                If (a And AnchorStyles.Top) <> 0 Then b.Height = c.Height - CInt(u) - b.Y Else b.Y = c.Height - CInt(u) - b.Height
+            End If
+            If b.Width > 0 AndAlso b.Height > 0 AndAlso b <> ctl.Bounds Then ctl.Bounds = b
+        End Sub
+    End Class
+
     Friend Module StyleHelper
 
         ''' <summary>
