@@ -92,4 +92,25 @@ Public Module Testumgebung
         End Using
     End Function
 
+    ''' <summary>
+    ''' Beantwortet das nächste sichtbare Fenster der Klasse Formtyp ("MessageBoxForm": so zeigt Mono
+    ''' eine MessageBox) mit einem Klick auf den Knopf mit dem Text Knopf; Vorher sieht das Fenster
+    ''' davor. Vor dem Aufruf stellen, der das modale Fenster öffnet.
+    ''' </summary>
+    Public Sub DialogBeantworten(Formtyp As String, Knopf As String, Optional Vorher As Action(Of Form) = Nothing)
+        Dim Uhr As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If f.GetType.Name <> Formtyp OrElse Not f.Visible Then Continue For
+                                     Dim b As Button = AllControls(f).OfType(Of Button).FirstOrDefault(Function(x) x.Text = Knopf)
+                                     If b Is Nothing Then Continue For
+                                     Uhr.Dispose()
+                                     If Vorher IsNot Nothing Then Vorher(f)
+                                     b.PerformClick()
+                                     Return
+                                 Next
+                             End Sub
+        Uhr.Start()
+    End Sub
+
 End Module
