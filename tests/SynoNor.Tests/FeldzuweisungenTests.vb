@@ -115,11 +115,8 @@ Public Class FeldzuweisungenTests
         Dim ID As Integer = LieferantAnlegen("FELDDL", "FD")
         Dim Ordner As String = Path.Combine(Einrichten(), "Preislisten")
         Directory.CreateDirectory(Ordner)
-        Dim Port As Integer
-        Dim Probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Probe.Start()
-        Port = CType(Probe.LocalEndpoint, Net.IPEndPoint).Port
-        Probe.Stop()
+        Dim Port As Integer = FreierPort()
+        Dim Texte As List(Of String)
         Using Server As New Net.HttpListener
             Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
             Server.Start()
@@ -127,10 +124,9 @@ Public Class FeldzuweisungenTests
             Dim Seite = CType(SeiteOeffnen(ID, "FD", "FrmEinstLiefDownload"), FrmEinstLiefDownload)
             Seite.txtWebDownloadPreisliste.Text = "artikel.csv;http://127.0.0.1:" & Port & "/liste.csv" & vbCrLf & "fehlt.csv;http://127.0.0.1:" & Port & "/fehlt.csv"
             Seite.txtLokalordnerPreise.Text = Ordner
-            DialogBeantworten("MessageBoxForm", "OK")
-            Seite.cmdPreislisteDownload.PerformClick()
+            Texte = Dialoge(Sub() Seite.cmdPreislisteDownload.PerformClick())
         End Using
-        Assert.StartsWith("!! Es konnten nicht alle Dateien geladen werden", Meldung)
+        Assert.Equal({"!! Es konnten nicht alle Dateien geladen werden. Weitere Informationen im Protokoll."}, Texte)
         Assert.Equal("Artikelnummer;Preis", File.ReadAllText(Path.Combine(Ordner, "artikel.csv")))
         Assert.False(File.Exists(Path.Combine(Ordner, "fehlt.csv")))
         Assert.Equal(Ordner & "\", FBGetProgrammParameter("LOKALORDNERPREISE", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle))
@@ -222,13 +218,9 @@ Public Class FeldzuweisungenTests
         Assert.Equal("Darstellung:Auswahl", Zeile("Select UsedIdentifiers from Feldzuweisungen where Feldname='SLF_VARDARSTELLUNG'"))
 
         ' F2 bearbeitet die Formel groß, F3 zeigt ihren Wert
-        DialogBeantworten("FrmFeldlupe", "OK", Sub(f) CType(f, FrmFeldlupe).txtFeld.Text = "Nullsafe(Artikelnummer)")
-        Pure_FeldKeyDown(Seite.txtFeldzuweisung, New KeyEventArgs(Keys.F2))
+        Dialoge(Sub() Pure_FeldKeyDown(Seite.txtFeldzuweisung, New KeyEventArgs(Keys.F2)), "Nullsafe(Artikelnummer)")
         Assert.Equal("Nullsafe(Artikelnummer)", Seite.txtFeldzuweisung.Text)
-        Dim Gezeigt As String = ""
-        DialogBeantworten("FrmFeldlupe", "Abbrechen", Sub(f) Gezeigt = CType(f, FrmFeldlupe).txtFeld.Text)
-        Pure_FeldKeyDown(Seite.txtFeldzuweisung, New KeyEventArgs(Keys.F3))
-        Assert.Equal("A-101", Gezeigt)
+        Assert.Equal({"A-101"}, Dialoge(Sub() Pure_FeldKeyDown(Seite.txtFeldzuweisung, New KeyEventArgs(Keys.F3)), DialogResult.Cancel))
 
         ' die Vorschau öffnet sich wieder an ihrem Platz
         Vorschaufenster.Left = 123
@@ -265,11 +257,10 @@ Public Class FeldzuweisungenTests
         Vorschau(Seite, "Nullsafe(Gibtsnicht)")
         FeldWaehlen(Seite, "active", "s_articles")
         Vorschau(Seite, "1")
-        DialogBeantworten("MessageBoxForm", "OK")
-        Seite.cmdCheckAllForErrors.PerformClick()
-        Assert.StartsWith("Folgende Felder enthalten Fehler:" & vbNewLine & "ordernumber" & vbNewLine & "SLF_VARVARIANTE1" & vbNewLine, Meldung)
-        Assert.Contains("Bei keinem Feld ist der Haken gesetzt", Meldung)
-        Assert.Contains("Beide 'active' Felder müssen eine Zuweisung haben", Meldung)
+        Dim Text As String = Dialoge(Sub() Seite.cmdCheckAllForErrors.PerformClick()).Single
+        Assert.StartsWith("Folgende Felder enthalten Fehler:" & vbNewLine & "ordernumber" & vbNewLine & "SLF_VARVARIANTE1" & vbNewLine, Text)
+        Assert.Contains("Bei keinem Feld ist der Haken gesetzt", Text)
+        Assert.Contains("Beide 'active' Felder müssen eine Zuweisung haben", Text)
         ' die Prüfung speichert nichts
         Assert.Equal("", Zeile("Select Feldzuweisung from Feldzuweisungen where Feldname='ordernumber'"))
         Schliessen()
@@ -283,8 +274,7 @@ Public Class FeldzuweisungenTests
             Dim ID As Integer = LieferantAnlegen("FELDLISTE", "FL")
             Dim Seite = CType(SeiteOeffnen(ID, "FL", "FrmEinstLiefFelder"), FrmEinstLiefFelder)
             For i As Integer = 1 To 2
-                DialogBeantworten("MessageBoxForm", "Yes")
-                Seite.cmdFeldlisteAktualisieren.PerformClick()
+                Dialoge(Sub() Seite.cmdFeldlisteAktualisieren.PerformClick(), DialogResult.Yes)
             Next
             Assert.Equal("1 STRING 30 0", Zeile("Select count(*) || ' ' || max(Feldtyp) || ' ' || max(Feldlaenge) || ' ' || max(Invisible) from Feldzuweisungen where Feldname='sltest7' and Zieltabelle='s_articles_attributes'"))
             Assert.Equal("1 TRUE", Zeile("Select Invisible || ' ' || upper(Inaktiv) from Feldzuweisungen where Feldname='id' and Zieltabelle='s_articles'"))
@@ -296,8 +286,7 @@ Public Class FeldzuweisungenTests
             Assert.Equal(ShopSQL("Select count(*) from s_core_tax"), SynoNor.My.MyProject.Forms.FrmRelationen.DGVRelationen.Rows.Count.ToString)
 
             ShopSQL("ALTER TABLE s_articles_attributes DROP COLUMN sltest7")
-            DialogBeantworten("MessageBoxForm", "Yes")
-            Seite.cmdFeldlisteAktualisieren.PerformClick()
+            Dialoge(Sub() Seite.cmdFeldlisteAktualisieren.PerformClick(), DialogResult.Yes)
             Assert.Equal("1", Zeile("Select Invisible from Feldzuweisungen where Feldname='sltest7'"))
             Assert.Equal("0", Zeile("Select Invisible from Feldzuweisungen where Feldname='SLF_HERSTELLERNAME'"))
             Schliessen()
@@ -312,8 +301,7 @@ Public Class FeldzuweisungenTests
         FBExecuteSQLNonQuery("Update Feldzuweisungen set Feldzuweisung='Nullsafe(Nr)' where Feldname='ordernumber'", FB_CON_LieferantTabelle)
         FBExecuteSQLNonQuery("Update Feldzuweisungen set Feldzuweisung='  ' where Feldname='name'", FB_CON_LieferantTabelle)
         Dim Seite = CType(SeiteOeffnen(ID, "FI", "FrmEinstLiefFelder"), FrmEinstLiefFelder)
-        DialogBeantworten("MessageBoxForm", "Yes")
-        Seite.cmdinaktivsetzen.PerformClick()
+        Dialoge(Sub() Seite.cmdinaktivsetzen.PerformClick(), DialogResult.Yes)
         Assert.Equal("False", Zeile("Select Inaktiv from Feldzuweisungen where Feldname='ordernumber'"))
         Assert.Equal("True", Zeile("Select Inaktiv from Feldzuweisungen where Feldname='name'"))
         Assert.Equal("0", Zeile("Select count(*) from Feldzuweisungen where Inaktiv<>'True' and Feldname<>'ordernumber' and Zieltabelle in ('s_articles','s_articles_details','s_articles_attributes')"))
