@@ -130,7 +130,7 @@ Public Module Testumgebung
     ''' Führt Aktion aus und beantwortet jedes modale Fenster, das sie öffnet (MessageBox, InputBox),
     ''' der Reihe nach mit den Antworten (ein Text wird eingegeben und mit OK bestätigt; ohne Antwort
     ''' OK); danach werden noch Wartezeit ms lang Meldungen (z.B. von Timern) abgewartet.
-    ''' Rückgabe: die Texte der Fenster.
+    ''' Rückgabe: die Texte der Fenster (Meldung, sonst Beschriftungen, ohne solche die Textfelder).
     ''' </summary>
     Public Function DialogeMitWartezeit(Aktion As Action, Wartezeit As Integer, ParamArray Antworten() As Object) As List(Of String)
         Dim Texte As New List(Of String)
@@ -141,7 +141,9 @@ Public Module Testumgebung
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If Not f.Modal OrElse Not f.Visible OrElse Not Erledigt.Add(f) Then Continue For
                                    Dim MeldungsText = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   Texte.Add(If(MeldungsText IsNot Nothing, CStr(MeldungsText.GetValue(f)), String.Join(" ", f.Controls.OfType(Of Label).Select(Function(l) l.Text))))
+                                   Dim Inhalt As List(Of String) = f.Controls.OfType(Of Label).Select(Function(l) l.Text).ToList
+                                   If Inhalt.Count = 0 Then Inhalt = f.Controls.OfType(Of TextBox).Select(Function(x) x.Text).ToList
+                                   Texte.Add(If(MeldungsText IsNot Nothing, CStr(MeldungsText.GetValue(f)), String.Join(" ", Inhalt)))
                                    Dim a As Object = If(Rest.Count > 0, Rest.Dequeue, DialogResult.OK)
                                    If TypeOf a Is String Then
                                        f.Controls.OfType(Of TextBox).First.Text = CStr(a)
