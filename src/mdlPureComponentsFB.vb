@@ -24,9 +24,11 @@ Module mdlPureComponentsFB
                     ' Never stored: the choice from the designer stays.
                     If BooleanNotDBnull(Wert, False) Then CType(c, RadioButton).Checked = True
                 ElseIf TypeOf c Is NumericUpDown Then
+                    ' A number outside the field's range (0 = never stored) leaves the designer's
+                    ' value, e.g. 100 for ShopcacheLeerenAlleX, which the sync also takes for 0.
                     Dim Nud As NumericUpDown = CType(c, NumericUpDown)
                     Dim Zahl As Decimal = CDec(Wert)
-                    Nud.Value = Math.Min(Nud.Maximum, Math.Max(Nud.Minimum, Zahl))
+                    If Zahl >= Nud.Minimum AndAlso Zahl <= Nud.Maximum Then Nud.Value = Zahl
                 Else
                     c.Text = StringNOTDBNull(Wert, "")
                 End If
@@ -182,25 +184,23 @@ Module mdlPureComponentsFB
     End Sub
 
     ''' <summary>
-    ''' Scrolls the grid by the wheel: 3 rows per notch (wheel up = towards the top). Returns the
-    ''' index (into grid.Rows) of the first row now displayed, -1 if the grid has no rows.
+    ''' Mouse wheel on a grid, as the forms handle it for their own grids: the current row moves
+    ''' one row up (wheel up) or down in the order shown and is scrolled into view. Returns its
+    ''' index into grid.Rows; -1 if the grid has no rows or the current row is the first/last one.
     ''' </summary>
     Public Function PureLightGridMouseScroll(e As MouseEventArgs, grid As PureComponents.EntrySet.Lists.LightGrid) As Integer
         Dim dgv As DataGridView = Tabellenansicht(grid)
         Dim Anzahl As Integer = grid.DrawedRows.Count
-        If dgv Is Nothing OrElse Anzahl = 0 Then Return -1
+        If dgv Is Nothing OrElse Anzahl = 0 OrElse e.Delta = 0 Then Return -1
 
-        Dim Zeilen As Integer = -e.Delta * 3 \ 120
-        If Zeilen = 0 AndAlso e.Delta <> 0 Then Zeilen = -Math.Sign(e.Delta)
-        Dim Erste As Integer = Math.Max(0, dgv.FirstDisplayedScrollingRowIndex)
-        Dim Neu As Integer = Math.Max(0, Math.Min(Anzahl - 1, Erste + Zeilen))
-        Try
-            dgv.FirstDisplayedScrollingRowIndex = Neu
-        Catch ex As InvalidOperationException
-            ' nothing to scroll (grid too small or not shown)
-        End Try
-        Erste = Math.Max(0, Math.Min(Anzahl - 1, dgv.FirstDisplayedScrollingRowIndex))
-        Return grid.DrawedRows(Erste).Index
+        ' Without a current row the move starts from the first row shown.
+        Dim Position As Integer = If(dgv.CurrentCell Is Nothing, 0, dgv.CurrentCell.RowIndex)
+        Dim Neu As Integer = Position + If(e.Delta < 0, 1, -1)
+        If Neu < 0 OrElse Neu >= Anzahl Then Return -1
+        Dim Zeile As Integer = grid.DrawedRows(Neu).Index
+        grid.ScrollToRow(Zeile)
+        grid.CurrentRow = grid.Rows(Zeile)
+        Return Zeile
     End Function
 
 End Module

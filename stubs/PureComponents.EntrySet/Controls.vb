@@ -29,6 +29,10 @@ Namespace PureComponents.EntrySet.Controls
             End If
         End Sub
 
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If Not ZeroSizeReport(Me, m) Then MyBase.WndProc(m)
+        End Sub
+
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Private Sub EndInit() Implements ISupportInitialize.EndInit
@@ -43,6 +47,10 @@ Namespace PureComponents.EntrySet.Controls
 
         Public Sub New()
             Style = New ButtonStyle()
+            ' Mono's button leaves out a text line that does not fit completely, so buttons lower
+            ' than about 22 pixels showed no text; the line is drawn cut instead, as on Windows.
+            Dim f As Reflection.FieldInfo = GetType(ButtonBase).GetField("text_format_flags", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If f IsNot Nothing Then f.SetValue(Me, CType(f.GetValue(Me), TextFormatFlags) And Not TextFormatFlags.TextBoxControl)
         End Sub
 
         Public Property Description As String
@@ -99,6 +107,10 @@ Namespace PureComponents.EntrySet.Controls
 
         Private Sub OnStyle(sender As Object, e As PropertyChangedEventArgs)
             ApplyLook(Me, e.PropertyName, mStyle.BackColor, Color.Empty, mStyle.Font)
+        End Sub
+
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            If Not ZeroSizeReport(Me, m) Then MyBase.WndProc(m)
         End Sub
 
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit

@@ -76,6 +76,16 @@ Namespace PureComponents.EntrySet
             If name = "Font" OrElse (name = "" AndAlso fnt IsNot Nothing) Then ctl.Font = fnt
         End Sub
 
+        ''' <summary>
+        ''' True for the window system's report of a new window position while the control is sized 0
+        ''' (the forms hide fields that way). Under Mono an X window keeps its last size then, and the
+        ''' report would give that size back to the control; the control drops it.
+        ''' </summary>
+        Friend Function ZeroSizeReport(ctl As Control, ByRef m As Message) As Boolean
+            Const WM_WINDOWPOSCHANGED As Integer = &H47
+            Return m.Msg = WM_WINDOWPOSCHANGED AndAlso (ctl.Width = 0 OrElse ctl.Height = 0)
+        End Function
+
         ''' <summary>WinForms border for a style border; Nothing when none is set.</summary>
         Friend Function WinBorder(b As BorderStyle) As System.Windows.Forms.BorderStyle
             Select Case b
