@@ -48,7 +48,7 @@ Partial Public Class FrmEinstLiefFelder
                 ' The detail fields are taken from the first drawn row. Any exception leaves them
                 ' as they were, and the lock check below still runs.
                 DGVFelder.Rows.Item(DGVFelder.DrawedRows.Item(0).Index).Selected = True
-                DGVFelder.CurrentRow = DGVFelder.Rows(0)
+                DGVFelder.CurrentRow = DGVFelder.Rows(DGVFelder.DrawedRows.Item(0).Index)
                 lblID.Text = StringNOTDBNull(DGVFelder.Rows.Item(DGVFelder.DrawedRows.Item(0).Index).Cells.Item(HashSpaltenindex.Item("ID")).Text, "")
                 lblFeldname.Text = StringNOTDBNull(DGVFelder.Rows.Item(DGVFelder.DrawedRows.Item(0).Index).Cells.Item(HashSpaltenindex.Item("FELDNAME")).Text, "")
                 lblFeldtyp.Text = StringNOTDBNull(DGVFelder.Rows.Item(DGVFelder.DrawedRows.Item(0).Index).Cells.Item(HashSpaltenindex.Item("FELDTYP")).Text, "")

@@ -171,7 +171,9 @@ Public Class OberflaecheTests
         Assert.Contains("Text:ID@@@Width:", Layout)
         Dim Neu = Zeigen(Of FrmEinstLiefFelder)()
         Assert.Equal(Layout, LightGrid_SaveColumnLayoutOrder(Neu.DGVFelder))
-        Assert.Equal(Anzeige(0)("ID").ToString, Neu.DGVFelder.Rows(Neu.DGVFelder.DrawedRows(0).Index).Cells(Sp("ID")).Text)
+        ' Die erste angezeigte Zeile ist die aktuelle und die, deren Werte die Seite zeigt.
+        Assert.Equal(Anzeige(0)("ID").ToString, Neu.DGVFelder.Rows(Neu.DGVFelder.CurrentRow.Index).Cells(Sp("ID")).Text)
+        Assert.Equal(Anzeige(0)("ID").ToString, Neu.lblID.Text)
         Neu.Close()
     End Sub
 
