@@ -552,6 +552,16 @@ Namespace PureComponents.EntrySet.Lists
             OnMouseWheel(Shift(e))
         End Sub
 
+        ''' <summary>
+        ''' The wheel reaches the LightGrid only through the hosted grid, which forwards it once. The
+        ''' window system also passes the same turn on to the parent window (Mono even before the
+        ''' hosted grid sees it); that copy is dropped, or MouseWheel came twice per turn.
+        ''' </summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            Const WM_MOUSEWHEEL As Integer = &H20A
+            If m.Msg <> WM_MOUSEWHEEL Then MyBase.WndProc(m)
+        End Sub
+
         Private Function Shift(e As MouseEventArgs) As MouseEventArgs
             Return New MouseEventArgs(e.Button, e.Clicks, e.X + mGrid.Left, e.Y + mGrid.Top, e.Delta)
         End Function

@@ -152,14 +152,16 @@ Public Class OberflaecheTests
             Assert.Same(Anzeige(k), Tabelle.Rows(Raster.DrawedRows(k).Index))
         Next
 
-        ' Klick auf die zweite angezeigte Zeile, Pfeil nach unten, Mausrad nach oben: die Seite zeigt jeweils diese Zeile.
+        ' Klick auf die zweite angezeigte Zeile, Pfeil nach unten, eine Raste Mausrad nach oben: die Seite zeigt jeweils diese Zeile.
         Klicken(Raster, 1, 0)
         Assert.Equal(Anzeige(1)("FELDNAME").ToString, Seite.lblFeldname.Text)
         Assert.Equal(Anzeige(1)("ID").ToString, Seite.lblID.Text)
         Eingabe(Raster, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Down))
         Assert.Equal(Anzeige(2)("FELDNAME").ToString, Seite.lblFeldname.Text)
         Assert.StartsWith(Anzeige(2)("FELDNAME").ToString & " : ", Raster.StatusRowText)
-        Eingabe(Raster, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 120))
+        Dim dgv As DataGridView = Raster.Controls.OfType(Of DataGridView).First
+        Dim Rad As Message = Message.Create(dgv.Handle, &H20A, New IntPtr(120 << 16), IntPtr.Zero)
+        GetType(DataGridView).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(Message).MakeByRefType}, Nothing).Invoke(dgv, {Rad})
         Assert.Equal(Anzeige(1)("FELDNAME").ToString, Seite.lblFeldname.Text)
         Assert.Same(Anzeige(1), Tabelle.Rows(Raster.CurrentRow.Index))
 
