@@ -260,13 +260,15 @@ Module mdlAllgemein
         End Try
     End Function
 
+    ''' <summary>Schrift als Text wie der FontConverter unter deutschem Windows: "Arial; 9,75pt; style=Bold".</summary>
     Public Function Font2String(Schrift As Font) As String
-        Return ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertToString(Schrift)
+        Return ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertToString(Nothing, Globalization.CultureInfo.GetCultureInfo("de-DE"), Schrift)
     End Function
 
+    ''' <summary>Gegenstück zu Font2String; ein unlesbarer Text gibt Arial 9,75pt.</summary>
     Public Function String2Font(Text As String) As Font
         Try
-            Return CType(ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertFromString(Text), Font)
+            Return CType(ComponentModel.TypeDescriptor.GetConverter(GetType(Font)).ConvertFromString(Nothing, Globalization.CultureInfo.GetCultureInfo("de-DE"), Text), Font)
         Catch ex As Exception
             Return New Font("Arial", 9.75)
         End Try
@@ -382,6 +384,26 @@ Module mdlAllgemein
         Catch ex As Exception
             Return "FEHLER beim Mailversand: " & ex.Message & If(IsNothing(ex.InnerException), "", " - " & ex.InnerException.Message)
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Ausnahmefehler, den nichts abfängt: kommt ins Protokoll und, wenn "Mail bei Ausnahmefehler
+    ''' schicken" gesetzt ist, mit den Mail-Einstellungen (SMTPProtokollParameter) an den Empfänger.
+    ''' Rückgabe: Ergebnis des Mailversands, "" wenn keine Mail geschickt wurde.
+    ''' </summary>
+    Public Function Ausnahmefehler_Melden(ex As Exception) As String
+        Dim Text As String = "Ausnahmefehler: " & ex.ToString
+        If Not IsNothing(Protokoll) Then Protokoll.WriteErrorEntry(Text)
+        ' Die aktuellen Einstellungen der Mail-Seite, solange die Hauptdatenbank offen ist.
+        If Not IsNothing(FB_Tabellen) AndAlso FB_Tabellen.State = ConnectionState.Open Then Email_ProtokollParameter_Zusammenstellen()
+        With SMTPProtokollParameter
+            If Not .EmailNotice_Hard_Error OrElse .SMTPServer = "" OrElse .Mailto = "" Then Return ""
+            Dim Ergebnis As String = SendSMTPeMail(.Mailto, .Mailfrom, "SynoNor Ausnahmefehler auf " & Environment.MachineName,
+                                                   Text & vbNewLine & vbNewLine & GetProgrammversion(True), .SMTPServer, .Prio, Nothing,
+                                                   .AuthUser, .AuthPassword, .SMTPPort, "", .EnableSSL)
+            If Not IsNothing(Protokoll) Then Protokoll.WriteEntry(Ergebnis, 999)
+            Return Ergebnis
+        End With
     End Function
 
     ''' <summary>
