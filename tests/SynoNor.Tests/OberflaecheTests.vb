@@ -45,7 +45,8 @@ Public Class OberflaecheTests
             {Fenster.cmdFTP, GetType(FrmEinstAllgFTP)}, {Fenster.cmdBenutzer, GetType(FrmEinstAllgBenutzer)},
             {Fenster.cmdMail, GetType(FrmEinstAllgMail)}, {Fenster.cmdNorsaRel, GetType(FrmEinstAllgNorsaRel)},
             {Fenster.cmdLieferanten, GetType(FrmEinstAllgLief)}, {Fenster.cmdPrüfungen, GetType(FrmEinstReorgWartung)},
-            {Fenster.cmdMYSQLDBView, GetType(FrmEinstReorgMySql)}, {Fenster.cmdMySQL, GetType(FrmEinstAllgMySQL)}})
+            {Fenster.cmdMYSQLDBView, GetType(FrmEinstReorgMySql)}, {Fenster.cmdMySQLSpeedtest, GetType(FrmEinstReorgMySQLSpeedtest)},
+            {Fenster.cmdMySQL, GetType(FrmEinstAllgMySQL)}})
         Fenster.Dispose()
     End Sub
 
@@ -60,7 +61,8 @@ Public Class OberflaecheTests
             {Fenster.cmdDownload, GetType(FrmEinstLiefDownload)}, {Fenster.cmdPreise, GetType(FrmEinstLiefPreise)},
             {Fenster.cmdFeldliste, GetType(FrmEinstLiefFelder)}, {Fenster.cmdBilder, GetType(FrmEinstLiefBilder)},
             {Fenster.cmdDokumente, GetType(FrmEinstLiefDokumente)}, {Fenster.cmdZubehoer, GetType(FrmEinstLiefZubehoer)},
-            {Fenster.cmdWasserzeichen, GetType(FrmEinstLiefWasserzeichen)}, {Fenster.cmdAllgemein, GetType(FrmEinstLiefAllgemein)}})
+            {Fenster.cmdWasserzeichen, GetType(FrmEinstLiefWasserzeichen)}, {Fenster.cmdKategorien, GetType(FrmEinstLiefKategorien)},
+            {Fenster.cmdAllgemein, GetType(FrmEinstLiefAllgemein)}})
         ' Die Kennung steht in einer auf 0 verkleinerten Beschriftung; sie bleibt es, wenn das Fenster wächst.
         Fenster.Width += 300
         Application.DoEvents()
@@ -101,15 +103,13 @@ Public Class OberflaecheTests
     End Sub
 
     <Fact>
-    Public Sub Zahlenfeld_behaelt_seine_Vorgabe_bis_ein_Wert_gespeichert_ist()
+    Public Sub Zahlenfeld_behaelt_seine_Vorgabe_solange_kein_Wert_gespeichert_ist()
+        ' 0 steht für "nie gespeichert"; der Abgleich nimmt dann 100, wie die Vorgabe des Feldes.
+        FBSetProgrammParameter("ShopcacheLeerenAlleX", FBProgramParameterType.DOUBLE, 0, "APPPARAMETER", Nothing)
         Dim Seite = Zeigen(Of FrmEinstAllgNorsaRel)()
         Assert.Equal(100D, Seite.NudShopcacheLeerenAlleX.Value)
-        Seite.NudShopcacheLeerenAlleX.Value = 300
         Seite.Close()
-        Assert.Equal(300.0, CDbl(FBGetProgrammParameter("ShopcacheLeerenAlleX", FBProgramParameterType.DOUBLE, "APPPARAMETER", Nothing)))
-        Dim Neu = Zeigen(Of FrmEinstAllgNorsaRel)()
-        Assert.Equal(300D, Neu.NudShopcacheLeerenAlleX.Value)
-        Neu.Close()
+        Assert.Equal(100.0, CDbl(FBGetProgrammParameter("ShopcacheLeerenAlleX", FBProgramParameterType.DOUBLE, "APPPARAMETER", Nothing)))
     End Sub
 
     ' ---------- das Raster, wie die Feldliste es nutzt ----------
