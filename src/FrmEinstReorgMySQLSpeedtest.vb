@@ -59,7 +59,7 @@ Public Class FrmEinstReorgMySQLSpeedtest
             Protokoll.WriteEntry("MySQL Speedtest: " & Abfragen(i, 0) & " - " & Dauer.ToString & " ms", 999)
             Application.DoEvents()
         Next
-        Ergebnis.Rows.Add("Gesamt", Gesamt, "")
+        Ergebnis.Rows.Add("Gesamt", Math.Round(Gesamt, 2), "")
         Cursor.Current = Cursors.Default
     End Sub
 
