@@ -203,7 +203,13 @@ Public Class AbgleichTests
         Dim Texte As New List(Of String)
         Dim Uhr As New Timer With {.Interval = 50}
         AddHandler Uhr.Tick, Sub()
-                                 For Each m In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType.Name.Contains("MessageBox")).ToList
+                                 Dim Offen As List(Of Form)
+                                 Try
+                                     Offen = Application.OpenForms.Cast(Of Form).ToList
+                                 Catch ex As InvalidOperationException
+                                     Return ' FrmDownload kommt oder geht gerade im Thread des Workers.
+                                 End Try
+                                 For Each m In Offen.Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType.Name.Contains("MessageBox"))
                                      Texte.Add(CStr(m.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m)))
                                      m.Close()
                                  Next
