@@ -73,55 +73,42 @@ Module mdlAllgemein
         Return CStr(Wert)
     End Function
 
-    Public Function BooleanNotDBnull(Wert As Object, Optional Vorgabe As Boolean = False) As Boolean
+    ''' <summary>Wert ohne DBNull/Nothing umgewandelt; ist er leer oder nicht umwandelbar, die Vorgabe.</summary>
+    Private Function OhneDBNull(Of T)(Wert As Object, Vorgabe As T, Umwandlung As Func(Of Object, T)) As T
         If IsNothing(Wert) OrElse IsDBNull(Wert) Then Return Vorgabe
         Try
-            If TypeOf Wert Is String Then
-                Dim s As String = CStr(Wert).Trim.ToUpper
-                If s = "" Then Return Vorgabe
-                If s = "TRUE" OrElse s = "WAHR" OrElse s = "JA" Then Return True
-                If s = "FALSE" OrElse s = "FALSCH" OrElse s = "NEIN" Then Return False
-            End If
-            Return CBool(Wert)
+            Return Umwandlung(Wert)
         Catch ex As Exception
             Return Vorgabe
         End Try
+    End Function
+
+    Public Function BooleanNotDBnull(Wert As Object, Optional Vorgabe As Boolean = False) As Boolean
+        Return OhneDBNull(Wert, Vorgabe, Function(w)
+                                             If TypeOf w Is String Then
+                                                 Dim s As String = CStr(w).Trim.ToUpper
+                                                 If s = "" Then Return Vorgabe
+                                                 If s = "TRUE" OrElse s = "WAHR" OrElse s = "JA" Then Return True
+                                                 If s = "FALSE" OrElse s = "FALSCH" OrElse s = "NEIN" Then Return False
+                                             End If
+                                             Return CBool(w)
+                                         End Function)
     End Function
 
     Public Function IntegerNotDBNull(Wert As Object, Optional Vorgabe As Integer = 0) As Integer
-        If IsNothing(Wert) OrElse IsDBNull(Wert) Then Return Vorgabe
-        Try
-            Return CInt(Wert)
-        Catch ex As Exception
-            Return Vorgabe
-        End Try
+        Return OhneDBNull(Wert, Vorgabe, Function(w) CInt(w))
     End Function
 
     Public Function LongNotDBNull(Wert As Object, Optional Vorgabe As Long = 0) As Long
-        If IsNothing(Wert) OrElse IsDBNull(Wert) Then Return Vorgabe
-        Try
-            Return CLng(Wert)
-        Catch ex As Exception
-            Return Vorgabe
-        End Try
+        Return OhneDBNull(Wert, Vorgabe, Function(w) CLng(w))
     End Function
 
     Public Function DoubleNOTDBNull(Wert As Object, Optional Vorgabe As Double = 0) As Double
-        If IsNothing(Wert) OrElse IsDBNull(Wert) Then Return Vorgabe
-        Try
-            Return CDbl(Wert)
-        Catch ex As Exception
-            Return Vorgabe
-        End Try
+        Return OhneDBNull(Wert, Vorgabe, Function(w) CDbl(w))
     End Function
 
     Public Function DateNOTDBNull(Wert As Object, Optional Vorgabe As Date = Nothing) As Date
-        If IsNothing(Wert) OrElse IsDBNull(Wert) Then Return Vorgabe
-        Try
-            Return CDate(Wert)
-        Catch ex As Exception
-            Return Vorgabe
-        End Try
+        Return OhneDBNull(Wert, Vorgabe, Function(w) CDate(w))
     End Function
 
     Public Function Replacestr(Text As String, Suchen As String, Ersetzen As String) As String
