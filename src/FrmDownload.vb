@@ -11,6 +11,18 @@ Public Class FrmDownload
     ''' <summary>Ordner des Herstellers mit dem Fernwartungsprogramm.</summary>
     Private Const FernwartungURL As String = "https://www.softwarehaus.example/Dateien/Fernwartung/SynoNorFernwartung.exe"
 
+    ''' <summary>
+    ''' Der Abgleich öffnet den Dialog aus seinem Hintergrundprozess; die Fenster entstehen dann im
+    ''' Thread der Oberfläche (Mono verträgt keine Fenster aus anderen Threads).
+    ''' </summary>
+    Public Shadows Function ShowDialog() As DialogResult
+        Dim Oberflaeche As Form = If(Application.OpenForms.Count > 0, Application.OpenForms(0), Nothing)
+        If Oberflaeche IsNot Nothing AndAlso Oberflaeche.InvokeRequired Then
+            Return CType(Oberflaeche.Invoke(New Func(Of DialogResult)(Function() MyBase.ShowDialog())), DialogResult)
+        End If
+        Return MyBase.ShowDialog()
+    End Function
+
     Private Sub FrmDownload_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If chkAutostartDownload.Checked Then cmdDownload.PerformClick()
     End Sub
