@@ -17,77 +17,8 @@ Namespace PureComponents.EntrySet.Controls
         [Default] = 0
     End Enum
 
-    ''' <summary>Colours and font of a Label.</summary>
-    Public Class LabelStyle
-        Inherits StyleBase
-        Private mBack As Color, mFont As Font, mBorder As BorderStyle
-
-        Public Property BackColor As Color
-            Get
-                Return mBack
-            End Get
-            Set(value As Color)
-                mBack = value : OnChanged("BackColor")
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return mFont
-            End Get
-            Set(value As Font)
-                mFont = value : OnChanged("Font")
-            End Set
-        End Property
-
-        Public Property BorderStyle As BorderStyle
-            Get
-                Return mBorder
-            End Get
-            Set(value As BorderStyle)
-                mBorder = value : OnChanged("BorderStyle")
-            End Set
-        End Property
-    End Class
-
-    ''' <summary>Colours and font of a Button.</summary>
-    Public Class ButtonStyle
-        Inherits StyleBase
-        Private mBack, mFore As Color, mFont As Font
-
-        Public Property BackColor As Color
-            Get
-                Return mBack
-            End Get
-            Set(value As Color)
-                mBack = value : OnChanged("BackColor")
-            End Set
-        End Property
-
-        Public Property ForeColor As Color
-            Get
-                Return mFore
-            End Get
-            Set(value As Color)
-                mFore = value : OnChanged("ForeColor")
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return mFont
-            End Get
-            Set(value As Font)
-                mFont = value : OnChanged("Font")
-            End Set
-        End Property
-
-        Public Property FillStyle As FillStyle
-        Public Property Theme As ButtonTheme
-    End Class
-
-    ''' <summary>Colours and font of an EditBox.</summary>
-    Public Class EditBoxStyle
+    ''' <summary>Background colour and font that a style passes on to its control.</summary>
+    Public MustInherit Class FarbeSchriftStyle
         Inherits StyleBase
         Private mBack As Color, mFont As Font
 
@@ -108,6 +39,44 @@ Namespace PureComponents.EntrySet.Controls
                 mFont = value : OnChanged("Font")
             End Set
         End Property
+    End Class
+
+    ''' <summary>Colours and font of a Label.</summary>
+    Public Class LabelStyle
+        Inherits FarbeSchriftStyle
+        Private mBorder As BorderStyle
+
+        Public Property BorderStyle As BorderStyle
+            Get
+                Return mBorder
+            End Get
+            Set(value As BorderStyle)
+                mBorder = value : OnChanged("BorderStyle")
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>Colours and font of a Button.</summary>
+    Public Class ButtonStyle
+        Inherits FarbeSchriftStyle
+        Private mFore As Color
+
+        Public Property ForeColor As Color
+            Get
+                Return mFore
+            End Get
+            Set(value As Color)
+                mFore = value : OnChanged("ForeColor")
+            End Set
+        End Property
+
+        Public Property FillStyle As FillStyle
+        Public Property Theme As ButtonTheme
+    End Class
+
+    ''' <summary>Colours and font of an EditBox.</summary>
+    Public Class EditBoxStyle
+        Inherits FarbeSchriftStyle
 
         Public Property FillStyle As FillStyle
         Public Property ProgressStyle As ControlProgressStyle
@@ -167,26 +136,7 @@ Namespace PureComponents.EntrySet.Controls
 
     ''' <summary>Colours and font of the text of a CheckBox or RadioButton.</summary>
     Public Class CheckBoxLabelStyle
-        Inherits StyleBase
-        Private mBack As Color, mFont As Font
-
-        Public Property BackColor As Color
-            Get
-                Return mBack
-            End Get
-            Set(value As Color)
-                mBack = value : OnChanged("BackColor")
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return mFont
-            End Get
-            Set(value As Font)
-                mFont = value : OnChanged("Font")
-            End Set
-        End Property
+        Inherits FarbeSchriftStyle
 
         Public Property BorderStyle As BorderStyle
     End Class
@@ -206,26 +156,7 @@ Namespace PureComponents.EntrySet.Controls
 
     ''' <summary>Colour and font of a GroupBox.</summary>
     Public Class GroupBoxStyle
-        Inherits StyleBase
-        Private mBack As Color, mFont As Font
-
-        Public Property BackColor As Color
-            Get
-                Return mBack
-            End Get
-            Set(value As Color)
-                mBack = value : OnChanged("BackColor")
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return mFont
-            End Get
-            Set(value As Font)
-                mFont = value : OnChanged("Font")
-            End Set
-        End Property
+        Inherits FarbeSchriftStyle
 
         Public Property HeaderStyle As GroupBoxHeaderStyle
     End Class
