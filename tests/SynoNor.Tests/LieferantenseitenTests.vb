@@ -196,4 +196,16 @@ Public Class LieferantenseitenTests
         Assert.True(Rot > 100 AndAlso Geaendert < Textbereich.Width * Textbereich.Height, Rot & " / " & Geaendert)
     End Sub
 
+    <Fact>
+    Public Sub Bildupload_nimmt_nur_jpg_png_und_gif()
+        LieferantAnlegen("BILDTYP8", "T8")
+        Dim Datei As String = Path.Combine(Ordner, "Kugel.bmp")
+        Using Bild As New Bitmap(20, 10)
+            Bild.Save(Datei, Imaging.ImageFormat.Bmp)
+        End Using
+        Dim Ergebnis As MediaUploadStruct = MedienUploadImage(New MediaUploadStruct With {.Bilddateiname = Datei, .Bildname = "Kugel.bmp", .Bildnummer = 1})
+        Assert.Equal(0L, Ergebnis.MediaID)
+        Assert.Equal("", Ergebnis.FTPDateinameMitPfadundEndung)
+    End Sub
+
 End Class
