@@ -272,7 +272,7 @@ Partial Public Class FrmAbgleich
             DGVStatus.Rows.Add(reihe)
             DGVStatus.Sort(DGVStatus.Columns("Timer"), System.ComponentModel.ListSortDirection.Descending)
 
-            DGVStatus.Columns("TIMER").AutoSizeMode = (DataGridViewAutoSizeColumnMode.DisplayedCells)
+            DGVStatus.Columns("Timer").AutoSizeMode = (DataGridViewAutoSizeColumnMode.DisplayedCells)
             DGVStatus.Columns("Uhrzeit").AutoSizeMode = (DataGridViewAutoSizeColumnMode.DisplayedCells)
             DGVStatus.Columns("Ereignis").AutoSizeMode = (DataGridViewAutoSizeColumnMode.Fill)
 

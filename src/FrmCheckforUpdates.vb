@@ -8,6 +8,8 @@ Public Class FrmCheckforUpdates
     ''' <summary>Neueste Versionsnummer vom Server; -1, wenn keine Antwort kam.</summary>
     Public Function NeuesteVersion() As Integer
         Dim URL As String = If(Updatecheck.CheckforBeta, Updatecheck.URL_PHP_BETA, Updatecheck.URL_PHP_FULL)
+        ' Eigener HTTP-Zustand: die Anmeldung an die Shop-API geht nicht an den Herstellerserver.
+        ChilKatHTTP_Unlocked = False
         ChilkatHTTP_Unlock_and_initialize()
         Dim Antwort As String = ChilKatHTTP.QuickGetStr(URL)
         If IsNothing(Antwort) Then

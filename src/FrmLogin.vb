@@ -56,6 +56,7 @@ Public Class FrmLogin
         lblMeldung.Text = ""
         FrmSplashScreen.Hide()
         FrmHauptform.Show()
+        If CBool(FBGetProgrammParameter("SLCheckforUpdates", FBProgramParameterType.BOOLEAN, "APPPARAMETER", Nothing)) Then FrmHauptform.Programmversion_pruefen(True)
     End Sub
 
     Private Sub CmdAbbrechen_Click(sender As Object, e As EventArgs) Handles cmdAbbrechen.Click

@@ -91,6 +91,11 @@ Public Class FrmHauptform
     End Sub
 
     Private Sub ToolStripMenuItemAufNeueProgrammversionPrüfen_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemAufNeueProgrammversionPrüfen.Click
+        Programmversion_pruefen(False)
+    End Sub
+
+    ''' <summary>Silent: das Fenster erscheint nur, wenn es eine neuere Version gibt (Prüfung beim Start).</summary>
+    Public Sub Programmversion_pruefen(Silent As Boolean)
         ' The beta channel is off, so only the full-version URL is queried.
         Updatecheck.CheckforBeta = False
         Updatecheck.CheckforFull = True
@@ -98,7 +103,7 @@ Public Class FrmHauptform
         Updatecheck.URL_PHP_FULL = "https://www.softwarehaus.example/Dateien/SynoNor/SynoNorVersion.php"
         Updatecheck.CurrentFullVersion = 1530
         Updatecheck.ChangeURLPath = "https://www.softwarehaus.example/Dateien/SynoNor/SynoNorChange.txt"
-        Updatecheck.Silent = False
+        Updatecheck.Silent = Silent
         Dim frmCheckForUpdates As New FrmCheckforUpdates
         frmCheckForUpdates.ShowDialog()
     End Sub

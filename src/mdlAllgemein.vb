@@ -319,6 +319,8 @@ Module mdlAllgemein
             Dim Tabelle As DataTable = ds.Tables(Tabellenname)
             Dim Feld = Function(o As Object) As String
                            If IsDBNull(o) Then Return ""
+                           ' Binärspalten als Hex, wie die Suche (unhex) sie nimmt.
+                           If TypeOf o Is Byte() Then Return BitConverter.ToString(CType(o, Byte())).Replace("-", "").ToLower
                            Dim s As String = o.ToString
                            If TypeOf o Is String Then s = """" & s.Replace("""", """""") & """"
                            Return s

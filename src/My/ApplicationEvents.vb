@@ -8,5 +8,11 @@ Namespace My
                             "FEHLER", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Programm_Beenden()
         End Sub
+
+        ' Normales Ende (das Hauptfenster schließt FrmSplashScreen, das Startformular): nach dem
+        ' FormClosing des Hauptfensters, das seine Lage speichert, wird aufgeräumt.
+        Private Sub MyApplication_Shutdown(sender As Object, e As EventArgs) Handles Me.Shutdown
+            Programm_Beenden()
+        End Sub
     End Class
 End Namespace
