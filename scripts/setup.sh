@@ -2,7 +2,7 @@
 # Installiert aus den Debian-Paketen, was Bau, Tests und Programm brauchen (nur was fehlt).
 set -euo pipefail
 need=()
-for p in locales mono-complete xvfb firebird3.0-server firebird3.0-utils mariadb-server python3-pyftpdlib python3-aiosmtpd openssh-server imagemagick nginx; do
+for p in locales mono-complete xvfb libxtst6 firebird3.0-server firebird3.0-utils mariadb-server python3-pyftpdlib python3-aiosmtpd openssh-server imagemagick nginx; do
   dpkg -s "$p" >/dev/null 2>&1 || need+=("$p")
 done
 if [ ${#need[@]} -gt 0 ]; then

@@ -294,8 +294,12 @@ Public Class AbgleichTests
             File.WriteAllText(Cache, "alt")
             f.chkSyncDownload.Checked = True
             f.chkSyncArtikel.Checked = True
+            Dim Protokolldatei As String = Path.Combine(CommonAppDataFolder, "Protokoll", "Test.txt")
+            Dim Protokollanfang As Integer = File.ReadAllText(Protokolldatei).Length
 
             Dim Meldungen = Abgleichen(f)
+            ' Jede Statuszeile findet die Spalten ihres Rasters: kein Fehler im Protokoll.
+            Assert.DoesNotContain("DGVSTATUS", File.ReadAllText(Protokolldatei).Substring(Protokollanfang))
             Assert.Equal(BGW_Status.FERTIG, BGWDownload_Status)
             Assert.Equal(BGW_Status.FERTIG, BGWSyncPreise_Status)
             Assert.Contains("!!! Es gab Probleme den Download der Datei(en) durchzuführen. Protokoll beachten!", Statusliste(f))
@@ -415,7 +419,7 @@ Public Class AbgleichTests
     End Sub
 
     <Fact>
-    Public Sub Abgleich_bricht_ohne_Uebernahmebedingung_ab_und_laesst_ohne_FTP_Bilder_und_Dokumente_aus_und_Shopware_5_0_0_gilt_als_zu_alt()
+    Public Sub Abgleich_bricht_ohne_Uebernahmebedingung_ab_und_laesst_ohne_FTP_Bilder_und_Dokumente_aus()
         Using f As FrmAbgleich = LieferantEinrichten()
             File.Copy(Path.Combine(Webordner, "artikel.csv"), Path.Combine(Dateien, "artikel.csv"))
             File.Copy(Path.Combine(Webordner, "zubehoer.csv"), Path.Combine(Dateien, "zubehoer.csv"))
@@ -444,17 +448,6 @@ Public Class AbgleichTests
             Assert.Equal("0 0 0", ShopSQL("Select (Select count(*) from s_media), (Select count(*) from s_articles_img), (Select count(*) from s_articles_downloads)").Replace(vbTab, " "))
             Assert.Empty(Directory.GetFiles(Path.Combine(Shopordner, "media"), "*", SearchOption.AllDirectories))
         End Using
-
-        ' Shopware 5.0.0 ergibt 5000: der Start lehnt "<= 5000" ab.
-        FBSetProgrammParameter("Shopadresse", FBProgramParameterType.STRING, "http://127.0.0.1:" & ShopStandInStarten("5.0.0") & "/", "APPPARAMETER", Nothing)
-        FBHashProgrammParameter.Clear()
-        Try
-            Assert.Equal("5.0.0", Shopware5_APIGetVersion_HTTP())
-            Assert.Equal(5000, SWVersionInteger)
-        Finally
-            FBSetProgrammParameter("Shopadresse", FBProgramParameterType.STRING, "http://127.0.0.1:" & ShopStandInStarten() & "/", "APPPARAMETER", Nothing)
-            FBHashProgrammParameter.Clear()
-        End Try
     End Sub
 
 End Class

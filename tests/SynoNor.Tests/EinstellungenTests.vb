@@ -65,18 +65,29 @@ Public Class EinstellungenTests
     End Sub
 
     <Fact>
-    Public Sub Ausnahmefehler_wird_nur_mit_gesetzter_Einstellung_gemailt()
-        Parameter("SMTPServer", FBProgramParameterType.STRING, "127.0.0.1")
-        Parameter("SMTPPort", FBProgramParameterType.STRING, CStr(SMTPSenke.Starten()))
-        Parameter("SMTPEmpfaenger", FBProgramParameterType.STRING, "fehlermail@example.org")
-        Parameter("SMTPAbsender", FBProgramParameterType.STRING, "synonor@example.org")
-        Parameter("EmailNotice_Hard_Error", FBProgramParameterType.BOOLEAN, False)
-        Assert.Equal("", Ausnahmefehler_Melden(New InvalidOperationException("Erster Fehler")))
-        Parameter("EmailNotice_Hard_Error", FBProgramParameterType.BOOLEAN, True)
-        Assert.DoesNotContain("FEHLER", Ausnahmefehler_Melden(New InvalidOperationException("Zweiter Fehler")))
-        Parameter("EmailNotice_Hard_Error", FBProgramParameterType.BOOLEAN, False)
-        Dim Mail = Assert.Single(SMTPSenke.Mails("fehlermail@example.org"))
-        Assert.Contains("Zweiter Fehler", Mail.Text)
+    Public Sub Ausnahmefehler_beendet_das_Programm_und_wird_nur_mit_gesetzter_Einstellung_gemailt()
+        ' Als eigener Prozess (Programmlauf), denn der Handler der Anwendung endet mit End.
+        For Each p In New Dictionary(Of String, Object) From {{"SLAUTOLOGON", 1}, {"SLCheckforUpdates", 0}, {"EmailNotice_Hard_Error", 0},
+                {"frmHauptform_left", 0}, {"frmHauptform_top", 0}, {"frmHauptform_width", 400}, {"frmHauptform_height", 200}}
+            Programmlauf.Einstellung(p.Key, If(p.Key.StartsWith("frm"), "INTVALUE", "BOOLVALUE"), p.Value)
+        Next
+        For Each p In New Dictionary(Of String, String) From {{"SMTPServer", "127.0.0.1"}, {"SMTPPort", CStr(SMTPSenke.Starten())},
+                {"SMTPEmpfaenger", "fehlermail@example.org"}, {"SMTPAbsender", "synonor@example.org"}}
+            Programmlauf.Einstellung(p.Key, "STRINGVALUE", p.Value)
+        Next
+        For Each Mailen In {0, 1}
+            Programmlauf.Einstellung("EmailNotice_Hard_Error", "BOOLVALUE", Mailen)
+            Using Programm As Process = Programmlauf.Starten("de_DE.UTF-8")
+                ' "?" › "Lizenz", dort der Preislink: sein Process.Start (ohne Try) scheitert unter Mono.
+                Programmlauf.Klicken("SynoNor für Shopware Shops", 356, 15)
+                Programmlauf.Klicken("SynoNor für Shopware Shops", 405, 171)
+                Programmlauf.Klicken("Lizenzübersicht", 752, 484)
+                Programmlauf.Schliessen("FEHLER")
+                Assert.True(Programm.WaitForExit(30000))
+            End Using
+            Assert.Equal(Mailen, SMTPSenke.Mails("fehlermail@example.org").Count)
+        Next
+        Assert.Contains("LinkLblPreise_LinkClicked", SMTPSenke.Mails("fehlermail@example.org").Single.Text)
     End Sub
 
     ' ---- Job 17: Seite SynoNor ----

@@ -63,30 +63,46 @@ Public Class LizenzHilfeTests
     End Sub
 
     <Fact>
-    Public Sub Versionspruefung_meldet_neuere_und_keine_neuere_Version()
-        Dim Ordner As String = Path.Combine(CommonAppDataFolder, "Versionsserver")
-        Directory.CreateDirectory(Ordner)
-        File.WriteAllText(Path.Combine(Ordner, "SynoNorVersion.php"), "1540" & vbLf)
+    Public Sub Versionspruefung_meldet_neuere_und_keine_neuere_Version_ohne_die_Anmeldung_an_den_Shop()
+        ' Wie beim Start: die Abfrage der Shopversion meldet sich mit Benutzer und API-Schlüssel an.
+        ShopStandInStarten()
+        Shopware5_APIGetVersion_HTTP()
+        Dim Anmeldungen As New List(Of String)
         Dim Port As Integer = FreierPort()
-        Using Server As Process = ServerStarten("/usr/bin/python3", "-m http.server --bind 127.0.0.1 --directory """ & Ordner & """ " & Port, Port)
-            Try
-                Updatecheck.CheckforBeta = False
-                Updatecheck.CheckforFull = True
-                Updatecheck.Silent = False
-                For Each Fall In {(1530, "/SynoNorVersion.php", "Es gibt eine neuere Programmversion."),
-                                  (1540, "/SynoNorVersion.php", "Sie verwenden die aktuelle Programmversion."),
-                                  (1530, "/fehlt.php", "Die neueste Version kann nicht abgefragt werden.")}
-                    Updatecheck.CurrentFullVersion = Fall.Item1
-                    Updatecheck.URL_PHP_FULL = "http://127.0.0.1:" & Port & Fall.Item2
-                    Using Pruefung As New FrmCheckforUpdates
-                        Pruefung.Show()
-                        Assert.Equal(Fall.Item3, Pruefung.lblErgebnis.Text)
-                    End Using
-                Next
-            Finally
-                Server.Kill()
-            End Try
+        Using Server As New HttpListener
+            Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+            Server.Start()
+            Dim Antworten As AsyncCallback = Nothing
+            Antworten = Sub(ar)
+                            Dim k As HttpListenerContext
+                            Try
+                                k = Server.EndGetContext(ar)
+                                Server.BeginGetContext(Antworten, Nothing)
+                            Catch ex As Exception
+                                Return
+                            End Try
+                            Anmeldungen.Add(If(k.Request.Headers("Authorization"), ""))
+                            Dim Inhalt As Byte() = Encoding.UTF8.GetBytes("1540" & vbLf)
+                            If k.Request.Url.AbsolutePath <> "/SynoNorVersion.php" Then k.Response.StatusCode = 404 : Inhalt = {}
+                            k.Response.OutputStream.Write(Inhalt, 0, Inhalt.Length)
+                            k.Response.Close()
+                        End Sub
+            Server.BeginGetContext(Antworten, Nothing)
+            Updatecheck.CheckforBeta = False
+            Updatecheck.CheckforFull = True
+            Updatecheck.Silent = False
+            For Each Fall In {(1530, "/SynoNorVersion.php", "Es gibt eine neuere Programmversion."),
+                              (1540, "/SynoNorVersion.php", "Sie verwenden die aktuelle Programmversion."),
+                              (1530, "/fehlt.php", "Die neueste Version kann nicht abgefragt werden.")}
+                Updatecheck.CurrentFullVersion = Fall.Item1
+                Updatecheck.URL_PHP_FULL = "http://127.0.0.1:" & Port & Fall.Item2
+                Using Pruefung As New FrmCheckforUpdates
+                    Pruefung.Show()
+                    Assert.Equal(Fall.Item3, Pruefung.lblErgebnis.Text)
+                End Using
+            Next
         End Using
+        Assert.Equal({"", "", ""}, Anmeldungen)
     End Sub
 
     <Fact>

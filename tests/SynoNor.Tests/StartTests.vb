@@ -1,4 +1,4 @@
-''' <summary>Start, Anmeldung, Hauptfenster und Beenden (Jobs 1 bis 5 und 7).</summary>
+''' <summary>Start, Anmeldung, Hauptfenster und Beenden (Jobs 1 bis 7 und die Versionsprüfung beim Start).</summary>
 Public Class StartTests
 
     Public Sub New()
@@ -39,15 +39,84 @@ Public Class StartTests
         Assert.False(Programmstartparameter.PreislisteImportieren)
     End Sub
 
-    <Fact>
-    Public Sub Anmeldung_nur_mit_richtigem_Kennwort()
+    ''' <summary>
+    ''' Zeigt die Anmeldung, wie der Starttimer es tut (Anmeldename Admin, Kennwort Geheim, mit oder ohne
+    ''' automatische Anmeldung), bedient sie und gibt die Texte der modalen Fenster zurück, die dabei
+    ''' aufgehen; zuletzt werden Hauptfenster und Anmeldung geschlossen.
+    ''' </summary>
+    Private Shared Function Anmelden(Automatisch As Boolean, Bedienung As Action(Of FrmLogin)) As List(Of String)
         FBSetProgrammParameter("SLANMELDENAME", FBProgramParameterType.STRING, "Admin", "APPPARAMETER", Nothing)
         FBSetProgrammParameter("SLKENNWORT", FBProgramParameterType.PASSWORD, "Geheim", "APPPARAMETER", Nothing)
-        Using Anmeldung As New FrmLogin
-            Assert.True(Anmeldung.AnmeldungGueltig("admin", "Geheim"))
-            Assert.False(Anmeldung.AnmeldungGueltig("Admin", "geheim"))
-            Assert.False(Anmeldung.AnmeldungGueltig("Anderer", "Geheim"))
-        End Using
+        FBSetProgrammParameter("SLAUTOLOGON", FBProgramParameterType.BOOLEAN, Automatisch, "APPPARAMETER", Nothing)
+        Try
+            Return Dialoge(Sub()
+                               Dim Anmeldung As FrmLogin = SynoNor.My.MyProject.Forms.FrmLogin
+                               Anmeldung.Show()
+                               For i = 1 To 5
+                                   Application.DoEvents()
+                               Next
+                               Bedienung(Anmeldung)
+                           End Sub)
+        Finally
+            For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is FrmHauptform OrElse TypeOf x Is FrmLogin).ToList
+                f.Close()
+            Next
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Anmeldung_oeffnet_das_Hauptfenster_erst_mit_richtigem_Kennwort()
+        Anmelden(False, Sub(Anmeldung)
+                            Anmeldung.txtKennwort.Text = "geheim"
+                            Anmeldung.cmdAnmelden.PerformClick()
+                            Assert.Equal("Anmeldename oder Kennwort ist falsch.", Anmeldung.lblMeldung.Text)
+                            Assert.True(Anmeldung.Visible)
+                            Assert.False(FormIsVisible("FrmHauptform"))
+                            Anmeldung.txtAnmeldename.Text = "admin"
+                            Anmeldung.txtKennwort.Text = "Geheim"
+                            Anmeldung.cmdAnmelden.PerformClick()
+                            Application.DoEvents()
+                            Assert.True(FormIsVisible("FrmHauptform"))
+                            Assert.False(Anmeldung.Visible)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Maximale_Protokollierung_kommt_aus_MAXDEBUG_und_wechselt_ueber_das_Menue()
+        FBSetProgrammParameter("MAXDEBUG", FBProgramParameterType.BOOLEAN, True, "APPPARAMETER", Nothing)
+        Protokoll_Protokollierstufe = 0
+        Try
+            Anmelden(True, Sub(Anmeldung)
+                               Dim Menuepunkt = SynoNor.My.MyProject.Forms.FrmHauptform.ToolStripMenuItemMaximaleProtokollierung
+                               Assert.Equal(10, Protokoll_Protokollierstufe)
+                               Assert.True(Menuepunkt.Checked)
+                               Menuepunkt.PerformClick()
+                               Assert.Equal(0, Protokoll_Protokollierstufe)
+                               Menuepunkt.PerformClick()
+                               Assert.Equal(10, Protokoll_Protokollierstufe)
+                           End Sub)
+        Finally
+            FBSetProgrammParameter("MAXDEBUG", FBProgramParameterType.BOOLEAN, False, "APPPARAMETER", Nothing)
+            Protokoll_Protokollierstufe = 0
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Versionspruefung_beim_Start_nur_mit_gesetzter_Einstellung()
+        Try
+            For Each Pruefen In {True, False}
+                FBSetProgrammParameter("SLCheckforUpdates", FBProgramParameterType.BOOLEAN, Pruefen, "APPPARAMETER", Nothing)
+                Dim Fenster As List(Of String) = Anmelden(True, Sub(Anmeldung) Assert.True(FormIsVisible("FrmHauptform")))
+                If Pruefen Then
+                    ' Der Stand-in des Herstellers (scripts/servers.sh) bietet eine neuere Version an.
+                    Assert.Contains("Es gibt eine neuere Programmversion.", Assert.Single(Fenster))
+                Else
+                    Assert.Empty(Fenster)
+                End If
+            Next
+        Finally
+            FBSetProgrammParameter("SLCheckforUpdates", FBProgramParameterType.BOOLEAN, False, "APPPARAMETER", Nothing)
+        End Try
     End Sub
 
     <Fact>
@@ -66,6 +135,42 @@ Public Class StartTests
         End Using
         Assert.Equal(37, CInt(FBGetProgrammParameter("frmHauptform_left", FBProgramParameterType.INTEGER, "APPPARAMETER", Nothing)))
         Assert.Equal(812, CInt(FBGetProgrammParameter("frmHauptform_width", FBProgramParameterType.INTEGER, "APPPARAMETER", Nothing)))
+    End Sub
+
+    ' ---- Als eigener Prozess (Programmlauf): Start (Job 1) und Beenden (Job 4) ----
+
+    <Fact>
+    Public Sub Start_laesst_nur_eine_deutsche_Kultur_durch()
+        Dim Vorher As List(Of String) = Programmlauf.Protokolle()
+        Using Programm As Process = Programmlauf.Starten("en_US.UTF-8")
+            Programmlauf.Schliessen("Kein deutsches Windows erkannt...")
+            Assert.True(Programm.WaitForExit(30000))
+        End Using
+        Assert.Equal(Vorher, Programmlauf.Protokolle())
+        Programmlauf.Einstellung("SLAUTOLOGON", "BOOLVALUE", 0)
+        Using Programm As Process = Programmlauf.Starten("de_DE.UTF-8")
+            Try
+                Programmlauf.Fenster("SynoNor - Anmeldung")
+            Finally
+                Programm.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Schliessen_des_Hauptfensters_beendet_das_Programm_mit_Eintrag_im_Protokoll_nach_dem_Speichern_der_Lage()
+        Programmlauf.Einstellung("SLAUTOLOGON", "BOOLVALUE", 1)
+        Programmlauf.Einstellung("SLCheckforUpdates", "BOOLVALUE", 0)
+        ' Load macht daraus die Mindestbreite 400; FormClosing speichert sie.
+        Programmlauf.Einstellung("frmHauptform_width", "INTVALUE", 100)
+        Dim Vorher As List(Of String) = Programmlauf.Protokolle()
+        Using Programm As Process = Programmlauf.Starten("de_DE.UTF-8")
+            Programmlauf.Schliessen("SynoNor für Shopware Shops")
+            Assert.True(Programm.WaitForExit(30000))
+        End Using
+        Dim Text As String = File.ReadAllText(Programmlauf.Protokolle().Except(Vorher).Single)
+        Assert.Matches("  Das Programm wurde beendet\.\r\n.*  === Protokoll geschlossen ===\r\n$", Text)
+        Assert.Equal(400, CInt(Programmlauf.Einstellung("frmHauptform_width", "INTVALUE")))
     End Sub
 
 End Class

@@ -190,16 +190,22 @@ UPDATE s_categories_attributes SET categoryID=3; DELETE FROM s_articles_img WHER
     End Function
 
     <Fact>
-    Public Sub Export_schreibt_die_Zeilen_der_Vorschau()
+    Public Sub Export_schreibt_die_Zeilen_der_Vorschau_und_Binaerspalten_als_Hex()
         Dim Ordner As String = Path.Combine(Path.GetTempPath, "synonor-export-" & Process.GetCurrentProcess.Id)
         Directory.CreateDirectory(Ordner)
+        ShopSQL("CREATE TABLE IF NOT EXISTS binaertest (schluessel BINARY(3), name VARCHAR(10)); DELETE FROM binaertest; INSERT INTO binaertest VALUES (0x0a1bff, 'x');")
         Using f = MySQLAnsicht()
             Assert.Equal("CS_SC6: 3 / 3 Datensätze", f.DGVMySQL.HeaderText)
             f.txtSQL_MYCSVExportOrdner.Text = Ordner
             Assert.Contains("3 Datensätze", Klicken(f.CmdExportieren)(0))
+            ' Binärwerte in der Form, in der die Suche (unhex) sie nimmt.
+            f.LBox_Mysqltabellen.SelectedItem = "binaertest"
+            Application.DoEvents()
+            Assert.Contains("1 Datensätze", Klicken(f.CmdExportieren)(0))
         End Using
         Assert.Equal({"CSID(STRING 50);Bezeichnung(STRING 255)", """A1"";""Erste Zeile""", """B2"";""mit """"Zeichen""""; drin""", """C3"";""Gesucht-4711"""},
                      File.ReadAllLines(Path.Combine(Ordner, "CS_SC6.csv")))
+        Assert.Equal("0a1bff;""x""", File.ReadAllLines(Path.Combine(Ordner, "binaertest.csv"))(1))
         Directory.Delete(Ordner, True)
     End Sub
 
