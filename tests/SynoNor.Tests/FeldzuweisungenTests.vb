@@ -217,11 +217,6 @@ Public Class FeldzuweisungenTests
         Assert.Equal("1", Vorschau(Seite, "Darstellung:Auswahl"))
         Assert.Equal("Darstellung:Auswahl", Zeile("Select UsedIdentifiers from Feldzuweisungen where Feldname='SLF_VARDARSTELLUNG'"))
 
-        ' F2 bearbeitet die Formel groß, F3 zeigt ihren Wert
-        Dialoge(Sub() Pure_FeldKeyDown(Seite.txtFeldzuweisung, New KeyEventArgs(Keys.F2)), "Nullsafe(Artikelnummer)")
-        Assert.Equal("Nullsafe(Artikelnummer)", Seite.txtFeldzuweisung.Text)
-        Assert.Equal({"A-101"}, Dialoge(Sub() Pure_FeldKeyDown(Seite.txtFeldzuweisung, New KeyEventArgs(Keys.F3)), DialogResult.Cancel))
-
         ' die Vorschau öffnet sich wieder an ihrem Platz
         Vorschaufenster.Left = 123
         Vorschaufenster.Top = 77
@@ -229,6 +224,22 @@ Public Class FeldzuweisungenTests
         Seite.cmdPreislisteVorschau.PerformClick()
         Application.DoEvents()
         Assert.Equal(New Point(123, 77), Vorschaufenster.Location)
+        Schliessen()
+    End Sub
+
+    <Fact>
+    Public Sub Feldlupe_zeigt_mit_F3_den_Wert_der_Vorschauzeile_und_gibt_die_mit_F2_bearbeitete_Formel_zurueck()
+        Dim Seite = FeldlisteMitVorschau("FELDLUPE", "LU")
+        FeldWaehlen(Seite, "name", "s_articles")
+        Seite.txtFeldzuweisung.Text = "Nullsafe(Bezeichnung)"
+        ' die Taste kommt als Tastaturmeldung (WM_KEYDOWN) im Formelfeld an
+        Dim Taste = Sub(k As Keys) GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                        Invoke(Seite.txtFeldzuweisung, {Message.Create(Seite.txtFeldzuweisung.Handle, &H100, New IntPtr(k), IntPtr.Zero)})
+        Assert.Equal({"Schraube M6; verzinkt"}, Dialoge(Sub() Taste(Keys.F3)))
+        Assert.Equal({"Nullsafe(Bezeichnung)"}, Dialoge(Sub() Taste(Keys.F2), "Nullsafe(Artikelnummer)"))
+        Assert.Equal("Nullsafe(Artikelnummer)", Seite.txtFeldzuweisung.Text)
+        Assert.Equal("Nullsafe(Artikelnummer)", Zeile("Select Feldzuweisung from Feldzuweisungen where Feldname='name' and Zieltabelle='s_articles'"))
+        Assert.Equal({"A-100"}, Dialoge(Sub() Taste(Keys.F3)))
         Schliessen()
     End Sub
 

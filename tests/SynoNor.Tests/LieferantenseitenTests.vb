@@ -147,6 +147,33 @@ Public Class LieferantenseitenTests
     End Sub
 
     <Fact>
+    Public Sub Shopkategorien_zeigt_den_Kategoriebaum_des_Shops_und_laedt_ihn_neu()
+        LieferantAnlegen("KATBAUM8", "KB8")
+        ShopSQL("insert into s_categories (id,parent,description,added,changed) values (901,3,'Werkzeug',now(),now()),(902,901,'Sägen',now(),now());")
+        Try
+            Using Seite As New FrmEinstLiefKategorien
+                Seite.Show()
+                Seite.cmdShopKategorien.PerformClick()
+                Application.DoEvents()
+                Dim Fenster As FrmEinstLief_s_categories = Global.SynoNor.My.MyProject.Forms.FrmEinstLief_s_categories
+                Dim Pfad = Function(ID As String) String.Join("|", Fenster.TVS_Categories.Nodes.Find(ID, True).Select(Function(n) n.FullPath))
+                Assert.True(Fenster.Visible)
+                Assert.Equal("(1) Root\(3) Deutsch\(901) Werkzeug\(902) Sägen", Pfad("902"))
+
+                ' eine neue Kategorie erscheint nach "neu laden", der Baum nur einmal
+                ShopSQL("insert into s_categories (id,parent,description,added,changed) values (903,901,'Zangen',now(),now());")
+                Fenster.cmdReload.PerformClick()
+                Assert.Equal("(1) Root\(3) Deutsch\(901) Werkzeug\(903) Zangen", Pfad("903"))
+                Assert.Equal("(1) Root\(3) Deutsch\(901) Werkzeug", Pfad("901"))
+                Seite.Close()
+                Assert.False(FormIsLoaded("frmEinstLief_s_categories"))
+            End Using
+        Finally
+            ShopSQL("delete from s_categories where id in (901,902,903);")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Wasserzeichentext_liegt_nur_im_Textbereich_und_die_Seite_zeigt_ihn_wie_der_Abgleich()
         LieferantAnlegen("WASSER8", "W8")
         Dim Schrift As New Font("Arial", 20, FontStyle.Bold)
