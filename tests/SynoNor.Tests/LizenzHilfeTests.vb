@@ -115,4 +115,111 @@ Public Class LizenzHilfeTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Lizenzanforderung_verweigert_ohne_Nachname_und_legt_die_Anfrage_in_die_Zwischenablage()
+        ShopStandInStarten()
+        SWVersionInteger = 0
+        Using Haupt As New FrmHauptform
+            Haupt.LizenzToolStripMenuItem.PerformClick()
+            Application.DoEvents()
+            Dim Anforderung As FrmLizenzanforderung = Application.OpenForms.OfType(Of FrmLizenzanforderung).Single
+            Try
+                ' Die Shopadresse kommt aus s_core_shops des Shops (nur eine IP: Warnung, aber keine Absage).
+                Assert.Equal("127.0.0.1", Anforderung.txtLizenzShopadresse.Text)
+                Anforderung.txtLizenzFirma.Text = "Beispiel GmbH"
+                Anforderung.txtLizenzVorname.Text = "Jürgen"
+                Anforderung.txtLizenzStrasse.Text = "Hauptstraße 1"
+                Anforderung.txtLizenzPLZ.Text = "50667"
+                Anforderung.txtLizenzOrt.Text = "Köln"
+                Anforderung.txtLizenzEmailAdresse.Text = "jm@beispiel.de"
+                Clipboard.SetText("vorher")
+                Assert.Equal({"Kein Nachname angegeben."}, Dialoge(Sub() Anforderung.cmdLizenzAnfordern.PerformClick()))
+                Assert.Equal("vorher", Clipboard.GetText)
+
+                Anforderung.txtLizenzNachname.Text = "Müller"
+                Dim Meldungen = Dialoge(Sub() Anforderung.cmdLizenzAnfordern.PerformClick(), DialogResult.OK, DialogResult.Yes)
+                Assert.Equal(4, Meldungen.Count)
+                Assert.StartsWith("Die Shopadresse muss eine gültiger Domänenname sein", Meldungen(0))
+                Assert.StartsWith("Das E-Mailprogramm konnte nicht gestartet werden.", Meldungen(2)) ' Simple MAPI gibt es hier nicht
+                Dim v As Version = GetType(FrmLizenzanforderung).Assembly.GetName.Version
+                Dim Text As String = Clipboard.GetText
+                Assert.Contains("gewünschte Version: einmalig kostenlose Monatslizenz" & vbCrLf &
+                                "verwendete Shopwareversion: 5719, 5.7.19" & vbCrLf &
+                                "verwendete SynoNor Version: Version " & v.Major & "." & v.Minor & "." & v.Build & vbCrLf, Text)
+                Assert.Matches("^[0-9A-F]{4}(-[0-9A-F]{4}){3}$", Anforderung.txtHash.Text)
+                Assert.Contains("127.0.0.1" & vbCrLf & New String("-"c, 68) & " " & vbCrLf & "Computer-Hashcode: " & Anforderung.txtHash.Text, Text)
+                Assert.EndsWith("Firmenname: Beispiel GmbH" & vbCrLf & "Vorname: Jürgen" & vbCrLf & "Nachname: Müller" & vbCrLf &
+                                "Strasse:Hauptstraße 1" & vbCrLf & "PLZ + ORT:50667 Köln" & vbCrLf & "E-Mail: jm@beispiel.de" & vbCrLf, Text)
+            Finally
+                Anforderung.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Info_zeigt_die_Version_der_Programmdatei()
+        Using Haupt As New FrmHauptform
+            Haupt.ToolStripMenuItemInfo.PerformClick()
+            Dim Info As FrmInfo = Application.OpenForms.OfType(Of FrmInfo).Single
+            Dim v As Version = GetType(FrmInfo).Assembly.GetName.Version
+            Assert.Equal("SynoNor", Info.lblProgramm.Text)
+            Assert.Matches("^Version " & Regex.Escape(v.ToString) & " vom \d{2}\.\d{2}\.\d{4} \d{2}:\d{2}:\d{2}$", Info.lblVersion.Text)
+            Info.cmdOK.PerformClick()
+            Assert.True(Info.IsDisposed)
+        End Using
+    End Sub
+
+    ''' <summary>Leitet Anfragen an die feste Herstelleradresse auf einen eigenen Responder um (Ziel leer: normal).</summary>
+    Private Class Umleitung
+        Implements IWebRequestCreate
+        Public Shared Ziel As String = ""
+        Public Function Create(Adresse As Uri) As WebRequest Implements IWebRequestCreate.Create
+            Return If(Ziel = "", WebRequest.CreateDefault(Adresse), WebRequest.Create(Ziel & Adresse.AbsolutePath))
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub Fernwartung_laedt_das_Programm_in_den_Datenordner_und_meldet_den_gescheiterten_Start()
+        Dim Ordner As String = Path.Combine(CommonAppDataFolder, "Herstellerserver")
+        Directory.CreateDirectory(Path.Combine(Ordner, "Dateien", "Fernwartung"))
+        File.WriteAllText(Path.Combine(Ordner, "Dateien", "Fernwartung", "SynoNorFernwartung.exe"), "Fernwartungsprogramm")
+        ' FernwartungURL ist eine feste https-Adresse des Herstellers (Const): sie wird auf den Responder umgeleitet.
+        WebRequest.RegisterPrefix("https://www.softwarehaus.example/Dateien/Fernwartung/", New Umleitung)
+        Dim Port As Integer = FreierPort()
+        Using Server As Process = ServerStarten("/usr/bin/python3", "-m http.server --bind 127.0.0.1 --directory """ & Ordner & """ " & Port, Port),
+              Haupt As New FrmHauptform
+            Try
+                Umleitung.Ziel = "http://127.0.0.1:" & Port
+                Meldung = ""
+                Assert.Equal({"Fernwartung"}, MeldungenWegklicken(Sub() Haupt.ToolStripMenuItemFernwartungStarten.PerformClick()))
+                Assert.StartsWith("Das Fernwartungsprogramm konnte nicht gestartet werden", Meldung)
+                Assert.Equal("Fernwartungsprogramm", File.ReadAllText(Path.Combine(CommonAppDataFolder, "Fernwartung", "SynoNorFernwartung.exe")))
+            Finally
+                Umleitung.Ziel = ""
+                Server.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Aenderungsliste_zeigt_den_Text_des_Servers_oder_den_Ladefehler()
+        Dim Ordner As String = Path.Combine(CommonAppDataFolder, "Aenderungsserver")
+        Directory.CreateDirectory(Ordner)
+        File.WriteAllText(Path.Combine(Ordner, "SynoNorChange.txt"), "Version 1.5.4" & vbLf & "- Größere Vorschau" & vbLf)
+        Dim Port As Integer = FreierPort()
+        Dim Adresse As String = "http://127.0.0.1:" & Port
+        Using Server As Process = ServerStarten("/usr/bin/python3", "-m http.server --bind 127.0.0.1 --directory """ & Ordner & """ " & Port, Port)
+            Try
+                For Each Fall In {(Adresse & "/SynoNorChange.txt", "Version 1.5.4" & vbCrLf & "- Größere Vorschau" & vbCrLf),
+                                  (Adresse & "/fehlt.txt", "Die Datei mit den aktuellen Versionänderungen kann nicht geladen werden." & vbCrLf & Adresse & "/fehlt.txt")}
+                    Using Fenster As New FrmChangelog(Fall.Item1)
+                        Assert.Equal({Fall.Item2}, Dialoge(Sub() Fenster.ShowDialog()))
+                    End Using
+                Next
+            Finally
+                Server.Kill()
+            End Try
+        End Using
+    End Sub
+
 End Class
