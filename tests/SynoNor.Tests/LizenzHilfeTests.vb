@@ -185,36 +185,16 @@ Public Class LizenzHilfeTests
         End Using
     End Sub
 
-    ''' <summary>Leitet Anfragen an die feste Herstelleradresse auf einen eigenen Responder um (Ziel leer: normal).</summary>
-    Private Class Umleitung
-        Implements IWebRequestCreate
-        Public Shared Ziel As String = ""
-        Public Function Create(Adresse As Uri) As WebRequest Implements IWebRequestCreate.Create
-            Return If(Ziel = "", WebRequest.CreateDefault(Adresse), WebRequest.Create(Ziel & Adresse.AbsolutePath))
-        End Function
-    End Class
-
     <Fact>
     Public Sub Fernwartung_laedt_das_Programm_in_den_Datenordner_und_meldet_den_gescheiterten_Start()
-        Dim Ordner As String = Path.Combine(CommonAppDataFolder, "Herstellerserver")
-        Directory.CreateDirectory(Path.Combine(Ordner, "Dateien", "Fernwartung"))
-        File.WriteAllText(Path.Combine(Ordner, "Dateien", "Fernwartung", "SynoNorFernwartung.exe"), "Fernwartungsprogramm")
-        ' FernwartungURL ist eine feste https-Adresse des Herstellers (Const): sie wird auf den Responder umgeleitet.
-        WebRequest.RegisterPrefix("https://www.softwarehaus.example/Dateien/Fernwartung/", New Umleitung)
-        Dim Port As Integer = FreierPort()
-        Using Server As Process = ServerStarten("/usr/bin/python3", "-m http.server --bind 127.0.0.1 --directory """ & Ordner & """ " & Port, Port),
-              Haupt As New FrmHauptform
-            Try
-                Umleitung.Ziel = "http://127.0.0.1:" & Port
-                Meldung = ""
-                Assert.Equal({"Fernwartung"}, MeldungenWegklicken(Sub() Haupt.ToolStripMenuItemFernwartungStarten.PerformClick()))
-                Assert.StartsWith("Das Fernwartungsprogramm konnte nicht gestartet werden", Meldung)
-                Assert.Equal("Fernwartungsprogramm", File.ReadAllText(Path.Combine(CommonAppDataFolder, "Fernwartung", "SynoNorFernwartung.exe")))
-            Finally
-                Umleitung.Ziel = ""
-                Server.Kill()
-            End Try
+        ' Die feste Herstelleradresse beantwortet der Stand-in des Herstellers (scripts/servers.sh).
+        Using Haupt As New FrmHauptform
+            Meldung = ""
+            Assert.Equal({"Fernwartung"}, MeldungenWegklicken(Sub() Haupt.ToolStripMenuItemFernwartungStarten.PerformClick()))
+            Assert.StartsWith("Das Fernwartungsprogramm konnte nicht gestartet werden", Meldung)
         End Using
+        Assert.Equal(File.ReadAllText(Path.Combine(Projektordner, "stubs", "vendor", "www", "Dateien", "Fernwartung", "SynoNorFernwartung.exe")),
+                     File.ReadAllText(Path.Combine(CommonAppDataFolder, "Fernwartung", "SynoNorFernwartung.exe")))
     End Sub
 
     <Fact>
