@@ -40,9 +40,14 @@ Public Module Programmlauf
         Public Daten As IntPtr
     End Structure
 
-    ''' <summary>Die geöffnete Hauptdatenbank des Datenordners; fehlt der Ordner, legt scripts/install.sh ihn an.</summary>
-    Private Function Hauptdatenbank() As FbConnection
+    ''' <summary>Fehlt der Datenordner, legt scripts/install.sh ihn an.</summary>
+    Private Sub DatenordnerAnlegen()
         If Not File.Exists(Path.Combine(Datenordner, "Datenbank", "SynoNor.FDB")) Then Ausfuehren("bash", Path.Combine(Projektordner, "scripts", "install.sh"))
+    End Sub
+
+    ''' <summary>Die geöffnete Hauptdatenbank des Datenordners.</summary>
+    Private Function Hauptdatenbank() As FbConnection
+        DatenordnerAnlegen()
         Dim Verbindung As New FbConnection("DataSource=localhost;Database=" & Datenordner & "/Datenbank/SynoNor.FDB;User=SYSDBA;Password=masterkey;Charset=NONE;Pooling=false")
         Verbindung.Open()
         Return Verbindung
@@ -69,6 +74,7 @@ Public Module Programmlauf
 
     ''' <summary>Die Protokolldateien des Datenordners.</summary>
     Public Function Protokolle() As List(Of String)
+        DatenordnerAnlegen()
         Return {"Protokoll", "PROTOKOLL"}.SelectMany(Function(o) Directory.GetFiles(Path.Combine(Datenordner, o), "Protokoll *.txt")).ToList
     End Function
 
