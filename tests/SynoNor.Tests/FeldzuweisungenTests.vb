@@ -117,10 +117,7 @@ Public Class FeldzuweisungenTests
         Directory.CreateDirectory(Ordner)
         Dim Port As Integer = FreierPort()
         Dim Texte As List(Of String)
-        Using Server As New Net.HttpListener
-            Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
-            Server.Start()
-            Server.BeginGetContext(AddressOf Ausliefern, Server)
+        Using Server As Net.HttpListener = Webserver(Port, "/liste.csv", "Artikelnummer;Preis")
             Dim Seite = CType(SeiteOeffnen(ID, "FD", "FrmEinstLiefDownload"), FrmEinstLiefDownload)
             Seite.txtWebDownloadPreisliste.Text = "artikel.csv;http://127.0.0.1:" & Port & "/liste.csv" & vbCrLf & "fehlt.csv;http://127.0.0.1:" & Port & "/fehlt.csv"
             Seite.txtLokalordnerPreise.Text = Ordner
@@ -131,25 +128,6 @@ Public Class FeldzuweisungenTests
         Assert.False(File.Exists(Path.Combine(Ordner, "fehlt.csv")))
         Assert.Equal(Ordner & "\", FBGetProgrammParameter("LOKALORDNERPREISE", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle))
         Schliessen()
-    End Sub
-
-    ''' <summary>Kleiner Webserver des Downloadtests: /liste.csv gibt es, alles andere nicht.</summary>
-    Private Sub Ausliefern(ar As IAsyncResult)
-        Dim Server = CType(ar.AsyncState, Net.HttpListener)
-        Dim k As Net.HttpListenerContext
-        Try
-            k = Server.EndGetContext(ar)
-            Server.BeginGetContext(AddressOf Ausliefern, Server)
-        Catch ex As Exception
-            Return
-        End Try
-        Dim Inhalt As Byte() = Text.Encoding.UTF8.GetBytes("Artikelnummer;Preis")
-        If k.Request.Url.AbsolutePath <> "/liste.csv" Then
-            k.Response.StatusCode = 404
-            Inhalt = {}
-        End If
-        k.Response.OutputStream.Write(Inhalt, 0, Inhalt.Length)
-        k.Response.Close()
     End Sub
 
     <Fact>

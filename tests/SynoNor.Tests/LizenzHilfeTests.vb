@@ -69,25 +69,7 @@ Public Class LizenzHilfeTests
         Shopware5_APIGetVersion_HTTP()
         Dim Anmeldungen As New List(Of String)
         Dim Port As Integer = FreierPort()
-        Using Server As New HttpListener
-            Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
-            Server.Start()
-            Dim Antworten As AsyncCallback = Nothing
-            Antworten = Sub(ar)
-                            Dim k As HttpListenerContext
-                            Try
-                                k = Server.EndGetContext(ar)
-                                Server.BeginGetContext(Antworten, Nothing)
-                            Catch ex As Exception
-                                Return
-                            End Try
-                            Anmeldungen.Add(If(k.Request.Headers("Authorization"), ""))
-                            Dim Inhalt As Byte() = Encoding.UTF8.GetBytes("1540" & vbLf)
-                            If k.Request.Url.AbsolutePath <> "/SynoNorVersion.php" Then k.Response.StatusCode = 404 : Inhalt = {}
-                            k.Response.OutputStream.Write(Inhalt, 0, Inhalt.Length)
-                            k.Response.Close()
-                        End Sub
-            Server.BeginGetContext(Antworten, Nothing)
+        Using Server As HttpListener = Webserver(Port, "/SynoNorVersion.php", "1540" & vbLf, Sub(Anfrage) Anmeldungen.Add(If(Anfrage.Headers("Authorization"), "")))
             Updatecheck.CheckforBeta = False
             Updatecheck.CheckforFull = True
             Updatecheck.Silent = False

@@ -105,6 +105,36 @@ Public Module Testumgebung
         Return Port
     End Function
 
+    ''' <summary>
+    ''' Kleiner Webserver auf 127.0.0.1:Port: Pfad liefert Inhalt, alles andere 404. Jede Anfrage geht
+    ''' vorher an Beobachter, wenn einer angegeben ist. Dispose beendet ihn.
+    ''' </summary>
+    Public Function Webserver(Port As Integer, Pfad As String, Inhalt As String, Optional Beobachter As Action(Of Net.HttpListenerRequest) = Nothing) As Net.HttpListener
+        Dim Server As New Net.HttpListener
+        Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+        Server.Start()
+        Dim Ausliefern As AsyncCallback = Nothing
+        Ausliefern = Sub(ar)
+                         Dim k As Net.HttpListenerContext
+                         Try
+                             k = Server.EndGetContext(ar)
+                             Server.BeginGetContext(Ausliefern, Nothing)
+                         Catch ex As Exception
+                             Return
+                         End Try
+                         If Beobachter IsNot Nothing Then Beobachter(k.Request)
+                         Dim Daten As Byte() = Encoding.UTF8.GetBytes(Inhalt)
+                         If k.Request.Url.AbsolutePath <> Pfad Then
+                             k.Response.StatusCode = 404
+                             Daten = {}
+                         End If
+                         k.Response.OutputStream.Write(Daten, 0, Daten.Length)
+                         k.Response.Close()
+                     End Sub
+        Server.BeginGetContext(Ausliefern, Nothing)
+        Return Server
+    End Function
+
     ''' <summary>Startet einen Wegwerf-Server (z.B. python3 -m http.server) und wartet, bis er auf dem Port antwortet.</summary>
     Public Function ServerStarten(Befehl As String, Argumente As String, Port As Integer) As Process
         Dim p As Process = Process.Start(New ProcessStartInfo(Befehl, Argumente) With {.UseShellExecute = False})
