@@ -6,13 +6,15 @@ Imports FirebirdSql.Data.FirebirdClient
 ''' Beenden, Ausnahmefehler. Es läuft auf einem eigenen Xvfb-Bildschirm; der Test findet dort seine
 ''' Fenster über den Titel, klickt mit XTEST und schließt sie wie ein Fenstermanager (WM_DELETE_WINDOW).
 ''' Das Programm nimmt seinen festen Datenordner /usr/share/Allerex/SynoNor (scripts/install.sh legt
-''' ihn an, wenn er fehlt); die Tests setzen dort die Einstellungen, die sie brauchen.
+''' ihn an, wenn er fehlt); die Tests setzen dort die Einstellungen, die sie brauchen, und am Ende des
+''' Testprozesses stehen sie wieder wie vorher.
 ''' </summary>
 Public Module Programmlauf
 
     Public Const Datenordner As String = "/usr/share/Allerex/SynoNor"
     Private Bildschirm As String = ""
     Private Xvfb As Process
+    Private Vorher As DataTable
 
     Private Declare Function XOpenDisplay Lib "libX11.so.6" (Name As String) As IntPtr
     Private Declare Function XCloseDisplay Lib "libX11.so.6" (Anzeige As IntPtr) As Integer
@@ -53,13 +55,34 @@ Public Module Programmlauf
         Return Verbindung
     End Function
 
-    ''' <summary>Setzt eine Einstellung in der Hauptdatenbank des Datenordners (Spalte STRINGVALUE, INTVALUE oder BOOLVALUE).</summary>
+    ''' <summary>Setzt eine Einstellung in der Hauptdatenbank des Datenordners (Spalte STRINGVALUE, INTVALUE oder BOOLVALUE).
+    ''' Vor der ersten merkt es sich die ganze Tabelle APPPARAMETER; am Ende des Testprozesses steht sie wieder so da.</summary>
     Public Sub Einstellung(Name As String, Spalte As String, Wert As Object)
         Using Verbindung As FbConnection = Hauptdatenbank(),
               Befehl As New FbCommand("UPDATE OR INSERT INTO APPPARAMETER (PARANAME, " & Spalte & ") VALUES (@Name, @Wert) MATCHING (PARANAME)", Verbindung)
+            If Vorher Is Nothing Then
+                Vorher = New DataTable
+                Call New FbDataAdapter("SELECT * FROM APPPARAMETER", Verbindung).Fill(Vorher)
+                AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf Zuruecksetzen
+            End If
             Befehl.Parameters.AddWithValue("@Name", Name.ToUpper)
             Befehl.Parameters.AddWithValue("@Wert", Wert)
             Befehl.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Schreibt die Tabelle APPPARAMETER so zurück, wie sie vor der ersten Einstellung war.</summary>
+    Private Sub Zuruecksetzen()
+        Using Verbindung As FbConnection = Hauptdatenbank(), Transaktion As FbTransaction = Verbindung.BeginTransaction()
+            Call New FbCommand("DELETE FROM APPPARAMETER", Verbindung, Transaktion).ExecuteNonQuery()
+            For Each Zeile As DataRow In Vorher.Rows
+                Dim Befehl As New FbCommand("INSERT INTO APPPARAMETER VALUES (" & String.Join(", ", Vorher.Columns.Cast(Of DataColumn).Select(Function(c) "@" & c.ColumnName)) & ")", Verbindung, Transaktion)
+                For Each Spalte As DataColumn In Vorher.Columns
+                    Befehl.Parameters.AddWithValue("@" & Spalte.ColumnName, Zeile(Spalte))
+                Next
+                Befehl.ExecuteNonQuery()
+            Next
+            Transaktion.Commit()
         End Using
     End Sub
 
@@ -87,7 +110,8 @@ Public Module Programmlauf
             End While
             Bildschirm = ":" & Nummer
             Xvfb = Process.Start("bash", "-c ""exec Xvfb " & Bildschirm & " -screen 0 1280x1024x24 -nolisten tcp > /dev/null 2>&1""")
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Xvfb.Kill()
+            ' xunit lässt die Tests in einer eigenen AppDomain laufen: ihr ProcessExit kommt nie, DomainUnload am Ende.
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Xvfb.Kill()
             While Not File.Exists("/tmp/.X11-unix/X" & Nummer)
                 Threading.Thread.Sleep(100)
             End While
