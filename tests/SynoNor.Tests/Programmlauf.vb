@@ -75,8 +75,9 @@ Public Module Programmlauf
     Private Sub Zuruecksetzen()
         Using Verbindung As FbConnection = Hauptdatenbank(), Transaktion As FbTransaction = Verbindung.BeginTransaction()
             Call New FbCommand("DELETE FROM APPPARAMETER", Verbindung, Transaktion).ExecuteNonQuery()
+            Dim Einfuegen As String = "INSERT INTO APPPARAMETER VALUES (" & String.Join(", ", Vorher.Columns.Cast(Of DataColumn).Select(Function(c) "@" & c.ColumnName)) & ")"
             For Each Zeile As DataRow In Vorher.Rows
-                Dim Befehl As New FbCommand("INSERT INTO APPPARAMETER VALUES (" & String.Join(", ", Vorher.Columns.Cast(Of DataColumn).Select(Function(c) "@" & c.ColumnName)) & ")", Verbindung, Transaktion)
+                Dim Befehl As New FbCommand(Einfuegen, Verbindung, Transaktion)
                 For Each Spalte As DataColumn In Vorher.Columns
                     Befehl.Parameters.AddWithValue("@" & Spalte.ColumnName, Zeile(Spalte))
                 Next
