@@ -77,7 +77,7 @@ Partial Public Class FrmAbgleich
             Call Shopware5_APIGetVersion_HTTP()
         End If
         'Achtung: Der Rest-Zugriff ist ab Version 5.0 möglich - bei älteren Versionen geht es daher noch nicht.
-        If SWVersionInteger <= 5000 Then
+        If SWVersionInteger < 5000 Then
             Meldung = "Die Shopware Version kann nicht ausgelesen werden oder sie ist zu alt. SynoNor erfordert mind. Version 5.x vom Shopware."
             Meldung = Meldung & vbNewLine
             Meldung = Meldung & "Bitte prüfen Sie die FTP und MYSQL Einstellungen - kontaktieren Sie Allerex, falls Sie anhand der Anleitung keine Lösung finden."
@@ -153,8 +153,8 @@ Partial Public Class FrmAbgleich
         'langer Wartezeit erneut gestartet:
         ChilkatRetryCounter = 5
         ' An empty ReturnWert counts as a connected FTP session. If ChilkatRetryCounter is 5 and
-        ' there is a failure, passes 1 to 4 log the failure and each wait
-        ' FTPRetryConnectWaitTimeInSeconds, so the wait is at least 4 times that value. Pass 5
+        ' every attempt fails, passes 1 to 4 log the failure, each wait
+        ' FTPRetryConnectWaitTimeInSeconds and connect again, so the wait is at least 4 times that value. Pass 5
         ' jumps to Statusanzeige, which skips both steps and resets the buttons as after a normal
         ' run.
         For FTPVerbindungIndereSchleife = 1 To ChilkatRetryCounter
@@ -175,6 +175,7 @@ Partial Public Class FrmAbgleich
                         ChilkatFTP.Disconnect()
                     Catch ex As Exception
                     End Try
+                    ReturnWert = ChilkatFtp_Verbindung_Aufbauen(True)
                 End If
             End If
         Next
