@@ -820,7 +820,7 @@ Partial Public Class FrmAbgleich
                         'ob es die Ordernumber in der Datenbank (s_articles_details) gibt oder nicht: 
                         b_artikel_ist_neu = False
                         Try
-                            ROW_ShopArtikelDetail = MySQLDataset.Tables("shopartikel").Select("ordernumber='" & fullordernumber & "'")
+                            ROW_ShopArtikelDetail = MySQLDataset.Tables("shopartikel").Select("ordernumber='" & fullordernumber.Replace("'", "''") & "'")
                             If ROW_ShopArtikelDetail.Length = 0 Then
                                 b_artikel_ist_neu = True
                                 rowShopArtikel = Nothing
@@ -940,18 +940,21 @@ Partial Public Class FrmAbgleich
                                             varauspraegung(ifile) = CStr(LL19.LL.EvaluateExpression(s_varauspraegung_FBZuweisung(ifile), True))
                                         End If
                                     Catch ex As Exception
+                                        Protokoll.WriteErrorEntry("Fehler beim Versuch die Ausprägung " & ifile.ToString & " zuzuweisen: " & ex.Message & vbCrLf & s_varauspraegung_FBZuweisung(ifile))
                                     End Try
                                     Try
                                         If s_varvariante_FBZuweisung(ifile).Trim <> "" Then
                                             varvariante(ifile) = CStr(LL19.LL.EvaluateExpression(s_varvariante_FBZuweisung(ifile), True))
                                         End If
                                     Catch ex As Exception
+                                        Protokoll.WriteErrorEntry("Fehler beim Versuch die Variante " & ifile.ToString & " zuzuweisen: " & ex.Message & vbCrLf & s_varvariante_FBZuweisung(ifile))
                                     End Try
                                     Try
                                         If s_varvariante_pos_FBZuweisung(ifile).Trim <> "" Then
                                             variantenpos(ifile) = CInt(LL19.LL.EvaluateExpression(s_varvariante_pos_FBZuweisung(ifile), True))
                                         End If
                                     Catch ex As Exception
+                                        Protokoll.WriteErrorEntry("Fehler beim Versuch die Variantenposition " & ifile.ToString & " zuzuweisen: " & ex.Message & vbCrLf & s_varvariante_pos_FBZuweisung(ifile))
                                     End Try
                                 Next
                             End If
@@ -969,7 +972,7 @@ Partial Public Class FrmAbgleich
                                 Meldung &= vbCrLf & "So kann der Datensatz nicht bearbeitet werden."
                                 Protokoll.WriteErrorEntry(Meldung)
                             Else
-                                h_ROW_LF = dt_zwischen.Select("slf_ordernumber = '" & varhauptartnr & "'")
+                                h_ROW_LF = dt_zwischen.Select("slf_ordernumber = '" & varhauptartnr.Replace("'", "''") & "'")
                                 If h_ROW_LF.Length = 0 Then
                                     Meldung = "Kann zu dem Artikel: " & ordernumber & " keinen Hauptartikel: " & varhauptartnr & " finden. Datensatz wird übersprungen."
                                     Protokoll.WriteEntryProcedure(Meldung, 999)
@@ -1197,7 +1200,7 @@ Partial Public Class FrmAbgleich
 
                                                     Case "DOUBLE"
                                                         Try
-                                                            If dataattribute.ContainsKey("D_" & Feldname) = False Then
+                                                            If DictData.ContainsKey("D_" & Feldname) = False Then
                                                                 If FBZuweisung.Trim = "" Then
                                                                     wert_D = 0
                                                                 Else
@@ -1212,7 +1215,7 @@ Partial Public Class FrmAbgleich
 
                                                     Case "DATE", "DATETIME"
                                                         Try
-                                                            If dataattribute.ContainsKey("T_" & Feldname) = False Then
+                                                            If DictData.ContainsKey("T_" & Feldname) = False Then
                                                                 If FBZuweisung.Trim <> "" Then
                                                                     wert_T = DateNOTDBNull(LL19.LL.EvaluateExpression(FBZuweisung, True), #1/1/1900#)
                                                                     DictData.Add("T_" & Feldname, wert_T)
@@ -1225,7 +1228,7 @@ Partial Public Class FrmAbgleich
 
                                                     Case Else
                                                         Try
-                                                            If dataattribute.ContainsKey("S_" & Feldname) = False Then
+                                                            If DictData.ContainsKey("S_" & Feldname) = False Then
                                                                 If FBZuweisung.Trim = "" Then
                                                                     wert_S = ""
                                                                 Else
@@ -1254,6 +1257,7 @@ Partial Public Class FrmAbgleich
                                             supplier = CStr(LL19.LL.EvaluateExpression(s_supplier_fbzuweisung, True))
                                         End If
                                     Catch ex As Exception
+                                        Protokoll.WriteErrorEntry(fullordernumber & ": Fehler beim Versuch den Herstellernamen (SLF_HERSTELLERNAME) zu ermitteln: " & ex.Message & vbCrLf & s_supplier_fbzuweisung)
                                     End Try
                                     If supplier.Trim <> "" Then
                                         If Not ahTabelleShop_supplier.Contains(supplier) Then
@@ -1283,7 +1287,7 @@ Partial Public Class FrmAbgleich
                                             DictData.Remove("I_supplierID")
                                             DictData.Add("I_supplierID", i_supplierid)
                                         End If
-                                    ElseIf Not (DictData.Contains("I_supplierid")) Then
+                                    ElseIf CLng(DictData("I_supplierID")) = 0 Then
                                         Meldung = fullordernumber & ": weder der SLF_HERSTELLERNAME noch die Feldzuweisung für supplierID sind belegt - der Artikel kann ohne einen Hersteller nicht im Shop angelegt werden."
                                         h.Art = BGWProgressArt.DGVSTATUSMELDUNG
                                         h.DGVStatusmeldung = Meldung
@@ -1952,7 +1956,7 @@ variantenende:
                                                     Meldung = ordernumber & ": nur geändert - Preise sollen nicht aktualisiert werden."
                                                     Protokoll.WriteEntryProcedure(Meldung, 999)
                                                 Else
-                                                    PreiseordernumberROW = dtpreise.Select("slf_ordernumber = '" & ordernumber & "'")
+                                                    PreiseordernumberROW = dtpreise.Select("slf_ordernumber = '" & ordernumber.Replace("'", "''") & "'")
                                                     If PreiseordernumberROW.Length = 0 Then
                                                         Meldung = "Kann zu dem Artikel: " & ordernumber & " keinen Preis in der Preisetabelle finden. Preise werden nicht eingetragen - der Datensatz wird fehlerhaft sein."
                                                         Protokoll.WriteEntryProcedure(Meldung, 999)
@@ -1990,6 +1994,7 @@ variantenende:
                                                                         Meldung = "Es gab einen Fehler beim Versuch den Preis: " & i_pricecount.ToString & " zuzuweisen. Die Feldzuweisung lautet:" & vbCrLf
                                                                         Meldung &= pFYFeldzuweisung & vbCrLf
                                                                         Meldung &= ex.Message
+                                                                        If pFYFeldzuweisung <> "FEHLERFEHLERFEHLER" Then Protokoll.WriteErrorEntry(Meldung)
                                                                     End Try
                                                                 End If
                                                                 pFYFeldzuweisung = FBGetOneStringValue("select feldzuweisung from Feldzuweisungen where Feldzuweisungen.feldname='swpricefrom" & i_pricecount.ToString & "' and Kundengruppe='" & PreisGruppeZeile("groupkey").ToString & "';", "FEHLERFEHLERFEHLER", FB_CON_LieferantTabelle)
@@ -2001,6 +2006,7 @@ variantenende:
                                                                         Meldung = "Es gab einen Fehler beim Versuch den Preis ab: " & i_pricecount.ToString & " zuzuweisen. Die Feldzuweisung lautet:" & vbCrLf
                                                                         Meldung &= pFYFeldzuweisung & vbCrLf
                                                                         Meldung &= ex.Message
+                                                                        If pFYFeldzuweisung <> "FEHLERFEHLERFEHLER" Then Protokoll.WriteErrorEntry(Meldung)
                                                                     End Try
                                                                 End If
                                                                 pFYFeldzuweisung = FBGetOneStringValue("select feldzuweisung from Feldzuweisungen where Feldzuweisungen.feldname='swpricepseudo" & i_pricecount.ToString & "' and Kundengruppe='" & PreisGruppeZeile("groupkey").ToString & "';", "FEHLERFEHLERFEHLER", FB_CON_LieferantTabelle)
@@ -2012,6 +2018,7 @@ variantenende:
                                                                         Meldung = "Es gab einen Fehler beim Versuch den Pseudopreis: " & i_pricecount.ToString & " zuzuweisen. Die Feldzuweisung lautet:" & vbCrLf
                                                                         Meldung &= pFYFeldzuweisung & vbCrLf
                                                                         Meldung &= ex.Message
+                                                                        If pFYFeldzuweisung <> "FEHLERFEHLERFEHLER" Then Protokoll.WriteErrorEntry(Meldung)
                                                                     End Try
                                                                 End If
                                                                 pFYFeldzuweisung = FBGetOneStringValue("select feldzuweisung from Feldzuweisungen where Feldzuweisungen.feldname='swpricebase" & i_pricecount.ToString & "' and Kundengruppe='" & PreisGruppeZeile("groupkey").ToString & "';", "FEHLERFEHLERFEHLER", FB_CON_LieferantTabelle)
@@ -2023,6 +2030,7 @@ variantenende:
                                                                         Meldung = "Es gab einen Fehler beim Versuch den EK-Preis: " & i_pricecount.ToString & " zuzuweisen. Die Feldzuweisung lautet:" & vbCrLf
                                                                         Meldung &= pFYFeldzuweisung & vbCrLf
                                                                         Meldung &= ex.Message
+                                                                        If pFYFeldzuweisung <> "FEHLERFEHLERFEHLER" Then Protokoll.WriteErrorEntry(Meldung)
                                                                     End Try
                                                                 End If
                                                             Next
@@ -2107,7 +2115,7 @@ variantenende:
                                                         Meldung = "Geänderter Artikel - Bilder sollen nicht aktualisiert werden."
                                                         Protokoll.WriteEntryProcedure(Meldung, 999)
                                                     Else
-                                                        drdt_lf_bilder = dt_lf_bilder.Select("slf_ordernumber = '" & ordernumber & "'")
+                                                        drdt_lf_bilder = dt_lf_bilder.Select("slf_ordernumber = '" & ordernumber.Replace("'", "''") & "'")
                                                         If drdt_lf_bilder.Length = 0 Then
                                                             Meldung = "Kann zu dem Artikel: " & ordernumber & " kein Bild in der Bildertabelle finden."
                                                             Protokoll.WriteEntryProcedure(Meldung, 999)
@@ -2230,6 +2238,7 @@ variantenende:
                                                                             meMediaStruct.Bildnummer = iBild
                                                                             meMediaStruct.Bildname = ShopDateinameBild(iBild)
                                                                             meMediaStruct = MedienUploadImage(meMediaStruct)
+                                                                            l_imageID = 0
                                                                             If meMediaStruct.MediaID > 0 Then
                                                                                 s_articles_img_value = "Insert ignore into s_articles_img (articleID,img,main,description,position,width,height,relations,extension,parent_id,article_detail_id,media_id) values"
                                                                                 s_articles_img_value &= "(@articleID,@img,@main,@description,@position,@width,@height,@relations,@extension,@parent_id,@article_detail_id,@media_id);"
@@ -2265,14 +2274,14 @@ variantenende:
                                                                                 If Not MySQLEQWP.Result Then
                                                                                     Protokoll.WriteEntryProcedure(MySQLEQWP.Message, 999)
                                                                                 End If
+                                                                                l_imageID = MySQLEQWP.ID
                                                                                 cmdBild.Dispose()
                                                                             Else
                                                                                 Protokoll.WriteEntry("Es gab einen Fehler das Bild in die Bilddatenbank vom Shop einzutragen.", 10)
                                                                             End If
 
-                                                                            If varistvariante Then
+                                                                            If varistvariante And l_imageID > 0 Then
                                                                                 'Varianten bekommen über die Mapping-Regeln eigene Bilder.
-                                                                                l_imageID = MYSQL_LastInsertedId
                                                                                 l_mappingID = 0
                                                                                 s_articles_img_value = "Select id from s_article_img_mappings where s_article_img_mappings.image_id=" & l_imageID & ";"
                                                                                 l_mappingID = MySQLGetLongVALUE(s_articles_img_value)
@@ -2338,7 +2347,7 @@ bildweiter:
                                                     Meldung = "Varianten können keine separaten Dokumente haben."
                                                     Protokoll.WriteEntryProcedure(Meldung, 999)
                                                 Else
-                                                    drdt_lf_Dokumente = dt_lf_Dokumente.Select("slf_ordernumber = '" & ordernumber & "'")
+                                                    drdt_lf_Dokumente = dt_lf_Dokumente.Select("slf_ordernumber = '" & ordernumber.Replace("'", "''") & "'")
                                                     If drdt_lf_Dokumente.Length = 0 Then
                                                         Meldung = "Kann zu dem Artikel: " & ordernumber & " kein Dokument in der Dokumentetabelle finden."
                                                         Protokoll.WriteEntryProcedure(Meldung, 999)
@@ -2483,7 +2492,7 @@ dokumentweiter:
                                                     Meldung = "Ein Variantenartikel kann keine separaten Kategoriezuweisungen haben."
                                                     Protokoll.WriteEntryProcedure(Meldung, 999)
                                                 Else
-                                                    drdt_lf_Kategorien = dt_lf_Kategorien.Select("slf_ordernumber = '" & ordernumber & "'")
+                                                    drdt_lf_Kategorien = dt_lf_Kategorien.Select("slf_ordernumber = '" & ordernumber.Replace("'", "''") & "'")
                                                     If drdt_lf_Kategorien.Length = 0 Then
                                                         Meldung = "Kann zu dem Artikel: " & ordernumber & " keine Kategoriezuweisung in der Kategorientabelle finden."
                                                         Protokoll.WriteEntryProcedure(Meldung, 999)
@@ -2643,7 +2652,7 @@ dokumentweiter:
                                                     End If
 
                                                     ZubehörROW = Nothing
-                                                    ZubehörROW = FBDataset.Tables("ZUB").Select(ZubHauptartnrSpalte.ToLower & "='" & ordernumber & "'")
+                                                    ZubehörROW = FBDataset.Tables("ZUB").Select(ZubHauptartnrSpalte.ToLower & "='" & ordernumber.Replace("'", "''") & "'")
                                                     If ZubehörROW.Length = 0 Then
                                                         Meldung = "Kein Zubehör zu finden."
                                                         Protokoll.WriteEntryProcedure(Meldung, 999)
@@ -2753,7 +2762,7 @@ naechster:
                         Else
                             Protokoll.WriteEntry("--- Artikelnummer: " & ordernumber & " wurde bislang nicht geprüft - existiert diese noch?", 999)
 
-                            If FBDataset.Tables("LIEFERANTPREIS").Select("slf_ordernumber='" & ordernumber & "'").Length <> 0 Then
+                            If FBDataset.Tables("LIEFERANTPREIS").Select("slf_ordernumber='" & ordernumber.Replace("'", "''") & "'").Length <> 0 Then
                                 Protokoll.WriteEntry("Die Artikelnummer: " & ordernumber & " ist in der aktuellen Preisliste des Lieferanten enthalten - keine weiteren Prüfungen.", 999)
                             Else
                                 'Der Artikel ist noch im Shop - aber nicht mehr beim Lieferanten verfügbar!
@@ -2793,9 +2802,10 @@ naechster:
                                             mySQLBefehl = "select articleID from s_articles_details where s_articles_details.ordernumber='" & sqlFullordernumber & "';"
                                             articleID = MySQLGetLongVALUE(mySQLBefehl)
                                             If articleID > 0 Then
-                                                mySQLBefehl = "Select configurator_set_id from s_articles where s_articles.id=" & articleID.ToString
+                                                'Den Hauptartikel erst deaktivieren, wenn er keinen aktiven Artikeldatensatz mehr hat.
+                                                mySQLBefehl = "select id from s_articles_details where s_articles_details.articleID=" & articleID & " and s_articles_details.active=1;"
                                                 intermedious = MySQLGetLongVALUE(mySQLBefehl)
-                                                If intermedious > 0 Then
+                                                If intermedious = 0 Then
                                                     mySQLBefehl = "update s_articles set active=0 where s_articles.id=" & articleID.ToString & ";"
                                                     MySQLExecuteSQLNonQuery(mySQLBefehl, False)
                                                 End If
