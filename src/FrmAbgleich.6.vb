@@ -180,6 +180,7 @@ Partial Public Class FrmAbgleich
             LogFolder = "\Statistik\Statistik"
             LogFolder = LogFolder & " " & Now.ToString & ".txt"
             LogFolder = Replace(LogFolder, ":", "-")
+            LogFolder = Replace(LogFolder, "/", "-")
 
             ' If the folder cannot be created, this is only logged, and the write below then fails
             ' and is logged too.
@@ -344,7 +345,9 @@ Partial Public Class FrmAbgleich
     End Sub
 
     Private Sub BGWShopcache_Leeren_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BGWShopCache_Leeren.RunWorkerCompleted
-
+        If e.Error IsNot Nothing Then
+            Protokoll.WriteErrorEntry("BGWShopcache_Leeren_RunWorkerCompleted: Ein Fehler ist bei Shopcache leeren aufgetreten: " & e.Error.Message)
+        End If
     End Sub
 
     ''' <summary>
