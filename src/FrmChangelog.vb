@@ -47,7 +47,7 @@ Public Class FrmChangelog
                 End Try
 
                 ' A multiline TextBox breaks lines only at CrLf, so bare LF line ends are widened.
-                ChangeLogContent = ChangeLogContent.Replace(vbLf, vbCrLf)
+                ChangeLogContent = ChangeLogContent.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
                 If ChangeLogContent.ToUpper.StartsWith("HTTP:") Then 'Hier wurde vermutlich nur die Antwort des Servers zurückgegeben.
                     ' Drops everything up to and including the first CR. Example: "HTTP: 200" &
                     ' vbCrLf & "v1.2" leaves vbLf & "v1.2". With no CR, InStr gives 0 and the
