@@ -531,7 +531,7 @@ Bearbeitungsende:
             Meldung = Meldung & "Kommt eine Abfrage zum Benutzername und Kennwort? - Wenn nicht stimmt was grundlegendes nicht --> Allerex informieren." & vbNewLine
             Meldung = Meldung & "Achten Sie nun mal auf die Adressleiste - steht da die Web-Adresse noch so, wie Sie sie eingegeben haben oder wurde eine Weiterleitung gemacht?" & vbNewLine
             Meldung = Meldung & "Bei Weiterleitung stellen Sie unter Konfiguration --> Einstellungen --> FTP die richtige Shopadresse ein." & vbNewLine
-            Meldung = Meldung & "Verwenden Sie als Benutzername: AllerexAPI und als Kennwort: " & ShopwareAPIPassword & vbNewLine
+            Meldung = Meldung & "Verwenden Sie als Benutzername: AllerexAPI und als Kennwort: ********" & vbNewLine
             Meldung = Meldung & "Wenn nun ein Fehler zurückkommt, oder immer wieder die Anmeldedaten abgefragt werde, dann ist ziemlich sicher an der .htaccess Datei gedreht worden / etwas verstellt worden." & vbNewLine
             Meldung = Meldung & "http://community.shopware.com/api-configuration--> meist fehlt dann ein Eintrag in der .htaccess Datei: " & vbNewLine
             Meldung = Meldung & "RewriteRule .* - [E=HTTP_AUTHORIZATION:%{HTTP:Authorization}] " & vbNewLine
@@ -587,7 +587,7 @@ Bearbeitungsende:
 
         Shopware5_APIGetVersion_HTTP()
         LblFTPVerbindungMeldung.Visible = True
-        If SWVersionInteger > 4000 Then
+        If SWVersionInteger > 4001 Then
             LblFTPVerbindungMeldung.Text = "Shopwareversion konnte ausgelesen werden: " & SWversionString
             LblFTPVerbindungMeldung.Style.BackColor = Color.LightGreen
         Else
