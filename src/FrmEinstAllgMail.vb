@@ -36,6 +36,7 @@ Public Class FrmEinstAllgMail
     Private Sub CmdMailTest_Click(sender As System.Object, e As System.EventArgs) Handles CmdMailTest.Click
         Dim result As String
         Dim meldung As String
+        Dim port As Integer
 
         ' SMTP Server Name überprüfen
         If Me.TxtSMTPServer.Text = "" Then
@@ -64,6 +65,17 @@ Public Class FrmEinstAllgMail
 
             GoTo MILfehler
         End If
+        Try
+            port = CInt(Me.TxtSMTPPort.Text)
+        Catch ex As InvalidCastException
+            meldung = "Ungültiger SMTP Port angegeben. Der Standardport ist 25"
+            Me.TxtSMTPPort.Select()
+            GoTo MILfehler
+        Catch ex As OverflowException
+            meldung = "Ungültiger SMTP Port angegeben. Der Standardport ist 25"
+            Me.TxtSMTPPort.Select()
+            GoTo MILfehler
+        End Try
 
         ' Absender überprüfen
         If Me.TxtSMTPAbsender.Text = "" Then
@@ -81,9 +93,9 @@ Public Class FrmEinstAllgMail
 
         Me.Cursor = Cursors.WaitCursor
 
-        ' The port is only checked for being empty; CInt needs text that converts to an Integer,
+        ' The port was converted with CInt above, so it is text that converts to an Integer,
         ' e.g. "587".
-        result = SendSMTPeMail(Me.TxtSMTPEmpfaenger.Text, Me.TxtSMTPAbsender.Text, "Testnachricht von NorsaRel für Shopware", "Testnachricht von NorsaRel für Shopware", Me.TxtSMTPServer.Text, 1, Nothing, Me.TxtSMTPAuthUserName.Text, Me.TxtSMTPAuthPassword.Text, CInt(Me.TxtSMTPPort.Text), "", Me.chkSMTPEnableSSL.Checked)
+        result = SendSMTPeMail(Me.TxtSMTPEmpfaenger.Text, Me.TxtSMTPAbsender.Text, "Testnachricht von NorsaRel für Shopware", "Testnachricht von NorsaRel für Shopware", Me.TxtSMTPServer.Text, 1, Nothing, Me.TxtSMTPAuthUserName.Text, Me.TxtSMTPAuthPassword.Text, port, "", Me.chkSMTPEnableSSL.Checked)
 
         Me.Cursor = Cursors.Default
 
