@@ -84,9 +84,16 @@ Public Class FrmEinstAllgMySQL
             Mysqlcsb.Server = txtMySQLServerIP.Text
             Mysqlcsb.UserID = txtMySQLUserID.Text
             Mysqlcsb.Password = txtMySQLPassword.Text
-            ' Only empty port text is rejected above. CUInt raises an exception for text that is
-            ' not a number.
-            Mysqlcsb.Port = CUInt(txtMySQLPort.Text)
+            ' Only empty port text is rejected above. Text that is not a number is reported here.
+            Dim MySQLPort As UInteger
+            If Not UInteger.TryParse(txtMySQLPort.Text.Trim, MySQLPort) Then
+                Meldung = "Der Datenbankport für die MySQL Datenbanktabelle ist keine gültige Zahl. Verbindung kann nicht aufgebaut werden."
+                lblMySQLVerbindung.Text = Meldung
+                lblMySQLVerbindung.Style.BackColor = Color.LightPink
+                lblMySQLVerbindung.Visible = True
+                GoTo Verlassen
+            End If
+            Mysqlcsb.Port = MySQLPort
             ' A non-empty return value means the connection failed.
             If MySQLConnectToDatabase(Mysqlcsb, chkSSHUse.Checked) <> "" Then
                 Meldung = "Verbindung fehlgeschlagen."
@@ -94,7 +101,7 @@ Public Class FrmEinstAllgMySQL
                     ' Ping with a 250 ms timeout, to show whether the server answers at all.
                     MySQLServerErreichbar = My.Computer.Network.Ping(txtMySQLServerIP.Text, 250)
                 Catch ex As Exception
-                    Meldung &= " - Ping klappte auch nicht."
+                    MySQLServerErreichbar = False
                 End Try
                 If Not MySQLServerErreichbar Then
                     Meldung &= " - Ping klappte auch nicht."
@@ -137,12 +144,12 @@ Public Class FrmEinstAllgMySQL
                     lblMySQLVerbindung.Style.BackColor = Color.LightGreen
                 End If
             End If
-            ' This is logged before Meldung is copied into the label, so the entry carries the
-            ' label's earlier text.
+            ' This is logged before Meldung is copied into the label, so the entry uses Meldung
+            ' directly.
             If Not IsNothing(MySQLVerbindung) Then
-                Protokoll.WriteEntryProcedure(lblMySQLVerbindung.Text & " - " & MySQLVerbindung.State.ToString, 999)
+                Protokoll.WriteEntryProcedure(Meldung & " - " & MySQLVerbindung.State.ToString, 999)
             Else
-                Protokoll.WriteEntryProcedure(lblMySQLVerbindung.Text, 999)
+                Protokoll.WriteEntryProcedure(Meldung, 999)
             End If
             lblMySQLVerbindung.Text = Meldung
             lblMySQLVerbindung.Visible = True
