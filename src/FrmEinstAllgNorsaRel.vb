@@ -34,7 +34,7 @@ Public Class FrmEinstAllgNorsaRel
 
     Private Sub CmdSLHintergrundbild_Click(sender As Object, e As EventArgs) Handles cmdSLHintergrundbild.Click
         Dim MyDialog As OpenFileDialog = New OpenFileDialog
-        MyDialog.DefaultExt = txtSLHintergrundbild.Text
+        MyDialog.DefaultExt = "jpg"
         If System.IO.File.Exists(txtSLHintergrundbild.Text) Then
             MyDialog.InitialDirectory = System.IO.Path.GetDirectoryName(txtSLHintergrundbild.Text)
         Else
@@ -47,6 +47,7 @@ Public Class FrmEinstAllgNorsaRel
         If (MyDialog.ShowDialog() = DialogResult.OK) Then
             txtSLHintergrundbild.Text = MyDialog.FileName
         End If
+        MyDialog.Dispose()
     End Sub
 
     Private Sub RadDBZugriffEmbedded_Click(sender As Object, e As EventArgs) Handles radDBZugriffEmbedded.Click
