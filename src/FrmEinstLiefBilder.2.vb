@@ -208,7 +208,7 @@ Partial Public Class FrmEinstLiefBilder
         Dateitypfelder_aktivieren(Me)
         CheckBilder()
 
-        If Not chkNoAbgleichBilder.Checked And FrmVorschau.Visible Then FrmVorschau.Close()
+        If chkNoAbgleichBilder.Checked And FrmVorschau.Visible Then FrmVorschau.Close()
 
     End Sub
 
@@ -321,7 +321,9 @@ Partial Public Class FrmEinstLiefBilder
                 ' The bytes are read into memory first, so the image file on disk is not held open
                 ' while it is shown. The MemoryStream is left undisposed because Image.FromStream
                 ' needs its stream for as long as the image lives.
+                Dim AltesBild As Image = PBoxVorschau.Image
                 PBoxVorschau.Image = Image.FromStream(New System.IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(FilePath)))
+                If AltesBild IsNot Nothing Then AltesBild.Dispose()
                 PBoxVorschau.BackgroundImage = Nothing
             Catch ex As Exception
 
