@@ -145,7 +145,7 @@ Public Class FrmEinstLiefDownload
         Cursor.Current = Cursors.WaitCursor
         DateiSelectDatei.DefaultExt = "bat"
         If IO.File.Exists(txtwebdownloadpreislistebatchvorher.Text) Then
-            DateiSelectDatei.InitialDirectory = CStr(txtwebdownloadpreislistebatchvorher.Text)
+            DateiSelectDatei.InitialDirectory = IO.Path.GetDirectoryName(txtwebdownloadpreislistebatchvorher.Text)
         Else
             Try
                 ' Keeps everything up to and including the last backslash, e.g.
@@ -168,7 +168,7 @@ Public Class FrmEinstLiefDownload
         Cursor.Current = Cursors.WaitCursor
         DateiSelectDatei.DefaultExt = "bat"
         If IO.File.Exists(txtwebdownloadpreislistebatchnachher.Text) Then
-            DateiSelectDatei.InitialDirectory = CStr(txtwebdownloadpreislistebatchnachher.Text)
+            DateiSelectDatei.InitialDirectory = IO.Path.GetDirectoryName(txtwebdownloadpreislistebatchnachher.Text)
         Else
             Try
                 ' Same directory cut as for the before script, e.g. "D:\skripte\nach.bat" gives
