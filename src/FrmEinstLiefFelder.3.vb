@@ -260,6 +260,7 @@ Partial Public Class FrmEinstLiefFelder
         Feldzuweisung_Textchange()
 
     End Sub
+    Private SpeicherFehlerGemeldet As Boolean = False
     Public Sub FeldzuweisungSpeichern()
         Dim SqueryL As FbCommand
         Dim sql As String
@@ -280,7 +281,17 @@ Partial Public Class FrmEinstLiefFelder
         SqueryL.Parameters.AddWithValue("@FELDNOUPDATE", chkFeldNoUpdate.Checked.ToString)
         SqueryL.Parameters.AddWithValue("@UNTERSCHIED", chkUnterschied.Checked.ToString)
         SqueryL.Parameters.AddWithValue("@ID", CInt(lblID.Text))
-        If Not FBExecuteQueryWithParameter(SqueryL).Result Then SqueryL.Dispose()
+        If Not FBExecuteQueryWithParameter(SqueryL).Result Then
+            SqueryL.Dispose()
+            ' Saving runs on every keystroke, so a lasting failure is shown once until a save works again.
+            If Not SpeicherFehlerGemeldet Then
+                SpeicherFehlerGemeldet = True
+                Meldung = "Die Feldzuweisung für " & lblFeldname.Text & " konnte nicht gespeichert werden!"
+                MessageBox.Show(Meldung)
+            End If
+            Exit Sub
+        End If
+        SpeicherFehlerGemeldet = False
         SqueryL.Dispose()
         ' Feldzuweisungen-DB auch aktualisieren
         Dim curr_row As DataRow
