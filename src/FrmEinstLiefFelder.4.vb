@@ -296,13 +296,13 @@ Partial Public Class FrmEinstLiefFelder
             lblVorschau.Text = ""
             lblVorschau.Visible = True
             lblVorschau_Hinweis.Visible = True
-            Call Feldzuweisung_Textchange()
             cmdLL_FX.Enabled = True
             cmdArtikUebernehmen.Enabled = True
             txtArtikUebernehmen.Enabled = True
             ' An empty value is set to "True" before the preview opens.
             If txtArtikUebernehmen.Text.Trim = "" Then txtArtikUebernehmen.Text = "True"
             FrmVorschau.Show()
+            Call Feldzuweisung_Textchange()
             Call SetVorschauArtikUebernehmen()
         End If
         Cursor.Current = Cursors.Default
@@ -424,6 +424,10 @@ Partial Public Class FrmEinstLiefFelder
                 ' locked.
                 chkUnterschied.Checked = False
                 chkUnterschied.Enabled = False
+                cmdRelations.Visible = False
+                If FrmRelationen.Visible Then
+                    FrmRelationen.Hide()
+                End If
             Case Else
                 ' For fields without a list of possible values, an open relations window is hidden
                 ' as well.
