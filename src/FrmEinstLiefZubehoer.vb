@@ -225,7 +225,7 @@ Public Class FrmEinstLiefZubehoer
         Call CheckZubehoer()
         ' Vorschau schließen ... 
         ' verursacht Fehler - Forms ist nicht korrekt
-        If chkNoAbgleichZub.Checked = False And FrmVorschau.Visible Then FrmVorschau.Close()
+        If chkNoAbgleichZub.Checked = True And FrmVorschau.Visible Then FrmVorschau.Close()
 
     End Sub
     Sub CheckZubehoer()
