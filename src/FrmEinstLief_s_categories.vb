@@ -1,6 +1,6 @@
 Public Class FrmEinstLief_s_categories
     Private Sub FrmEinstLief_s_categories_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        MySQLDataset.Tables("s_categories").Dispose()
+        If MySQLDataset.Tables("s_categories") IsNot Nothing Then MySQLDataset.Tables("s_categories").Dispose()
     End Sub
     Public Sub PopulateTreeView(ByVal parentNode As TreeNodeCollection, ByVal parentID As Integer, ByVal folders As DataTable)
 
