@@ -54,7 +54,7 @@ Public Class FrmEinstLieferanten
             ' Clears the page reference so the first page is not skipped as already open and no
             ' old page gets closed.
             Einstform = Nothing
-            cmdAllgemein.PerformClick()
+            CmdAllgemein_Click(cmdAllgemein, EventArgs.Empty)
             Exit Sub
         Else
             ' If the supplier table cannot be opened, every button named with the CMD prefix is
