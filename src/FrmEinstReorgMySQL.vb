@@ -258,7 +258,8 @@ Public Class FrmEinstReorgMySql
             DGVMySQL.AllowEditing = False
             DGVMySQL.HeaderText = Tabname.Trim & ": " & MySQLDataset.Tables(Tabname).Rows.Count.ToString & " / " & RecordAnzahl.ToString & " Datensätze"
         Catch ex As Exception
-
+            Protokoll.WriteErrorEntry("Fehler: CmdVorschau: " & ex.Message)
+            MessageBox.Show("Fehler bei der Vorschau: " & ex.Message)
         End Try
         '--Test ob die Tabelle ein CSView Tabelle ist
         '-----------------------------------------------------------------------------------------------
@@ -406,8 +407,7 @@ Public Class FrmEinstReorgMySql
     Private Sub CmdLimiter_MouseDown(sender As Object, e As MouseEventArgs) Handles cmdLimiter.MouseDown
         If Val(txtSQL_MYExportLimiter.Text) = 0 And Val(txtSQL_MySkipLimiter.Text) = 0 Then
             txtSQLQuery.Text = "Select * from `" & LBox_Mysqltabellen.SelectedItem.ToString.Trim & "`;"
-        End If
-        If Val(txtSQL_MySkipLimiter.Text) = 0 Then
+        ElseIf Val(txtSQL_MySkipLimiter.Text) = 0 Then
             txtSQLQuery.Text = "Select * from `" & LBox_Mysqltabellen.SelectedItem.ToString.Trim & "` limit " & txtSQL_MYExportLimiter.Text & ";"
         Else
             ' MySQL reads "limit offset,count": start 20 with limit 10 gives "limit 20,10", which
@@ -957,9 +957,10 @@ Public Class FrmEinstReorgMySql
             ' The maximum is one above the ID count. An increment that still fails sets the bar
             ' straight to full.
             PBarFortschritt.Maximum = ListeID.Count + 1
+            Dim Fehler As Integer = 0
             For Each ID As String In ListeID
                 ' Backslashes are doubled first, then quotes, e.g. O'Neil\x becomes O''Neil\\x.
-                MySQLExecuteSQLNonQuery("Delete from CS_SC6 where CSID='" & Replace(Replace(ID, "\", "\\"), "'", "''") & "';", False)
+                If Not MySQLExecuteSQLNonQuery("Delete from CS_SC6 where CSID='" & Replace(Replace(ID, "\", "\\"), "'", "''") & "';", False) Then Fehler += 1
                 '--wegen fehlern die ich durch ein schnellklicken des users nicht nachvollziehen konnte abfangen
                 Try
                     PBarFortschritt.Value += 1
@@ -968,7 +969,9 @@ Public Class FrmEinstReorgMySql
                 End Try
             Next
             PBarFortschritt.Visible = False
-            If ListeID.Count > 1 Then
+            If Fehler > 0 Then
+                MessageBox.Show(Fehler.ToString & " von " & ListeID.Count.ToString & " Zeilen konnten nicht gelöscht werden --> Protokoll!")
+            ElseIf ListeID.Count > 1 Then
                 MessageBox.Show("Die Zeilen wurden gelöscht.")
             Else
                 MessageBox.Show("Die Zeile wurde gelöscht.")
