@@ -51,12 +51,17 @@ Module MdlShopware5Rest_Media
         Anfrage.ContentType = "text/plain;charset=utf-8"
         Anfrage.Method = "DELETE"
         Try
-            Dim Antwort = Anfrage.GetResponse
-            Dim myStreamReader As New IO.StreamReader(Antwort.GetResponseStream, System.Text.Encoding.UTF8)
-            Dim myString As String = myStreamReader.ReadToEnd()
-            myStreamReader.Close()
-            Antwort.Close()
+            Using Antwort = Anfrage.GetResponse
+                Using myStreamReader As New IO.StreamReader(Antwort.GetResponseStream, System.Text.Encoding.UTF8)
+                    Dim myString As String = myStreamReader.ReadToEnd()
+                    myStreamReader.Close()
+                End Using
+                Antwort.Close()
+            End Using
         Catch ex As Exception
+            If TypeOf ex Is Net.WebException AndAlso DirectCast(ex, Net.WebException).Response IsNot Nothing Then
+                DirectCast(ex, Net.WebException).Response.Close()
+            End If
             ' The status is recognised only from the exception text, because GetResponse throws
             ' for any non-success status.
             If ex.Message.ToLower.Contains("401") = True Then
@@ -248,8 +253,7 @@ Module MdlShopware5Rest_Media
             'Es ist daher zu überlegen, ob es sinnvoller und schneller wäre, einmalig
             'die Datenbanktabelle S_MEDIA_Album_settings zu laden und und mit den Daten als
             'Dataview zu arbeiten.
-            MySQLFillDataset("s_media_album_settings", MysqlDataadapter_S_MEDIA_ALBUM_SETTING, "", sql, "")
-            If IsNothing(MySQLDataset.Tables("s_media_album_settings")) = False Then
+            If MySQLFillDataset("s_media_album_settings", MysqlDataadapter_S_MEDIA_ALBUM_SETTING, "", sql, "") AndAlso IsNothing(MySQLDataset.Tables("s_media_album_settings")) = False AndAlso MySQLDataset.Tables("s_media_album_settings").Rows.Count > 0 Then
                 ShopwareHashThumbnailSetting.Add(albumid, MySQLDataset.Tables("s_media_album_settings").Rows(0))
             End If
 
