@@ -247,9 +247,18 @@ Public Class FrmEinstAllgLief
         FBCmd.Parameters.AddWithValue("@LIEFkuerzel", txtLiefKuerzel.Text)
         FBCmd.Parameters.AddWithValue("@DBALIAS", txtDBAlias.Text)
         FBEQWP = FBExecuteQueryWithParameter(FBCmd)
-        ' A failed insert is only logged. The steps below still run.
+        ' A failed insert is logged and shown, the copied file is removed and creation stops.
         If FBEQWP.Result = False Then
             Protokoll.WriteEntryProcedure(FBEQWP.Message, 999)
+            FBCmd.Dispose()
+            Try
+                File.Delete(zieldatei)
+            Catch ex As Exception
+                Protokoll.WriteEntryProcedure(ex.Message, 999)
+            End Try
+            MessageBox.Show(FBEQWP.Message, "FEHLER", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            DGVFuellen()
+            Exit Sub
         End If
         FBCmd.Dispose()
         DGVFuellen()
@@ -378,7 +387,7 @@ Public Class FrmEinstAllgLief
 
     ''' <summary>
     ''' Does nothing without an ID. Otherwise it overwrites the row with that ID from the fields;
-    ''' the query result is not checked.
+    ''' a failed query is logged and shown.
     ''' </summary>
     Public Sub Ds_speichern()  'Speichert den Datensatz in der Datenbank
         Dim prog_meldung As String
@@ -391,8 +400,12 @@ Public Class FrmEinstAllgLief
         FBCmd.Parameters.AddWithValue("@id", txtID.Text)
         FBCmd.Parameters.AddWithValue("@liefkuerzel", txtLiefKuerzel.Text)
         FBCmd.Parameters.AddWithValue("@dbalias", txtDBAlias.Text)
-        FBExecuteQueryWithParameter(FBCmd)
+        FBEQWP = FBExecuteQueryWithParameter(FBCmd)
         FBCmd.Dispose()
+        If FBEQWP.Result = False Then
+            Protokoll.WriteEntryProcedure(FBEQWP.Message, 999)
+            MessageBox.Show(FBEQWP.Message, "FEHLER", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End If
     End Sub
 
     Private Sub CmdLoeschen_Click(sender As Object, e As EventArgs) Handles cmdLoeschen.Click
@@ -413,6 +426,11 @@ Public Class FrmEinstAllgLief
         prog_meldung = "Delete from Lieferanten where id = " & txtID.Text & ";"
         Fehlertext = ""
         FBExecuteSQLNonQuery(prog_meldung, Nothing, Fehlertext)  'Aktualisiert die Tabelle Lieferanten 
+        If Fehlertext <> "" Then
+            Protokoll.WriteEntryProcedure(Fehlertext, 999)
+            MessageBox.Show(Fehlertext, "FEHLER", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Exit Sub
+        End If
 
         Meldung = "Der Lieferant wurde entfernt, die zugehörige Datenbankdatei muss manuell gelöscht werden." & vbNewLine
         Meldung &= CommonAppDataFolder & "\DATENBANK"
@@ -466,6 +484,7 @@ Public Class FrmEinstAllgLief
         If txtID.Text = "" Then Exit Sub
 
         Ds_speichern()  'Datenbank speichern - da wird auch eingetragen
+        If FBEQWP.Result = False Then Exit Sub
 
         For Each row In DGVLieferanten.Rows
             If CStr(row.Cells(0).Value) = txtID.Text Then
