@@ -55,7 +55,11 @@ Public Class FrmEinstLiefWasserzeichen
                 ' The logo is read into memory before decoding, so the file on disk is not kept
                 ' locked. The MemoryStream stays open because GDI+ needs the stream for as long as
                 ' the image lives.
-                PBoxWZB.Image = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(CStr(Dlg_Oeffnen.FileName))))
+                Try
+                    PBoxWZB.Image = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(CStr(Dlg_Oeffnen.FileName))))
+                Catch ex As Exception
+                    MessageBox.Show("Kann das Bild nicht laden...")
+                End Try
             End If
             cmdVorschauAktualisieren.PerformClick()
         End If
@@ -225,16 +229,23 @@ Public Class FrmEinstLiefWasserzeichen
         Dlg_Oeffnen.Filter = "JPG Dateien (.jpg)|*.jpg|PNG Dateien (.png)|*.png"
         Dlg_Oeffnen.Multiselect = False
         If Dlg_Oeffnen.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            'akutelles Bild freigeben
-            If PBOriginal.Image IsNot Nothing Then PBOriginal.Image.Dispose() : PBOriginal.Image = Nothing
             If File.Exists(Dlg_Oeffnen.FileName) = False Then
                 MessageBox.Show("Kann das Bild nicht finden...")
                 Exit Sub
             End If
 
-            ' Read through memory so the chosen file stays unlocked; the previous image was
-            ' disposed above.
-            PBOriginal.Image = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(CStr(Dlg_Oeffnen.FileName))))
+            ' Read through memory so the chosen file stays unlocked; the previous image is
+            ' disposed only after the new one has been decoded.
+            Dim NeuesBild As Image
+            Try
+                NeuesBild = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(CStr(Dlg_Oeffnen.FileName))))
+            Catch ex As Exception
+                MessageBox.Show("Kann das Bild nicht laden...")
+                Exit Sub
+            End Try
+            'akutelles Bild freigeben
+            If PBOriginal.Image IsNot Nothing Then PBOriginal.Image.Dispose() : PBOriginal.Image = Nothing
+            PBOriginal.Image = NeuesBild
             cmdVorschauAktualisieren.PerformClick()
             ' The path is remembered so the next dialog opens in the same folder.
             lblVorschauBildlink.Text = Dlg_Oeffnen.FileName
@@ -246,7 +257,7 @@ Public Class FrmEinstLiefWasserzeichen
     ''' </summary>
     Private Sub CmdVorschauAktualisieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVorschauAktualisieren.Click
         'prüfen ob nötige felder ausgefüllt sind, sonst gibts vcp absturz
-        If ComboWatermark_Text_Transparency.Text = "" Then Exit Sub
+        If ComboWatermark_Text_Transparency.Text = "" OrElse PBOriginal.Image Is Nothing Then Exit Sub
 
         txtWatermark_Text.Font = String2Font(txtWatermark_Text_Font.Text)
         'wasserzeichenklasse lokaler variablen übergeben
