@@ -74,14 +74,15 @@ Public Class FrmHauptform
             Meldung = "Kann Hilfedatei: " & Hilfedatei & " nicht finden."
             Protokoll.WriteEntryProcedure(Meldung, 999)
             MsgBox(Meldung)
-            ' A missing help file is logged and shown to the user, while errors from Process.Start
-            ' are silently ignored.
+            ' A missing help file is logged and shown to the user, as are errors from Process.Start.
             Exit Sub
         End If
         Try
             Process.Start(Hilfedatei)
         Catch ex As Exception
-
+            Meldung = "Kann Hilfedatei: " & Hilfedatei & " nicht öffnen." & vbNewLine & ex.Message
+            Protokoll.WriteEntryProcedure(Meldung, 999)
+            MsgBox(Meldung)
         End Try
 
     End Sub
@@ -223,9 +224,12 @@ Public Class FrmHauptform
                 Me.BackgroundImageLayout = ImageLayout.Zoom
             Else
                 If File.Exists(strHGbild) Then
-                    Dim fsHGbild As FileStream = File.Open(strHGbild, FileMode.Open)
-                    Dim imagHGbild As Image = Image.FromStream(fsHGbild)
-                    fsHGbild.Close()
+                    Dim imagHGbild As Image
+                    Using fsHGbild As FileStream = File.Open(strHGbild, FileMode.Open)
+                        Using imagQuelle As Image = Image.FromStream(fsHGbild)
+                            imagHGbild = New Bitmap(imagQuelle)
+                        End Using
+                    End Using
                     Me.BackgroundImage = imagHGbild
                     Me.BackgroundImageLayout = ImageLayout.Zoom
                     Me.Refresh()
@@ -256,8 +260,8 @@ Public Class FrmHauptform
             End If
             anzeigeFormular.Left = 0
             anzeigeFormular.Top = Menuleiste.Height
-            ' Worked example: a main height of 600 with a 24-pixel menu bar gives 624.
-            anzeigeFormular.Height = Me.Height + Menuleiste.Height
+            ' Worked example: a client height of 600 with a 24-pixel menu bar gives 576.
+            anzeigeFormular.Height = Me.ClientSize.Height - Menuleiste.Height
             anzeigeFormular.Width = Me.Width
             anzeigeFormular.Refresh()
         Catch ex As Exception
@@ -474,10 +478,9 @@ Public Class FrmHauptform
             'Lieferantenabgleich kann direkt aufgerufen werden
             For Each grppara In ToolStripMenuItemAbgleich.DropDownItems
                 ' Item names are built in Menueleistefuellen as "ID,LIEFKUERZEL" from the
-                ' untrimmed stored abbreviation. A match therefore needs the stored value to equal
-                ' the upper-cased start parameter exactly; for example, ID 12 with abbreviation
-                ' "ABC" gives "12,ABC".
-                If grppara.Name = CStr(liefID) + "," + Programmstartparameter.Lieferant.ToUpper Then
+                ' untrimmed stored abbreviation. The item is matched by its ID part; for example,
+                ' ID 12 with abbreviation "ABC" gives "12,ABC".
+                If Split(grppara.Name, ",")(0) = CStr(liefID) Then
                     ' PerformClick goes through LieferantAbgleich_Click, so the licence check and
                     ' the shop address check also apply to a start by parameter.
                     grppara.PerformClick()
