@@ -55,8 +55,11 @@ Module mdlCSVLumenworksImport
         CSVDatei.DefaultParseErrorAction = Csv.ParseErrorAction.RaiseEvent
         AddHandler CSVDatei.ParseError, New EventHandler(Of LumenWorks.Framework.IO.Csv.ParseErrorEventArgs)(AddressOf LumenWorks_Framework_IO_CSV_Parseerror)
 
-        DS.Load(CSVDatei, LoadOption.Upsert, "CSVData")
-        CSVDatei.Dispose()
+        Try
+            DS.Load(CSVDatei, LoadOption.Upsert, "CSVData")
+        Finally
+            CSVDatei.Dispose()
+        End Try
     End Sub
 
     Public Sub Einlesen_in_Ein_Dataset_mit_Zeilen()
@@ -132,6 +135,7 @@ Module mdlCSVLumenworksImport
             'Die komplette Row hinzufügen. Neue Spalten oder Versatz werden spätestens hier sichtbar
             mDS.Tables("CSVDataTable").Rows.Add(WorkingRow)
         End While
+        CSVDateiLumenWorks.Dispose()
     End Sub
 
 
@@ -590,12 +594,17 @@ Module mdlCSVLumenworksImport
                 Connection.Close()
 
         End Select
-' Both the success path and the fall-through of unknown types arrive here. Every column whose name
-' contains a colon is renamed by passing ":" and "_" to Replacestr. A failure on one column is
+' Both the success path and the fall-through of unknown types arrive here; an unknown type leaves
+' no target table and goes on to FAILED. Every column whose name contains a colon is renamed by passing ":" and "_" to Replacestr. A failure on one column is
 ' swallowed so the remaining columns are still processed.
 FINISHED:
         '15.05.2011 kann sonst nochmal zum Problem kommen
         'Keine Doppelpunkte in den Felder, weil dies sonst zum Problem in der weiteren Verarbeitung kommt
+        If Not ImportDateiParameter.Zieldataset.Tables.Contains(ImportDateiParameter.ZielTabellenname) Then
+            Meldung = "Unbekannter Dateityp: '" & ImportDateiParameter.Dateityp & "' (" & ImportDateiParameter.Quelldateiname & ")"
+            If IsNothing(Protokoll) = False Then Protokoll.WriteEntry("Dateieinlesen: " & Meldung, 999)
+            GoTo FAILED
+        End If
         For i = 0 To ImportDateiParameter.Zieldataset.Tables(ImportDateiParameter.ZielTabellenname).Columns.Count - 1
             Try
                 If ImportDateiParameter.Zieldataset.Tables(ImportDateiParameter.ZielTabellenname).Columns(i).ColumnName.ToString.Contains(":") Then
