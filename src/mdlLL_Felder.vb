@@ -274,6 +274,7 @@ Module mdlLL_Felder
         Dim datOnline, datPC As Date
         datOnline = Atomzeit("europe.pool.ntp.org")
         datPC = Now
+        Meldung = ""
         ' A Date compared with Nothing tests against the default date, so the default date is what
         ' counts here as a failed time query.
         If datOnline <> Nothing Then
@@ -418,7 +419,7 @@ Module mdlLL_Felder
         Dim mySql As String
 
         mySql = "Select usedIdentifiers from Feldzuweisungen where Feldname='" & Replace(Feldname, "'", "''") & "' and zieltabelle='" & Replace(Zieltabelle, "'", "''") & "' and upper(inaktiv)<>'TRUE' and invisible=0;"
-        Ergebnis = FBGetOneStringValue(mySql, "FEHLERFEHLERFEHLER", Nothing)
+        Ergebnis = FBGetOneStringValue(mySql, "", Nothing)
         ' Identifiers here keep their stored case, so duplicates are removed case-sensitively,
         ' unlike GetBenötigteZuweisungsVariablen, which upper-cases them.
         arrErgebnis = Ergebnis.Split(","c)
@@ -470,7 +471,8 @@ Module mdlLL_Felder
             For Each datRow In FBDataset.Tables("USEDIDENTIFIERS").Rows
                 einzelidentifier = datRow("USEDIDENTIFIERS").ToString.Split(",")
                 For Each str In einzelidentifier
-                    If str.Length > 0 And str.Contains(Tabelle & ".") Then
+                    str = str.Trim
+                    If str.Length > 0 And str.StartsWith(Tabelle & ".", StringComparison.Ordinal) Then
                         ' Strips the table prefix and the dot. For example, with Tabelle
                         ' "ARTIKEL", "ARTIKEL.PREIS" becomes "PREIS".
                         If Not myList.Contains(str.Substring(Tabelle.Length + 1)) Then myList.Add(str.Substring(Tabelle.Length + 1))
