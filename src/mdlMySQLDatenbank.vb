@@ -1592,6 +1592,8 @@ WiederholungMySQLExecuteQueryWithParameter:
                     GoTo EndeMySQLExecuteQueryWithParameter
                 End If
             End If
+            MysqlKommando = MysqlKommando.Clone()
+            MysqlKommando.Connection = MySQLVerbindung
             GoTo WiederholungMySQLExecuteQueryWithParameter
         End If
         If Versuche > 0 Then WertResult.ID = 0
@@ -1600,7 +1602,7 @@ EndeMySQLExecuteQueryWithParameter:
             If IsNothing(MysqlKommando) = False Then MysqlKommando.Dispose()
         Catch ex As Exception
         End Try
-        MYSQL_EXECUTE = False
+        If ForceExecute = False Then MYSQL_EXECUTE = False
 
         Return WertResult
     End Function
@@ -2058,7 +2060,7 @@ EndeMySQLFetchArray:
 
                 If MySQLEQWP.Result = False Then
                     Meldung = "MySQL_UpdateOrInsert_Hash: (neu) Es gab einen Fehler einen neuen Datensatz in die Tabelle: " & Tabellenname & " hinzuzufügen." & vbNewLine
-                    Meldung = MySQLEQWP.Message
+                    Meldung = Meldung & MySQLEQWP.Message
                     Protokoll.WriteErrorEntry(Meldung & vbNewLine & MySQL_Commandtext)
                 End If
                 Try
