@@ -326,9 +326,9 @@ INSTRING_BEARBEITEN:
             End If
             If APIKey.EndsWith("!!!") = False Then
                 Protokoll.WriteEntry("API Schlüssel: " & mdlVerschlüsselung.Text_Verschluesseln("ENCRYPTION_KEY_PLACEHOLDER", APIKey), 999)
+                ShopwareAPIPassword = APIKey
             Else
                 Protokoll.WriteErrorEntry("API Schlüssel Fehler: " & APIKey)
-                ShopwareAPIPassword = APIKey
             End If
         End If
         Return APIKey
@@ -442,7 +442,7 @@ beginconnection:
                 End If
             End If
 
-            delimitedstrings = ShopwareHashGetThumbnailSize(SWThumbnail.AlbumId).Split(";")
+            delimitedstrings = instring.Split(";")
             For thumbcount = 0 To delimitedstrings.Length - 1
                 Try
                     ' Width is the text before the first "x" and height the text after it, so
@@ -834,10 +834,8 @@ beginconnection:
         'Prüfe ob wir bereits einen Höhe oder Breitenwert haben
         If ShopwareHashThumbnailSetting.Contains(albumid) = False Then
             Dim aw As String = "Select * from s_media_album_settings where albumID=" & albumid
-            mdlMySQLDatenbank.MySQLFillDataset("s_media_album_settings", mdlGlobal.MysqlDataadapter_S_MEDIA_ALBUM_SETTING, "", aw, "")
-            ' If the table is missing, nothing is cached and the lookup returns Nothing. If the
-            ' query returns no rows, Rows(0) throws.
-            If IsNothing(mdlMySQLDatenbank.MySQLDataset.Tables("s_media_album_settings")) = False Then
+            ' If the query fails or returns no rows, nothing is cached and the lookup returns Nothing.
+            If mdlMySQLDatenbank.MySQLFillDataset("s_media_album_settings", mdlGlobal.MysqlDataadapter_S_MEDIA_ALBUM_SETTING, "", aw, "") AndAlso IsNothing(mdlMySQLDatenbank.MySQLDataset.Tables("s_media_album_settings")) = False AndAlso mdlMySQLDatenbank.MySQLDataset.Tables("s_media_album_settings").Rows.Count > 0 Then
                 ShopwareHashThumbnailSetting.Add(albumid, mdlMySQLDatenbank.MySQLDataset.Tables("s_media_album_settings").Rows(0))
             End If
             Return ShopwareHashThumbnailSetting(albumid)
