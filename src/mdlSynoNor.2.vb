@@ -110,8 +110,10 @@ Partial Module mdlSynoNor
                 Protokoll.WriteErrorEntry("Fehler beim Versuch das Wasserzeichen draufzulegen: " & ex.Message & vbNewLine & MU.Bilddateiname)
             End Try
             Wasserzeichen.Originalbild = DirectCast(pb.Image, Bitmap)
+            Dim bmGeladen As Bitmap = Wasserzeichen.Originalbild
             pb1 = pb
             pb.Image = WasserzeichenEinbinden()
+            Dim bmErgebnis As Image = pb.Image
             Try
                 Select Case Bildendung
                     Case "png"
@@ -131,6 +133,15 @@ Partial Module mdlSynoNor
             Catch ex As Exception
                 Protokoll.WriteErrorEntry("MedienUploadImage: Problem beim Bildupload: " & MU.Bilddateiname & " - " & ex.Message)
                 pb.Dispose()
+            End Try
+            ' The PictureBox may already have dropped its image, so the bitmaps are freed through
+            ' the references kept above; with text and logo, Originalbild is the text-stamped copy.
+            Try
+                If Not IsNothing(bmErgebnis) Then bmErgebnis.Dispose()
+                If Not IsNothing(Wasserzeichen.Originalbild) AndAlso Wasserzeichen.Originalbild IsNot bmGeladen Then Wasserzeichen.Originalbild.Dispose()
+                If Not IsNothing(bmGeladen) Then bmGeladen.Dispose()
+                Wasserzeichen.Originalbild = Nothing
+            Catch ex As Exception
             End Try
             Try
                 If Not IsNothing(pb1) Then
@@ -202,6 +213,7 @@ Partial Module mdlSynoNor
             Media_Return.FTPDateinameMitPfadundEndung = ""
             Media_Return.Extension = ""
             Media_Return.Dateigroesse = 0
+            Media_Return.Bildname_Ohne_Extension = ""
             Return Media_Return
         Else
 
@@ -417,13 +429,17 @@ ImageUploadFertig:
 
                     ' InStr returns 0 when the size is not in the list, so 140x140 is appended,
                     ' e.g. "200x200" becomes "200x200;140x140".
-                    If InStr(WxHThumb, "140x140") = 0 And AlbumId = -1 Then
-                        WxHThumb = WxHThumb & ";" & "140x140"
-                    End If
-
                     If WxHThumb = "" And AlbumId = -1 Then
                         Meldung = "Da stimmt was nicht - die Thumbnailgrößen können nicht abgefragt werden."
                         Protokoll.WriteErrorEntry(Meldung)
+                    End If
+
+                    If InStr(WxHThumb, "140x140") = 0 And AlbumId = -1 Then
+                        If WxHThumb = "" Then
+                            WxHThumb = "140x140"
+                        Else
+                            WxHThumb = WxHThumb & ";" & "140x140"
+                        End If
                     End If
 
                     'Die Thumbnails werden über PHP generiert. 
@@ -639,7 +655,7 @@ ImageUploadFertig:
                 If Media_Return.MediaID = 0 Then
                     Protokoll.WriteEntry("Medien-ID ist 0 - hier wird abgebrochen.", 10)
                 Else
-                    If BildThumbnailImmerGenerieren = False And ArticleImageFileExists = True Then
+                    If BildThumbnailImmerGenerieren = False And ArticleImageFileExists = True And Not bBildWurdeNeuImShopHochgeladen Then
                         Protokoll.WriteEntry("Thumbnails sollen nicht immer generiert werden und das Bild ist bereits online vorhanden", 10)
                     Else
                         ' Even when the image was missing online, thumbnails are skipped unless
