@@ -255,10 +255,11 @@ Partial Module mdlSynoNor
         ' as Nothing.
         Try
             'Zuerst Logobild laden
-            Dim fs As IO.FileStream = IO.File.Open(strLogoBild, IO.FileMode.Open)
-            Dim imageObj As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
-            fs.Close()
-            Wasserzeichen.LOGOBILD = imageObj
+            Using fs As IO.FileStream = IO.File.Open(strLogoBild, IO.FileMode.Open)
+                Using imageObj As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                    Wasserzeichen.LOGOBILD = New System.Drawing.Bitmap(imageObj)
+                End Using
+            End Using
         Catch ex As Exception
             Wasserzeichen.LOGOBILD = Nothing
         End Try
