@@ -382,6 +382,8 @@ Partial Module mdlSynoNor
             GetFXFormel_Wunsch = StringNOTDBNull(cmdSQL.ExecuteScalar, "")
         Catch ex As Exception
             GetFXFormel_Wunsch = ""
+        Finally
+            cmdSQL.Dispose()
         End Try
     End Function
 
@@ -392,8 +394,7 @@ Partial Module mdlSynoNor
     Public Function HashGetThumbnailsetting(albumid As Long) As DataRow
         If Not HashThumbnailSetting.Contains(albumid) Then
             Dim strSQL As String = "Select * from s_media_album_settings where albumid=" & albumid
-            MySQLFillDataset("s_media_album_settings", MysqlDataadapter_S_MEDIA_ALBUM_SETTING, "", strSQL, "")
-            If Not IsNothing(MySQLDataset.Tables("s_media_album_settings")) Then
+            If MySQLFillDataset("s_media_album_settings", MysqlDataadapter_S_MEDIA_ALBUM_SETTING, "", strSQL, "") AndAlso Not IsNothing(MySQLDataset.Tables("s_media_album_settings")) AndAlso MySQLDataset.Tables("s_media_album_settings").Rows.Count > 0 Then
                 HashThumbnailSetting.Add(albumid, MySQLDataset.Tables("s_media_album_settings").Rows(0))
             End If
             Return HashThumbnailSetting(albumid)
@@ -484,14 +485,19 @@ Partial Module mdlSynoNor
                     My.Computer.FileSystem.WriteAllText(CKFTP_TargetFilename, TargetStringWork, False)
                     ' The remote original is kept under the name frontend_org_slswflex.xml before
                     ' the edited copy is uploaded to the original path.
+                    Dim blnOriginalUmbenannt As Boolean = False
                     If ChilkatFTP_ExistsFile(CKFTP_Sourcefilename) Then
                         ChilKatFTP_RenameFile(CKFTP_Sourcefilename, ShopwareFTP_Path & "/engine/Shopware/Components/DependencyInjection/Controllers/" & "frontend_org_slswflex.xml")
+                        blnOriginalUmbenannt = Not ChilkatFTP_ExistsFile(CKFTP_Sourcefilename)
                     End If
                     Dim retUpload_File As Chilkat_Upload_Result
                     retUpload_File = ChilkatFTP_Uploadfile(CKFTP_TargetFilename, CKFTP_Sourcefilename, True, False)
                     If retUpload_File = Chilkat_Upload_Result.error Then
                         Meldung = "Ein Fehler ist aufgetreten beim Versuch eine Datei hochzuladen: " & ChilkatFTP.LastErrorText
                         Protokoll.WriteErrorEntry(Meldung)
+                        If blnOriginalUmbenannt Then
+                            ChilKatFTP_RenameFile(ShopwareFTP_Path & "/engine/Shopware/Components/DependencyInjection/Controllers/" & "frontend_org_slswflex.xml", CKFTP_Sourcefilename)
+                        End If
                         Return False
                     Else
                         Protokoll.WriteEntry("Der notwendige Eintrag zum Registrieren der SynoNor PHP Dateien in der frontend.xml Datei wurde gemacht.", 999)
