@@ -287,6 +287,7 @@ Partial Module mdlSynoNor
             End If
         Next
 
+        Ergebnis = True
         Return Ergebnis
 
     End Function
