@@ -150,6 +150,8 @@ Module mdlWasserzeichen
 
             Dim rect As New Rectangle(xpos, ypos, Wasserzeichen.LOGOBILD.Width, Wasserzeichen.LOGOBILD.Height)
             grafik.DrawImage(Wasserzeichen.LOGOBILD, rect, 0, 0, Wasserzeichen.LOGOBILD.Width, Wasserzeichen.LOGOBILD.Height, GraphicsUnit.Pixel, wAttributes)
+            wAttributes.Dispose()
+            grafik.Dispose()
 
             Return Rückgabebild
         End If
@@ -201,6 +203,7 @@ Module mdlWasserzeichen
 
 
             Dim schrift As Font = Wasserzeichen.WATERMARK_TEXT.Font
+            Dim originalSchrift As Font = schrift
 
             Try
                 '-----------------------------------------------------------------------------------------
@@ -228,12 +231,16 @@ Module mdlWasserzeichen
                     If sz1 = 1 Then
                         Meldung = "Beim Berechnen der Schriftgröße ist ein Fehler aufgetreten. "
                         Protokoll.WriteEntry("AddWatermarkTextandReturnImage: " & Meldung, 999)
+                        If schrift IsNot originalSchrift Then schrift.Dispose()
+                        grafik.Dispose()
                         Return returnValue
                     End If
                     If sz1 < 2 Then
                         sz1 = 2
                     End If
+                    Dim alteSchrift As Font = schrift
                     schrift = New Font(schrift.FontFamily, sz1 - 1, schrift.Style, schrift.Unit)
+                    If alteSchrift IsNot originalSchrift Then alteSchrift.Dispose()
                     szWasserzeichen = grafik.MeasureString(Wasserzeichen.WATERMARK_TEXT.Text, schrift)
                 Loop
 
@@ -325,6 +332,10 @@ Module mdlWasserzeichen
 
             End Try
 
+            If tBrush IsNot Nothing Then tBrush.Dispose()
+            If schrift IsNot originalSchrift Then schrift.Dispose()
+            grafik.Dispose()
+
             Return returnValue
 
         End If
@@ -341,8 +352,7 @@ Module mdlWasserzeichen
         ElseIf IsNothing(Wasserzeichen.LOGOBILD) Then
             Return Nothing
         Else
-            Dim Logo = New Bitmap(Wasserzeichen.LOGOBILD)
-            Logo = WatermarkScaleImage() ' Hilfsprogramm von unten
+            Dim Logo = WatermarkScaleImage() ' Hilfsprogramm von unten
 
             Dim grafik As Graphics
             Try
@@ -449,6 +459,9 @@ Module mdlWasserzeichen
 
             Dim rect As New Rectangle(x, y, Logo.Width, Logo.Height)
             grafik.DrawImage(Logo, rect, 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, wAttributes)
+            wAttributes.Dispose()
+            grafik.Dispose()
+            Logo.Dispose()
 
             Return returnValue
 
