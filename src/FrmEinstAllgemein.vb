@@ -46,7 +46,7 @@ Public Class FrmEinstAllgemein
         Einstform = Nothing
         lblDEMO.Visible = SynoNorLizenz.Keine_Lizenzdatei_gefunden
         ' Opens the shop database page as the start page.
-        Call cmdMySQL.PerformClick()
+        Call CmdMySQL_Click(cmdMySQL, EventArgs.Empty)
     End Sub
 
     Private Sub CmdMySQL_Click(sender As Object, e As EventArgs) Handles cmdMySQL.Click
