@@ -222,7 +222,7 @@ Public Class FrmEinstLiefDokumente
         Dateitypfelder_aktivieren(Me)
 
         CheckDokumente()
-        If chkNoAbgleichDokumente.Checked = False And FrmVorschau.Visible Then
+        If chkNoAbgleichDokumente.Checked = True And FrmVorschau.Visible Then
             FrmVorschau.Close()
         End If
     End Sub

@@ -257,7 +257,7 @@ Abbruch:
     Private Sub ChkNoAbgleichPreise_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNoAbgleichPreise.CheckedChanged
         Dateitypfelder_aktivieren(Me)
         CheckPreise()
-        If Not chkNoAbgleichPreise.Checked And FrmVorschau.Visible Then
+        If chkNoAbgleichPreise.Checked And FrmVorschau.Visible Then
             FrmVorschau.Close()
 
         End If
