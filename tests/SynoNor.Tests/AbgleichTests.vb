@@ -346,6 +346,38 @@ Public Class AbgleichTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Artikelnummern mit Apostroph, der Hersteller über die Feldzuweisung supplierID und der Modus
+    ''' "belassen bei Lagerbestand": ein Artikel ohne Bestand, der nicht mehr in der Datei steht, wird
+    ''' deaktiviert, sein Hauptartikel erst, wenn keine Variante mehr aktiv ist.
+    ''' </summary>
+    <Fact>
+    Public Sub Abgleich_nimmt_Apostroph_und_Hersteller_ID_und_deaktiviert_bei_Bestand_null_nur_Hauptartikel_ohne_aktive_Variante()
+        Using f As FrmAbgleich = LieferantEinrichten()
+            Dim Hersteller As String = ShopSQL("Insert into s_articles_supplier (name) values ('Zangen KG'); Select last_insert_id()")
+            Formel("s_articles", "supplierID", "IF(Artnr = ""D500"", " & Hersteller & ", 0)")
+            Lief("ARTIKNICHTMEHRVORHANDEN", "BELASSENBEILAGERBESTAND")
+            Dim Artikel As String = Path.Combine(Webordner, "artikel.csv")
+            File.WriteAllText(Artikel, File.ReadAllText(Artikel).Replace("T-Shirt M;Textil AG;21.90;18.00;7;", "T-Shirt M;Textil AG;21.90;18.00;0;") &
+                              "C'400;A;;;Kabel;Werkzeug GmbH;5.00;4.00;0;;;;;" & vbLf & "D500;A;;;Zange;;7.00;6.00;4;;;;;" & vbLf & "E600;A;;;Feile;;3.00;2.00;4;;;;;" & vbLf)
+            f.chkSyncDownload.Checked = True
+            f.chkSyncArtikel.Checked = True
+            Abgleichen(f)
+            Assert.Equal(BGW_Status.FERTIG, BGWSyncPreise_Status)
+            Assert.Contains(K & "-E600: weder der SLF_HERSTELLERNAME noch die Feldzuweisung für supplierID sind belegt - der Artikel kann ohne einen Hersteller nicht im Shop angelegt werden.", Statusliste(f))
+
+            ' Zweiter Lauf: C'400 und V100-M (beide ohne Bestand) stehen nicht mehr in der Datei.
+            Artikeldatei("99.00")
+            File.WriteAllText(Artikel, String.Join(vbLf, File.ReadAllLines(Artikel).Where(Function(z) Not z.StartsWith("V100-M"))) & vbLf)
+            Abgleichen(f)
+            Assert.Equal(BGW_Status.FERTIG, BGWSyncPreise_Status)
+            Assert.Equal(String.Join(vbLf, {K & "-A200 1 1 Werkzeug GmbH 1", K & "-B300 1 1 Werkzeug GmbH 1", K & "-C'400 0 0 Werkzeug GmbH 1", K & "-D500 1 1 Zangen KG 1",
+                                             K & "-V100-M 0 1 Textil AG 1", K & "-V100-S 1 1 Textil AG 1"}),
+                         ShopSQL("Select d.ordernumber, d.active, a.active, s.name, (Select count(*) from s_articles_prices p where p.articledetailsID=d.id and p.pricegroup='H')" &
+                                 " from s_articles_details d join s_articles a on a.id=d.articleID join s_articles_supplier s on s.id=a.supplierID order by 1").Replace(vbTab, " "))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Download_bricht_ohne_Zielordner_und_ohne_eine_geladene_Datei_ab()
         Using f As FrmAbgleich = LieferantEinrichten()
