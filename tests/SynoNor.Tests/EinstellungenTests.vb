@@ -56,8 +56,11 @@ Public Class EinstellungenTests
             Seite.TxtSMTPPort.Text = ""
             Seite.CmdMailTest.PerformClick()
             Assert.StartsWith("Kein SMTP Port angegeben.", Seite.lblSMTPVerbindungMeldung.Text)
-            Seite.TxtSMTPPort.Text = CStr(FreierPort())
+            Seite.TxtSMTPPort.Text = "25a"
             Seite.TxtSMTPAbsender.Text = "synonor@example.org"
+            Seite.CmdMailTest.PerformClick()
+            Assert.StartsWith("Ungültiger SMTP Port angegeben.", Seite.lblSMTPVerbindungMeldung.Text)
+            Seite.TxtSMTPPort.Text = CStr(FreierPort())
             Seite.CmdMailTest.PerformClick()
             Assert.StartsWith("FEHLER", Seite.lblSMTPVerbindungMeldung.Text)
             Assert.Equal(Color.LightPink, Seite.lblSMTPVerbindungMeldung.BackColor)

@@ -61,6 +61,10 @@ Public Class ShopverbindungTests
                 Seite.txtMySQLDataBase.Text = Datenbank
                 Seite.txtMySQLUserID.Text = "shop"
                 Seite.txtMySQLPassword.Text = "falsch"
+                Seite.txtMySQLPort.Text = "33o6"
+                Seite.cmdMySQLTest.PerformClick()
+                Assert.StartsWith("Der Datenbankport für die MySQL Datenbanktabelle ist keine gültige Zahl.", Seite.lblMySQLVerbindung.Text)
+                Seite.txtMySQLPort.Text = "3306"
                 Seite.cmdMySQLTest.PerformClick()
                 Assert.StartsWith("Verbindung fehlgeschlagen.", Seite.lblMySQLVerbindung.Text)
                 Seite.txtMySQLPassword.Text = "shop"
