@@ -33,11 +33,11 @@ Namespace combit.ListLabel19
         Text = 1
         Numeric = 2
         [Date] = 3
-        ' value passed as a number by FrmEinstLiefFelder.5.vb for the yes/no take-over formula
+        ' value passed as a number by FrmEinstLiefFelder.Uebernahme.vb for the yes/no take-over formula
         [Boolean] = &H2000000
     End Enum
 
-    ' values as passed by number in FrmEinstLiefFelder.5.vb and frmEinstLiefDokumente.vb (8, 9)
+    ' values as passed by number in FrmEinstLiefFelder.Uebernahme.vb and frmEinstLiefDokumente.vb (8, 9)
     Public Enum LlOption
         HelpAvailable = 8
         SortVariables = 9

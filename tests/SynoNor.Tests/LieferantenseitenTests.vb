@@ -111,7 +111,7 @@ Public Class LieferantenseitenTests
             Seite.Close()
         End Using
 
-        ' So liest der Abgleich (FrmAbgleich.5.vb) Trennzeichen und Formel und legt den Baum an
+        ' So liest der Abgleich (FrmAbgleich.SyncPreise.vb) Trennzeichen und Formel und legt den Baum an
         Dim Trenner As String = CStr(FBGetProgrammParameter("KatTreeTrenner", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle))
         Dim Formel As String = mdlLL_Felder.GetFeldzuweisung("s_categories", "swcattree1", -100, FB_CON_LieferantTabelle).Trim
         Assert.True(Dateieinlesen(GetQuelldateiCSVIWerte("KATEGORIEN", "KATEGORIEN")))
