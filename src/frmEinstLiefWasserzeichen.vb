@@ -56,7 +56,7 @@ Public Class FrmEinstLiefWasserzeichen
                 ' locked. The MemoryStream stays open because GDI+ needs the stream for as long as
                 ' the image lives.
                 Try
-                    PBoxWZB.Image = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(CStr(Dlg_Oeffnen.FileName))))
+                    PBoxWZB.Image = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(Dlg_Oeffnen.FileName)))
                 Catch ex As Exception
                     MessageBox.Show("Kann das Bild nicht laden...")
                 End Try
@@ -238,7 +238,7 @@ Public Class FrmEinstLiefWasserzeichen
             ' disposed only after the new one has been decoded.
             Dim NeuesBild As Image
             Try
-                NeuesBild = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(CStr(Dlg_Oeffnen.FileName))))
+                NeuesBild = Bitmap.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(Dlg_Oeffnen.FileName)))
             Catch ex As Exception
                 MessageBox.Show("Kann das Bild nicht laden...")
                 Exit Sub

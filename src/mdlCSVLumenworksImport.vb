@@ -607,7 +607,7 @@ FINISHED:
         End If
         For i = 0 To ImportDateiParameter.Zieldataset.Tables(ImportDateiParameter.ZielTabellenname).Columns.Count - 1
             Try
-                If ImportDateiParameter.Zieldataset.Tables(ImportDateiParameter.ZielTabellenname).Columns(i).ColumnName.ToString.Contains(":") Then
+                If ImportDateiParameter.Zieldataset.Tables(ImportDateiParameter.ZielTabellenname).Columns(i).ColumnName.Contains(":") Then
                     ImportDateiParameter.Zieldataset.Tables(ImportDateiParameter.ZielTabellenname).Columns(i).ColumnName = Replacestr(ImportDateiParameter.Zieldataset.Tables(ImportDateiParameter.ZielTabellenname).Columns(i).ColumnName, ":", "_")
                 End If
             Catch ex_inner As Exception

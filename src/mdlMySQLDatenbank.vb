@@ -899,9 +899,9 @@ Wiederholung:
 
             If ex.Message.ToLower.Contains("have a default value") Then
                 If Protocol_errors = False Then
-                    Meldung = ex.Message.ToString & vbNewLine & MySQLAbfrage
+                    Meldung = ex.Message & vbNewLine & MySQLAbfrage
                 Else
-                    Meldung = ex.Message.ToString & vbNewLine & MySQLAbfrage & vbNewLine & "Wahrscheinlich ist die Variable: sql_mode mit strict_Trans_tables gesetzt - dann wird dieser Fehler erzeugt."
+                    Meldung = ex.Message & vbNewLine & MySQLAbfrage & vbNewLine & "Wahrscheinlich ist die Variable: sql_mode mit strict_Trans_tables gesetzt - dann wird dieser Fehler erzeugt."
                 End If
                 Try
                     Protokoll.WriteErrorEntry("MySQLExecuteSQLNonQuery: " & Meldung)
@@ -911,13 +911,13 @@ Wiederholung:
             End If
 
             If ex.Message.ToLower.Contains("foreign") Then
-                Protokoll.WriteErrorEntry("MySQLExecuteSQLNonQuery: " & ex.Message.ToString & vbNewLine &
+                Protokoll.WriteErrorEntry("MySQLExecuteSQLNonQuery: " & ex.Message & vbNewLine &
                                             MySQLAbfrage)
             End If
 
             If ex.Message.ToLower.Contains("unknown column") Then
                 'Der Befehl selbst ist formal richtig - es fehlt nur ein Feld in der Datenbank
-                Meldung = ex.Message.ToString & vbNewLine & MySQLAbfrage
+                Meldung = ex.Message & vbNewLine & MySQLAbfrage
                 Protokoll.WriteErrorEntry("MySQLExecuteSQLNonQuery " & Meldung)
 
             End If
@@ -1558,7 +1558,7 @@ WiederholungMySQLExecuteQueryWithParameter:
             WertResult.Message = ex.Message
             ' Duplicate errors are not logged and not retried. The caller sees Result False and
             ' the message only.
-            If ex.Message.ToString.ToLower.StartsWith("duplicate") Then
+            If ex.Message.ToLower.StartsWith("duplicate") Then
                 'nichts
             ElseIf ex.Message.ToLower.Contains("connection must be valid and open") Then
                 Versuche = Versuche + 1
