@@ -67,11 +67,9 @@ Public Class FrmEinstAllgMail
         End If
         Try
             port = CInt(Me.TxtSMTPPort.Text)
-        Catch ex As InvalidCastException
-            meldung = "Ungültiger SMTP Port angegeben. Der Standardport ist 25"
-            Me.TxtSMTPPort.Select()
-            GoTo MILfehler
-        Catch ex As OverflowException
+        Catch ex As Exception
+            ' CInt throws InvalidCastException for text that is not a number and
+            ' OverflowException for one outside the Integer range.
             meldung = "Ungültiger SMTP Port angegeben. Der Standardport ist 25"
             Me.TxtSMTPPort.Select()
             GoTo MILfehler

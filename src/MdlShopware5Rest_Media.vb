@@ -54,14 +54,11 @@ Module MdlShopware5Rest_Media
             Using Antwort = Anfrage.GetResponse
                 Using myStreamReader As New IO.StreamReader(Antwort.GetResponseStream, System.Text.Encoding.UTF8)
                     Dim myString As String = myStreamReader.ReadToEnd()
-                    myStreamReader.Close()
                 End Using
-                Antwort.Close()
             End Using
         Catch ex As Exception
-            If TypeOf ex Is Net.WebException AndAlso DirectCast(ex, Net.WebException).Response IsNot Nothing Then
-                DirectCast(ex, Net.WebException).Response.Close()
-            End If
+            Dim Fehlerantwort = TryCast(ex, Net.WebException)?.Response
+            If Fehlerantwort IsNot Nothing Then Fehlerantwort.Close()
             ' The status is recognised only from the exception text, because GetResponse throws
             ' for any non-success status.
             If ex.Message.ToLower.Contains("401") = True Then
