@@ -15,12 +15,14 @@ Public Module Programmlauf
     Private Bildschirm As String = ""
     Private Xvfb As Process
     Private Vorher As DataTable
+    Private Laufend As Process
 
     Private Declare Function XOpenDisplay Lib "libX11.so.6" (Name As String) As IntPtr
     Private Declare Function XCloseDisplay Lib "libX11.so.6" (Anzeige As IntPtr) As Integer
     Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (Anzeige As IntPtr) As IntPtr
     Private Declare Function XQueryTree Lib "libX11.so.6" (Anzeige As IntPtr, Fenster As IntPtr, ByRef Wurzel As IntPtr, ByRef Eltern As IntPtr, ByRef Kinder As IntPtr, ByRef Anzahl As Integer) As Integer
     Private Declare Function XFetchName Lib "libX11.so.6" (Anzeige As IntPtr, Fenster As IntPtr, ByRef Name As IntPtr) As Integer
+    Private Declare Function XGetWindowAttributes Lib "libX11.so.6" (Anzeige As IntPtr, Fenster As IntPtr, ByRef Attribute As XFensterattribute) As Integer
     Private Declare Function XFree Lib "libX11.so.6" (Daten As IntPtr) As Integer
     Private Declare Function XInternAtom Lib "libX11.so.6" (Anzeige As IntPtr, Name As String, NurVorhandene As Integer) As IntPtr
     Private Declare Function XSendEvent Lib "libX11.so.6" (Anzeige As IntPtr, Fenster As IntPtr, Weitergeben As Integer, Maske As IntPtr, ByRef Ereignis As XClientMessage) As Integer
@@ -40,6 +42,12 @@ Public Module Programmlauf
         Public Nachricht As IntPtr
         Public Format As Integer
         Public Daten As IntPtr
+    End Structure
+
+    ' XWindowAttributes (64 Bit): nur map_state wird gelesen.
+    <StructLayout(LayoutKind.Explicit, Size:=136)>
+    Private Structure XFensterattribute
+        <FieldOffset(92)> Public Abbildung As Integer
     End Structure
 
     ''' <summary>Fehlt der Datenordner, legt scripts/install.sh ihn an.</summary>
@@ -104,6 +112,8 @@ Public Module Programmlauf
 
     ''' <summary>Startet SynoNor.exe mit dieser Ländereinstellung (LANG) auf dem Bildschirm der Programmläufe.</summary>
     Public Function Starten(Sprache As String) As Process
+        ' Ein Programm, das ein gescheiterter Test offen ließ, würde die Fenstersuche des nächsten täuschen.
+        If Laufend IsNot Nothing AndAlso Not Laufend.HasExited Then Laufend.Kill()
         If Bildschirm = "" Then
             Dim Nummer As Integer = 90
             While File.Exists("/tmp/.X11-unix/X" & Nummer)
@@ -123,7 +133,9 @@ Public Module Programmlauf
         psi.EnvironmentVariables("LANG") = Sprache
         psi.EnvironmentVariables("LC_ALL") = Sprache
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
-        Return Process.Start(psi)
+        Dim Programm As Process = Process.Start(psi)
+        Laufend = Process.GetProcessById(Programm.Id)
+        Return Programm
     End Function
 
     ''' <summary>Wartet, bis auf dem Bildschirm ein Fenster mit diesem Titel steht, und führt Aktion damit aus.</summary>
@@ -140,6 +152,10 @@ Public Module Programmlauf
                     If XFetchName(Anzeige, Fenster, Name) = 0 Then Continue For
                     Dim Gefunden As Boolean = Marshal.PtrToStringAnsi(Name) = Titel
                     XFree(Name)
+                    ' Mono legt das Fenster vor Load an, bildet es aber erst danach ab (map_state IsViewable = 2);
+                    ' vorher gehen Klicks ins Leere.
+                    Dim Attribute As XFensterattribute
+                    If Gefunden AndAlso (XGetWindowAttributes(Anzeige, Fenster, Attribute) = 0 OrElse Attribute.Abbildung <> 2) Then Gefunden = False
                     If Gefunden Then
                         XFree(Kinder)
                         Aktion(Anzeige, Fenster)
