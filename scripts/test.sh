@@ -7,5 +7,7 @@ bash "$root/scripts/setup.sh"
 bash "$root/scripts/servers.sh"
 export LANG=de_DE.UTF-8 MONO_IOMAP=all
 rm -rf "$root/tests/SynoNor.Tests/TestResults"
-xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$root/tests/SynoNor.Tests/SynoNor.Tests.vbproj" \
+# Ein Test, der länger als 5 Minuten hängt, bricht den Lauf ab und wird genannt; der ganze Lauf endet nach 30 Minuten.
+timeout -k 1m 30m xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$root/tests/SynoNor.Tests/SynoNor.Tests.vbproj" \
+  --blame-hang-timeout 5m --blame-hang-dump-type none \
   --logger "trx;LogFileName=ergebnis.trx" --results-directory "$root/tests/SynoNor.Tests/TestResults"
