@@ -275,7 +275,7 @@ Public Module SMTPSenke
         Port = FreierPort()
         Ordner = Path.Combine(Einrichten(), "Mail")
         Senke = ServerStarten("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & Port & " -c aiosmtpd.handlers.Mailbox " & Ordner, Port)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Senke.Kill()
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Senke.Kill()
         Return Port
     End Function
 
