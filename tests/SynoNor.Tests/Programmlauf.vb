@@ -150,12 +150,11 @@ Public Module Programmlauf
                     Dim Fenster As IntPtr = Marshal.ReadIntPtr(Kinder, i * IntPtr.Size)
                     Dim Name As IntPtr
                     If XFetchName(Anzeige, Fenster, Name) = 0 Then Continue For
-                    Dim Gefunden As Boolean = Marshal.PtrToStringAnsi(Name) = Titel
-                    XFree(Name)
                     ' Mono legt das Fenster vor Load an, bildet es aber erst danach ab (map_state IsViewable = 2);
                     ' vorher gehen Klicks ins Leere.
                     Dim Attribute As XFensterattribute
-                    If Gefunden AndAlso (XGetWindowAttributes(Anzeige, Fenster, Attribute) = 0 OrElse Attribute.Abbildung <> 2) Then Gefunden = False
+                    Dim Gefunden As Boolean = Marshal.PtrToStringAnsi(Name) = Titel AndAlso XGetWindowAttributes(Anzeige, Fenster, Attribute) <> 0 AndAlso Attribute.Abbildung = 2
+                    XFree(Name)
                     If Gefunden Then
                         XFree(Kinder)
                         Aktion(Anzeige, Fenster)
