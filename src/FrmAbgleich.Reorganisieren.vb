@@ -11,7 +11,7 @@ Partial Public Class FrmAbgleich
     ''' <summary>
     ''' Runs on the worker thread. Empties SWARTICLES and refills it from the shop's MySQL tables,
     ''' reporting through ReportProgress only. e.Result 100 means finished, and also nothing to
-    ''' load.
+    ''' load; 0 means a read or insert failed.
     ''' </summary>
     Private Sub BGWReorganisieren_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
         ' Alle Daten aus MySQL in die Firebird lesen.
@@ -23,6 +23,7 @@ Partial Public Class FrmAbgleich
         Dim rowcountReorganisieren As Integer = 0
         Dim i As Integer = 0
         Dim counter As Integer = 0
+        Dim Fehler As String = ""
 
         sLieferantenanzahl = FBGetProgrammParameter("LIEFERANTENANZAHL", FBProgramParameterType.STRING, "APPPARAMETER", Nothing)
 
@@ -211,7 +212,8 @@ Partial Public Class FrmAbgleich
 
                     FBString += ";"
 
-                    FBExecuteSQLNonQuery(FBString, FB_CON_LieferantTabelle, "")
+                    FBExecuteSQLNonQuery(FBString, FB_CON_LieferantTabelle, Fehler)
+                    If Fehler <> "" Then Throw New Exception(Fehler)
                     FBString = temp
 
                     bgwArticleProgress.Art = BGWProgressArt.FORTSCHRITTSANZEIGE
@@ -221,10 +223,11 @@ Partial Public Class FrmAbgleich
                 End If
 
                 ' Checked after every row. On cancel, rows collected since the last batch of 20
-                ' are not written.
+                ' are not written; the reader is closed below.
                 If bgwUploadData.CancellationPending Then
                     e.Cancel = True
-                    Return
+                    MYSQL_EXECUTE = False
+                    Exit Try
                 End If
             End While
 
@@ -236,17 +239,20 @@ Partial Public Class FrmAbgleich
 
                 FBString += ";"
 
-                FBExecuteSQLNonQuery(FBString, FB_CON_LieferantTabelle, "")
+                FBExecuteSQLNonQuery(FBString, FB_CON_LieferantTabelle, Fehler)
+                If Fehler <> "" Then Throw New Exception(Fehler)
             End If
             MYSQL_EXECUTE = False
         Catch ex As Exception
             MYSQL_EXECUTE = False
+            Protokoll.WriteErrorEntry("BGWReorganisieren_DoWork: " & ex.Message)
+            e.Result = 0
         End Try
 
         MySQLZeilenReader.Close()
         MySQLCmd.Dispose()
 
-        e.Result = 100
+        If e.Result Is Nothing Then e.Result = 100
 
     End Sub
 

@@ -23,13 +23,14 @@ Public Class FrmEinstLiefPreise
 
     ''' <summary>
     ''' The form's parameters and the current group's mappings are saved before the preview is
-    ''' closed. Errors while closing the preview are ignored.
+    ''' closed. After an aborted Load the form is disabled and its empty boxes are not saved.
+    ''' Errors while closing the preview are ignored.
     ''' </summary>
     Private Sub FrmEinstLiefPreise_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) _
         Handles Me.FormClosing
 
         Pure_Formularfelder_Schreiben(Me, "LIEFPARAMETER", FB_CON_LieferantTabelle, Nothing)
-        FelderSpeichern()
+        If Me.Enabled Then FelderSpeichern()
         If FrmVorschau.Visible Then
             Try
                 FrmVorschau.Close()
@@ -646,7 +647,7 @@ Abbruch:
                 FBExecuteSQLNonQuery(sql, FB_CON_LieferantTabelle, "")
 
                 sql = "Select first 1 Feldzuweisung from Feldzuweisungen where feldname='swpriceordernumber';"
-                TXTswpriceordernumber.Text = FBGetOneStringValue(sql, "FEHLERFEHLERFEHLER", FB_CON_LieferantTabelle)
+                TXTswpriceordernumber.Text = FBGetOneStringValue(sql, "", FB_CON_LieferantTabelle)
             End If
 
             ' Tier 0 always starts at quantity 1, whatever was stored.
@@ -671,8 +672,7 @@ Abbruch:
 
         Kundengruppe = AktuelleKundengruppe
 
-        ' An empty key is saved as "EK". This happens when closing after Load aborted before any
-        ' group was read.
+        ' An empty key is saved as "EK".
         If Kundengruppe = "" Then Kundengruppe = "EK"
         Kundengruppe = Kundengruppe.Replace("'", "''")
 
@@ -854,7 +854,7 @@ Abbruch:
         ' s_articles_details.
         sql = "Select Feldzuweisung from Feldzuweisungen where " &
         "feldname='ordernumber' and zieltabelle='s_articles_details';"
-        TXTswpriceordernumber.Text = FBGetOneStringValue(sql, "FEHLERFEHLERFEHLER", FB_CON_LieferantTabelle)
+        TXTswpriceordernumber.Text = FBGetOneStringValue(sql, "", FB_CON_LieferantTabelle)
 
         Lokaldateifelder_anzeigen(False)
         AddHandler ComboLokaldateiPreiseTyp.SelectedIndexChanged, AddressOf ComboLokaldateiPreiseTyp_SelectedIndexChanged

@@ -1059,7 +1059,7 @@ Public Class FrmEinstReorgWartung
                 SQL &= " `s_articles`.`id` = " & ds0("id").ToString & " AND "
                 SQL &= " `s_articles_details`.`articleID` = " & ds0("id").ToString
 
-                Call MySQLFillDataset("gultige_config", 950, "", SQL, "")
+                Dim Gelesen As Boolean = MySQLFillDataset("gultige_config", 950, "", SQL, "")
 
                 val = 0
                 Try
@@ -1069,13 +1069,12 @@ Public Class FrmEinstReorgWartung
                     Protokoll.WriteErrorEntry("Fehler bei UnusedVariants: " & ex.Message & vbNewLine & SQL)
                 End Try
 
-                ' A failed query also leaves val at 0 and takes this branch, so every option
-                ' relation of the set is removed.
-                If val = 0 Then
+                ' After a failed query nothing is deleted.
+                If val = 0 And Gelesen Then
                     'Alle Shop-Varianten löschen , weil mindestens ein Variantenartikel nicht mehr aktiv
                     SQL = "Delete from s_article_configurator_set_option_relations where set_id = " & ds0("configurator_set_id").ToString
                     Call MySQLExecuteSQLNonQuery(SQL, False)
-                Else
+                ElseIf Gelesen Then
                     'Liste der Varianten überprüfen, ob es die Varianten als aktiven Artikel noch gibt
                     SQL = "Delete from s_article_configurator_set_option_relations where "
                     For Each ds1 In MySQLDataset.Tables("gultige_config").Rows
@@ -1223,7 +1222,7 @@ Public Class FrmEinstReorgWartung
                 SQL &= " WHERE sa.id = '" & artid.ToString & "' and sacg.id=" & dsgroups("group_id").ToString & " and saco.group_id=" & dsgroups("group_id").ToString
 
 
-                Call MySQLFillDataset("saco", 951, "", SQL, "")
+                Dim Gelesen As Boolean = MySQLFillDataset("saco", 951, "", SQL, "")
                 Try
                     val = MySQLDataset.Tables("saco").Rows.Count
                 Catch ex As Exception
@@ -1232,8 +1231,8 @@ Public Class FrmEinstReorgWartung
                 End Try
 
 
-                ' A failed query also yields 0 here and therefore deletes the group relation.
-                If val = 0 Then
+                ' After a failed query the group relation stays.
+                If val = 0 And Gelesen Then
                     SQL = "delete from s_article_configurator_set_group_relations where set_id = " & conf_setid & " and group_id=" & dsgroups("group_id").ToString
                     Call MySQLExecuteSQLNonQuery(SQL, False)
                 End If

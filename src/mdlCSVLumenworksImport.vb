@@ -530,6 +530,7 @@ Module mdlCSVLumenworksImport
                             If SchemaTable.Rows(Counter).ItemArray(2).ToString.EndsWith("$'") Or
                                SchemaTable.Rows(Counter).ItemArray(2).ToString.EndsWith("$") Then
                                 TabellenName = CStr(SchemaTable.Rows(Counter).ItemArray(2).ToString)
+                                Exit For
                             End If
                         End If
                     Next

@@ -517,19 +517,18 @@ Partial Module mdlSynoNor
             HashGetSWArticlesSupplierID = 0
             Exit Function
         Else
-            ' The cache key is the quote-escaped name, so callers must always pass the unescaped
-            ' name.
-            Suppliername = Replace(Suppliername, "'", "''")
+            ' The cache key is the name as given; the queries take it as a parameter.
             If HashSWSupplierID.ContainsKey(Suppliername) Then
                 HashGetSWArticlesSupplierID = HashSWSupplierID.Item(Suppliername)
             Else
                 Dim SWSupplierID As Long = 0
-                SWSupplierID = MySQLGetLongVALUE("Select id from s_articles_supplier where s_articles_supplier.name='" & Suppliername & "';")
+                SWSupplierID = MySQLGetLongValue_With_Parameter("Select id from s_articles_supplier where s_articles_supplier.name=@name;", New Hashtable From {{"name", Suppliername}})
                 If SWSupplierID = 0 Then
                     'Anlegen des Herstellers
 
-                    MySQLExecuteSQLNonQuery("Insert into s_articles_supplier (name,img,link,description) values " &
-                                            " ('" & Suppliername & "','','','');", False)
+                    Dim Befehl As New MySql.Data.MySqlClient.MySqlCommand("Insert into s_articles_supplier (name,img,link,description) values (@name,'','','');", MySQLVerbindung)
+                    Befehl.Parameters.AddWithValue("@name", Suppliername)
+                    MySQLExecuteQueryWithParameter(Befehl)
                     SWSupplierID = MYSQL_LastInsertedId
 
                     ' A failed insert, with id 0, is not cached, so the next call tries again. The

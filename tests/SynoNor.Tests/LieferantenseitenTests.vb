@@ -50,6 +50,7 @@ Public Class LieferantenseitenTests
         Quelldatei("PREISE", "ArtNr;VK1;Menge2;VK2", "A100;19.99;10;17.5")
         Using Seite As New FrmEinstLiefPreise
             Seite.Show()
+            Assert.Equal("", Seite.txtswpriceordernumber.Text)
             Seite.txtswprice0.Text = "Val(VK1)"
             Seite.txtswpricefrom1.Text = "Val(Menge2)"
             Seite.txtswpriceordernumber.Text = "Nullsafe(ArtNr)"

@@ -77,6 +77,14 @@ Public Class ShopverbindungTests
                                                             Anlegen.Invoke(Seite, {Nothing, EventArgs.Empty})
                                                             Anlegen.Invoke(Seite, {Nothing, EventArgs.Empty})
                                                         End Sub))
+                ' Jede Anlage bekommt ihren eigenen Schlüssel, den das Programm aus dem Shop liest.
+                Dim Schluessel As String = ShopSQL("Select apiKey from s_core_auth where username='AllerexAPI'")
+                Assert.Matches("^[0-9A-F]{40}$", Schluessel)
+                ShopwareAPIPassword = ""
+                Assert.Equal(Schluessel, Shopware5_GetAPIPassword())
+                ShopSQL("Delete from s_core_auth where username='AllerexAPI'")
+                MeldungenWegklicken(Sub() Anlegen.Invoke(Seite, {Nothing, EventArgs.Empty}))
+                Assert.NotEqual(Schluessel, ShopSQL("Select apiKey from s_core_auth where username='AllerexAPI'"))
             End Using
             Assert.Equal("1", ShopSQL("Select count(*) from s_core_auth where username='AllerexAPI' and active=1 and roleID=1"))
         Finally

@@ -150,6 +150,16 @@ UPDATE s_categories_attributes SET categoryID=3; DELETE FROM s_articles_img WHER
     <Fact>
     Public Sub Variantenkorrekturen_lassen_eine_Standardvariante_und_nur_genutzte_Optionen_und_Gruppen()
         Using f = Wartung()
+            ' Schlägt die Abfrage je Artikel oder je Gruppe fehl, bleiben Optionen und Gruppen stehen.
+            ShopSQL("RENAME TABLE s_article_configurator_option_relations TO weg1, s_article_configurator_options TO weg2")
+            Try
+                Klicken(f.cmdUnusedVariants)
+                Klicken(f.cmdCheckEmptyVars)
+            Finally
+                ShopSQL("RENAME TABLE weg1 TO s_article_configurator_option_relations, weg2 TO s_article_configurator_options")
+            End Try
+            Assert.Equal("1:1,1:2", Spalte("SELECT concat(set_id,':',option_id) FROM s_article_configurator_set_option_relations ORDER BY 1"))
+            Assert.Equal("1:1,1:2", Spalte("SELECT concat(set_id,':',group_id) FROM s_article_configurator_set_group_relations ORDER BY 1"))
             Klicken(f.cmdStandardvariante)
             Assert.Equal(Color.LightGreen, f.lblStandardvariante.Style.BackColor)
             Klicken(f.cmdUnusedVariants)
