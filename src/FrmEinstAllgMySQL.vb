@@ -215,18 +215,14 @@ Verlassen:
 
         ' Each install gets its own random API key (40 hex digits) and an md5 value no password is
         ' known for. The program reads the key back from s_core_auth.
-        Dim Zufall(35) As Byte
-        Security.Cryptography.RandomNumberGenerator.Create().GetBytes(Zufall)
-        Dim Zufallstext As String = BitConverter.ToString(Zufall).Replace("-", "")
-
         'Neue Api User anlegen:
         MySQLExecuteSQLNonQuery("Insert into s_core_auth (roleID,username,password,encoder,apiKey,localeID,s_core_auth.name,email,active,failedlogins,extended_editor,disabled_cache) values " _
                                 & "(" _
                                   & "1," _
                                   & "'AllerexAPI'," _
-                                  & "'" & Zufallstext.Substring(40).ToLower & "'," _
+                                  & "'" & RandomNumberGenerator(32, "0123456789abcdef", 0) & "'," _
                                   & "'md5'," _
-                                  & "'" & Zufallstext.Substring(0, 40) & "'," _
+                                  & "'" & RandomNumberGenerator(40, "0123456789ABCDEF", 0) & "'," _
                                   & "1," _
                                   & "'NORSAREL'," _
                                   & "'NORSAREL@Norsarel.example'," _
